@@ -1,0 +1,57 @@
+Partial Class Frm_Projets
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents BackgroundWorker1 As System.ComponentModel.BackgroundWorker
+    Friend WithEvents btnAjouter As System.Windows.Forms.Button
+    Friend WithEvents btnSupprimer As System.Windows.Forms.Button
+    Friend WithEvents btnModifier As System.Windows.Forms.Button
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents Txt_Rech3 As System.Windows.Forms.TextBox
+    Friend WithEvents Txt_Rech2 As System.Windows.Forms.TextBox
+    Friend WithEvents Txt_Rech1 As System.Windows.Forms.TextBox
+    Friend WithEvents Txt_Rech0 As System.Windows.Forms.TextBox
+    Friend WithEvents LblAff_Rech3 As System.Windows.Forms.Label
+    Friend WithEvents LblAff_Rech2 As System.Windows.Forms.Label
+    Friend WithEvents LblAff_Rech1 As System.Windows.Forms.Label
+    Friend WithEvents LblAff_Rech0 As System.Windows.Forms.Label
+    Friend WithEvents DataGridView1 As System.Windows.Forms.DataGridView
+    Friend WithEvents Lbl_Feuille7 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Feuille8 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Feuille9 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_RecCnt As System.Windows.Forms.Label
+    Friend WithEvents TabControl1 As System.Windows.Forms.TabControl
+    Friend WithEvents TabPage1 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPage2 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPage3 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPage4 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPage5 As System.Windows.Forms.TabPage
+    Friend WithEvents Lbl_Feuille0 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Feuille5 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Feuille4 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Feuille3 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Feuille2 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Feuille1 As System.Windows.Forms.Label
+    Friend WithEvents LblAff_Feuille0 As System.Windows.Forms.Label
+    Friend WithEvents LblAff_Feuille5 As System.Windows.Forms.Label
+    Friend WithEvents LblAff_Feuille4 As System.Windows.Forms.Label
+    Friend WithEvents LblAff_Feuille3 As System.Windows.Forms.Label
+    Friend WithEvents LblAff_Feuille2 As System.Windows.Forms.Label
+    Friend WithEvents LblAff_Feuille1 As System.Windows.Forms.Label
+    Friend WithEvents LblAff_Feuille9 As System.Windows.Forms.Label
+    Friend WithEvents LblAff_Feuille8 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Feuille6 As System.Windows.Forms.Label
+    Friend WithEvents LblAff_Feuille15 As System.Windows.Forms.Label
+    Friend WithEvents LblAff_Feuille14 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Feuille14 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Feuille15 As System.Windows.Forms.Label
+    Friend WithEvents LblAff_Feuille13 As System.Windows.Forms.Label
+    Friend WithEvents LblAff_Feuille12 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Feuille12 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Feuille13 As System.Windows.Forms.Label
+    Friend WithEvents LblAff_Feuille11 As System.Windows.Forms.Label
+    Friend WithEvents LblAff_Feuille10 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Feuille10 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Feuille11 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Feuille16 As System.Windows.Forms.Label
+    Friend WithEvents LblAff_Feuille16 As System.Windows.Forms.Label
+End Class

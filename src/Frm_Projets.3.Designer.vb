@@ -1,0 +1,56 @@
+Partial Class Frm_Projets
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Lbl_Feuille17 As System.Windows.Forms.Label
+    Friend WithEvents LblAff_Feuille17 As System.Windows.Forms.Label
+    Friend WithEvents btnModifierImage As System.Windows.Forms.Button
+    Friend WithEvents btnSupprimerImage As System.Windows.Forms.Button
+    Friend WithEvents btnAjouterImage As System.Windows.Forms.Button
+    Friend WithEvents DataGridViewImages As System.Windows.Forms.DataGridView
+    Friend WithEvents DataGridViewDocuments As System.Windows.Forms.DataGridView
+    Friend WithEvents btnModifierDocuments As System.Windows.Forms.Button
+    Friend WithEvents btnSupprimerDocuments As System.Windows.Forms.Button
+    Friend WithEvents btnAjouterDocuments As System.Windows.Forms.Button
+    Friend WithEvents lblCoutCourant As System.Windows.Forms.Label
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents lblTempsInclSuppl As System.Windows.Forms.Label
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Feuille18 As System.Windows.Forms.Label
+    Friend WithEvents LblAff_Feuille18 As System.Windows.Forms.Label
+    Friend WithEvents DataGridViewCompil As System.Windows.Forms.DataGridView
+    Friend WithEvents btnOpenFileDoc As System.Windows.Forms.Button
+    Friend WithEvents btnOpenFileImage As System.Windows.Forms.Button
+    Friend WithEvents IGrid1 As TenTec.Windows.iGridLib.iGrid
+    Friend WithEvents IGrid1DefaultCellStyle As TenTec.Windows.iGridLib.iGCellStyle
+    Friend WithEvents IGrid1DefaultColHdrStyle As TenTec.Windows.iGridLib.iGColHdrStyle
+    Friend WithEvents IGrid1RowTextColCellStyle As TenTec.Windows.iGridLib.iGCellStyle
+    Friend WithEvents lblTempsEstime As System.Windows.Forms.Label
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents lblPCTEffectue As System.Windows.Forms.Label
+    Friend WithEvents LblAff_PCTEffectue As System.Windows.Forms.Label
+    Friend WithEvents lblTempsEffectue As System.Windows.Forms.Label
+    Friend WithEvents LblAff_TempsEffectue As System.Windows.Forms.Label
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents ContextMenuStrip1 As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents ToolStripMenuItem5 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ContextMenuStrip2 As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents ToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ChkBox_ProjetsEnCours As System.Windows.Forms.CheckBox
+    Friend WithEvents ChkBox_ProjetsFermes As System.Windows.Forms.CheckBox
+    Friend WithEvents btnRestaurer As System.Windows.Forms.Button
+    Friend WithEvents TabDepenses As System.Windows.Forms.TabPage
+    Friend WithEvents btnQuitter As System.Windows.Forms.Button
+    Friend WithEvents btnSupprimerDef As System.Windows.Forms.Button
+    Friend WithEvents Lbl_Feuille20 As System.Windows.Forms.Label
+    Friend WithEvents LblAff_Feuille20 As System.Windows.Forms.Label
+    Friend WithEvents Button2 As System.Windows.Forms.Button
+    Friend WithEvents GroupBoxRentabilite As System.Windows.Forms.GroupBox
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents Label44 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_GrandTotalFacture As System.Windows.Forms.Label
+    Friend WithEvents Lbl_GrandTotalCout As System.Windows.Forms.Label
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+End Class

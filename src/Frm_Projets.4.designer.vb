@@ -1,0 +1,57 @@
+Partial Class Frm_Projets
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Friend WithEvents Label17 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_GrandTotalAFacturer As System.Windows.Forms.Label
+    Friend WithEvents Lbl_AFacturerDEP As System.Windows.Forms.Label
+    Friend WithEvents Lbl_FactureDEP As System.Windows.Forms.Label
+    Friend WithEvents Lbl_CoutDEP As System.Windows.Forms.Label
+    Friend WithEvents Lbl_AFacturerMDO As System.Windows.Forms.Label
+    Friend WithEvents Lbl_FactureMDO As System.Windows.Forms.Label
+    Friend WithEvents Lbl_CoutMDO As System.Windows.Forms.Label
+    Friend WithEvents Lbl_ProfitDEP As System.Windows.Forms.Label
+    Friend WithEvents Lbl_ProfitMDO As System.Windows.Forms.Label
+    Friend WithEvents Lbl_GrandTotalProfit As System.Windows.Forms.Label
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents TextBox1 As System.Windows.Forms.TextBox
+    Friend WithEvents GroupBox4 As System.Windows.Forms.GroupBox
+    Friend WithEvents btnPrintRevDep As System.Windows.Forms.Button
+    Friend WithEvents btnShowRevDep As System.Windows.Forms.Button
+    Friend WithEvents Lbl_TotalREV As System.Windows.Forms.Label
+    Friend WithEvents Lbl_AffTotalREV As System.Windows.Forms.Label
+    Friend WithEvents DataGridViewREV As System.Windows.Forms.DataGridView
+    Friend WithEvents btnModifierREV As System.Windows.Forms.Button
+    Friend WithEvents btnSupprimerREV As System.Windows.Forms.Button
+    Friend WithEvents btnAjouterREV As System.Windows.Forms.Button
+    Friend WithEvents DataGridViewDEP As System.Windows.Forms.DataGridView
+    Friend WithEvents btnModifierDEP As System.Windows.Forms.Button
+    Friend WithEvents btnSupprimerDEP As System.Windows.Forms.Button
+    Friend WithEvents btnAjouterDEP As System.Windows.Forms.Button
+    Friend WithEvents Lbl_Legende1 As System.Windows.Forms.Label
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Legende2 As System.Windows.Forms.Label
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents Cmb_GroupMDO As System.Windows.Forms.ComboBox
+    Friend WithEvents TabPage6 As System.Windows.Forms.TabPage
+    Friend WithEvents btnPrint As System.Windows.Forms.Button
+    Friend WithEvents btnShow As System.Windows.Forms.Button
+    Friend WithEvents GroupBox5 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents ComboBox1 As System.Windows.Forms.ComboBox
+    Friend WithEvents Chk_PrintMDO As System.Windows.Forms.CheckBox
+    Friend WithEvents chkAffCoutMDO As System.Windows.Forms.CheckBox
+    Friend WithEvents GroupBox3 As System.Windows.Forms.GroupBox
+    Friend WithEvents Button1 As System.Windows.Forms.Button
+    Friend WithEvents btnDetailTemps As System.Windows.Forms.Button
+    Friend WithEvents lblCritActivite As System.Windows.Forms.Label
+    Friend WithEvents lblCritPeriode As System.Windows.Forms.Label
+    Friend WithEvents lblCritEmpl As System.Windows.Forms.Label
+    Friend WithEvents GroupBoxPrintDEP As System.Windows.Forms.GroupBox
+    Friend WithEvents chkAffCoutDEP As System.Windows.Forms.CheckBox
+    Friend WithEvents chkAffDetailDEP As System.Windows.Forms.CheckBox
+    Friend WithEvents chkAffDetailMDO As System.Windows.Forms.CheckBox
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents CmbGroupeDEP As System.Windows.Forms.ComboBox
+End Class

@@ -1,0 +1,131 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class Frm_Quarts
+    Inherits System.Windows.Forms.Form
+
+    'Form remplace la méthode Dispose pour nettoyer la liste des composants.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Requise par le Concepteur Windows Form
+    Private components As System.ComponentModel.IContainer
+
+    'REMARQUÉ : la procédure suivante est requise par le Concepteur Windows Form
+    'Elle peut être modifiée à l'aide du Concepteur Windows Form.  
+    'Ne la modifiez pas à l'aide de l'éditeur de code.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(Frm_Quarts))
+        Me.BackgroundWorker1 = New System.ComponentModel.BackgroundWorker
+        Me.btnAjouter = New System.Windows.Forms.Button
+        Me.btnModifier = New System.Windows.Forms.Button
+        Me.DataGridView1 = New System.Windows.Forms.DataGridView
+        Me.GroupBox1 = New System.Windows.Forms.GroupBox
+        Me.Txt_Rech0 = New System.Windows.Forms.TextBox
+        Me.LblAff_Rech0 = New System.Windows.Forms.Label
+        Me.Lbl_RecCnt = New System.Windows.Forms.Label
+        Me.btnQuitter = New System.Windows.Forms.Button
+        Me.btnSupprimer = New System.Windows.Forms.Button
+        CType(Me.DataGridView1, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.GroupBox1.SuspendLayout()
+        Me.SuspendLayout()
+        '
+        'btnAjouter
+        '
+        resources.ApplyResources(Me.btnAjouter, "btnAjouter")
+        Me.btnAjouter.Name = "btnAjouter"
+        Me.btnAjouter.UseVisualStyleBackColor = True
+        '
+        'btnModifier
+        '
+        resources.ApplyResources(Me.btnModifier, "btnModifier")
+        Me.btnModifier.Name = "btnModifier"
+        Me.btnModifier.UseVisualStyleBackColor = True
+        '
+        'DataGridView1
+        '
+        Me.DataGridView1.AllowUserToAddRows = False
+        Me.DataGridView1.AllowUserToDeleteRows = False
+        Me.DataGridView1.AllowUserToResizeRows = False
+        resources.ApplyResources(Me.DataGridView1, "DataGridView1")
+        Me.DataGridView1.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
+        Me.DataGridView1.Name = "DataGridView1"
+        Me.DataGridView1.ReadOnly = True
+        Me.DataGridView1.RowHeadersVisible = False
+        Me.DataGridView1.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
+        '
+        'GroupBox1
+        '
+        resources.ApplyResources(Me.GroupBox1, "GroupBox1")
+        Me.GroupBox1.Controls.Add(Me.Txt_Rech0)
+        Me.GroupBox1.Controls.Add(Me.LblAff_Rech0)
+        Me.GroupBox1.Name = "GroupBox1"
+        Me.GroupBox1.TabStop = False
+        '
+        'Txt_Rech0
+        '
+        resources.ApplyResources(Me.Txt_Rech0, "Txt_Rech0")
+        Me.Txt_Rech0.Name = "Txt_Rech0"
+        '
+        'LblAff_Rech0
+        '
+        resources.ApplyResources(Me.LblAff_Rech0, "LblAff_Rech0")
+        Me.LblAff_Rech0.Name = "LblAff_Rech0"
+        '
+        'Lbl_RecCnt
+        '
+        resources.ApplyResources(Me.Lbl_RecCnt, "Lbl_RecCnt")
+        Me.Lbl_RecCnt.Name = "Lbl_RecCnt"
+        '
+        'btnQuitter
+        '
+        resources.ApplyResources(Me.btnQuitter, "btnQuitter")
+        Me.btnQuitter.BackColor = System.Drawing.Color.Transparent
+        Me.btnQuitter.Name = "btnQuitter"
+        Me.btnQuitter.UseVisualStyleBackColor = False
+        '
+        'btnSupprimer
+        '
+        resources.ApplyResources(Me.btnSupprimer, "btnSupprimer")
+        Me.btnSupprimer.Name = "btnSupprimer"
+        Me.btnSupprimer.UseVisualStyleBackColor = True
+        '
+        'Frm_Quarts
+        '
+        resources.ApplyResources(Me, "$this")
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.Controls.Add(Me.btnQuitter)
+        Me.Controls.Add(Me.btnSupprimer)
+        Me.Controls.Add(Me.Lbl_RecCnt)
+        Me.Controls.Add(Me.GroupBox1)
+        Me.Controls.Add(Me.DataGridView1)
+        Me.Controls.Add(Me.btnModifier)
+        Me.Controls.Add(Me.btnAjouter)
+        Me.KeyPreview = True
+        Me.Name = "Frm_Quarts"
+        Me.ShowInTaskbar = False
+        CType(Me.DataGridView1, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.GroupBox1.ResumeLayout(False)
+        Me.GroupBox1.PerformLayout()
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+    Friend WithEvents BackgroundWorker1 As System.ComponentModel.BackgroundWorker
+    Friend WithEvents btnAjouter As System.Windows.Forms.Button
+    Friend WithEvents btnModifier As System.Windows.Forms.Button
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents Txt_Rech0 As System.Windows.Forms.TextBox
+    Friend WithEvents LblAff_Rech0 As System.Windows.Forms.Label
+    Friend WithEvents DataGridView1 As System.Windows.Forms.DataGridView
+    Friend WithEvents Lbl_RecCnt As System.Windows.Forms.Label
+    Friend WithEvents btnQuitter As System.Windows.Forms.Button
+    Friend WithEvents btnSupprimer As System.Windows.Forms.Button
+End Class

@@ -1,0 +1,56 @@
+Partial Class Frm_TypeProjetsAjoutModif
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Txt_Feuille26 As System.Windows.Forms.TextBox
+    Friend WithEvents Txt_Feuille25 As System.Windows.Forms.TextBox
+    Friend WithEvents Txt_Feuille24 As System.Windows.Forms.TextBox
+    Friend WithEvents Txt_Feuille23 As System.Windows.Forms.TextBox
+    Friend WithEvents Txt_Feuille22 As System.Windows.Forms.TextBox
+    Friend WithEvents Txt_Feuille21 As System.Windows.Forms.TextBox
+    Friend WithEvents Txt_Feuille20 As System.Windows.Forms.TextBox
+    Friend WithEvents Txt_Feuille19 As System.Windows.Forms.TextBox
+    Friend WithEvents Txt_Feuille18 As System.Windows.Forms.TextBox
+    Friend WithEvents LblAff_Feuille17 As System.Windows.Forms.Label
+    Friend WithEvents LblAff_Feuille16 As System.Windows.Forms.Label
+    Friend WithEvents LblAff_Feuille15 As System.Windows.Forms.Label
+    Friend WithEvents LblAff_Feuille14 As System.Windows.Forms.Label
+    Friend WithEvents LblAff_Feuille13 As System.Windows.Forms.Label
+    Friend WithEvents LblAff_Feuille12 As System.Windows.Forms.Label
+    Friend WithEvents LblAff_Feuille11 As System.Windows.Forms.Label
+    Friend WithEvents LblAff_Feuille10 As System.Windows.Forms.Label
+    Friend WithEvents LblAff_Feuille9 As System.Windows.Forms.Label
+    Friend WithEvents LblAff_Feuille8 As System.Windows.Forms.Label
+    Friend WithEvents LblAff_Feuille7 As System.Windows.Forms.Label
+    Friend WithEvents LblAff_Feuille6 As System.Windows.Forms.Label
+    Friend WithEvents LblAff_Feuille5 As System.Windows.Forms.Label
+    Friend WithEvents LblAff_Feuille4 As System.Windows.Forms.Label
+    Friend WithEvents LblAff_Feuille3 As System.Windows.Forms.Label
+    Friend WithEvents LblAff_Feuille32 As System.Windows.Forms.Label
+    Friend WithEvents LblAff_Feuille31 As System.Windows.Forms.Label
+    Friend WithEvents LblAff_Feuille30 As System.Windows.Forms.Label
+    Friend WithEvents LblAff_Feuille29 As System.Windows.Forms.Label
+    Friend WithEvents LblAff_Feuille28 As System.Windows.Forms.Label
+    Friend WithEvents LblAff_Feuille27 As System.Windows.Forms.Label
+    Friend WithEvents LblAff_Feuille26 As System.Windows.Forms.Label
+    Friend WithEvents LblAff_Feuille25 As System.Windows.Forms.Label
+    Friend WithEvents LblAff_Feuille24 As System.Windows.Forms.Label
+    Friend WithEvents LblAff_Feuille23 As System.Windows.Forms.Label
+    Friend WithEvents LblAff_Feuille22 As System.Windows.Forms.Label
+    Friend WithEvents LblAff_Feuille21 As System.Windows.Forms.Label
+    Friend WithEvents LblAff_Feuille20 As System.Windows.Forms.Label
+    Friend WithEvents LblAff_Feuille19 As System.Windows.Forms.Label
+    Friend WithEvents LblAff_Feuille18 As System.Windows.Forms.Label
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents Txt_Feuille64 As System.Windows.Forms.TextBox
+    Friend WithEvents ChkBox35 As System.Windows.Forms.CheckBox
+    Friend WithEvents ChkBox34 As System.Windows.Forms.CheckBox
+    Friend WithEvents Txt_Feuille78 As System.Windows.Forms.TextBox
+    Friend WithEvents ChkBox48 As System.Windows.Forms.CheckBox
+    Friend WithEvents Txt_Feuille77 As System.Windows.Forms.TextBox
+    Friend WithEvents Txt_Feuille76 As System.Windows.Forms.TextBox
+    Friend WithEvents ChkBox47 As System.Windows.Forms.CheckBox
+    Friend WithEvents ChkBox46 As System.Windows.Forms.CheckBox
+    Friend WithEvents Txt_Feuille75 As System.Windows.Forms.TextBox
+End Class

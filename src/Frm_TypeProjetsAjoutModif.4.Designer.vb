@@ -1,0 +1,51 @@
+Partial Class Frm_TypeProjetsAjoutModif
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Txt_Feuille74 As System.Windows.Forms.TextBox
+    Friend WithEvents ChkBox45 As System.Windows.Forms.CheckBox
+    Friend WithEvents ChkBox44 As System.Windows.Forms.CheckBox
+    Friend WithEvents Txt_Feuille73 As System.Windows.Forms.TextBox
+    Friend WithEvents Txt_Feuille72 As System.Windows.Forms.TextBox
+    Friend WithEvents ChkBox43 As System.Windows.Forms.CheckBox
+    Friend WithEvents ChkBox42 As System.Windows.Forms.CheckBox
+    Friend WithEvents Txt_Feuille71 As System.Windows.Forms.TextBox
+    Friend WithEvents Txt_Feuille70 As System.Windows.Forms.TextBox
+    Friend WithEvents ChkBox41 As System.Windows.Forms.CheckBox
+    Friend WithEvents ChkBox40 As System.Windows.Forms.CheckBox
+    Friend WithEvents Txt_Feuille69 As System.Windows.Forms.TextBox
+    Friend WithEvents Txt_Feuille68 As System.Windows.Forms.TextBox
+    Friend WithEvents ChkBox39 As System.Windows.Forms.CheckBox
+    Friend WithEvents ChkBox38 As System.Windows.Forms.CheckBox
+    Friend WithEvents Txt_Feuille67 As System.Windows.Forms.TextBox
+    Friend WithEvents Txt_Feuille66 As System.Windows.Forms.TextBox
+    Friend WithEvents ChkBox37 As System.Windows.Forms.CheckBox
+    Friend WithEvents ChkBox36 As System.Windows.Forms.CheckBox
+    Friend WithEvents Txt_Feuille65 As System.Windows.Forms.TextBox
+    Friend WithEvents Txt_Feuille93 As System.Windows.Forms.TextBox
+    Friend WithEvents ChkBox63 As System.Windows.Forms.CheckBox
+    Friend WithEvents Txt_Feuille92 As System.Windows.Forms.TextBox
+    Friend WithEvents Txt_Feuille91 As System.Windows.Forms.TextBox
+    Friend WithEvents ChkBox62 As System.Windows.Forms.CheckBox
+    Friend WithEvents ChkBox61 As System.Windows.Forms.CheckBox
+    Friend WithEvents Txt_Feuille90 As System.Windows.Forms.TextBox
+    Friend WithEvents Txt_Feuille89 As System.Windows.Forms.TextBox
+    Friend WithEvents ChkBox60 As System.Windows.Forms.CheckBox
+    Friend WithEvents ChkBox59 As System.Windows.Forms.CheckBox
+    Friend WithEvents Txt_Feuille88 As System.Windows.Forms.TextBox
+    Friend WithEvents Txt_Feuille87 As System.Windows.Forms.TextBox
+    Friend WithEvents ChkBox58 As System.Windows.Forms.CheckBox
+    Friend WithEvents ChkBox57 As System.Windows.Forms.CheckBox
+    Friend WithEvents Txt_Feuille86 As System.Windows.Forms.TextBox
+    Friend WithEvents Txt_Feuille85 As System.Windows.Forms.TextBox
+    Friend WithEvents ChkBox56 As System.Windows.Forms.CheckBox
+    Friend WithEvents ChkBox55 As System.Windows.Forms.CheckBox
+    Friend WithEvents Txt_Feuille84 As System.Windows.Forms.TextBox
+    Friend WithEvents Txt_Feuille83 As System.Windows.Forms.TextBox
+    Friend WithEvents ChkBox54 As System.Windows.Forms.CheckBox
+    Friend WithEvents ChkBox53 As System.Windows.Forms.CheckBox
+    Friend WithEvents Txt_Feuille82 As System.Windows.Forms.TextBox
+    Friend WithEvents Txt_Feuille81 As System.Windows.Forms.TextBox
+    Friend WithEvents ChkBox52 As System.Windows.Forms.CheckBox
+    Friend WithEvents ChkBox51 As System.Windows.Forms.CheckBox
+    Friend WithEvents Txt_Feuille80 As System.Windows.Forms.TextBox
+End Class

@@ -1,0 +1,6 @@
+''' <summary>
+''' The whole form is the designer layout: a maximized window holding WebBrowser1.
+''' </summary>
+Public Class Frm_WebBrowser
+
+End Class

@@ -1,0 +1,4 @@
+Partial Class XR_CompilTempsProjets
+    Inherits DevExpress.XtraReports.UI.XtraReport
+
+End Class

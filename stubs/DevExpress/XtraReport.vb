@@ -23,7 +23,7 @@ Namespace Global.DevExpress.XtraReports.UI
         Public Property DataAdapter As Object
         Public Property PrintOnEmptyDataSource As Boolean = True
 
-        ''' <summary>The rows to print, or Nothing when there is no data source (the detail prints once).</summary>
+        ''' <summary>The rows to print; a report without data source has Nothing, and prints its detail once, a detail report without one has none.</summary>
         Private Function GetRows() As List(Of DataRow)
             Dim table As DataTable = TryCast(DataSource, DataTable)
             Dim ds As DataSet = TryCast(DataSource, DataSet)
@@ -32,7 +32,7 @@ Namespace Global.DevExpress.XtraReports.UI
                 table = ds.Tables(DataMember)
                 If DataAdapter IsNot Nothing Then DataAdapter.Fill(table)
             End If
-            If table Is Nothing Then Return Nothing
+            If table Is Nothing Then Return If(TypeOf Me Is DetailReportBand, New List(Of DataRow), Nothing)
             Return table.Rows.Cast(Of DataRow).ToList()
         End Function
 
@@ -43,7 +43,6 @@ Namespace Global.DevExpress.XtraReports.UI
         End Function
 
         Private Shared Function Formatted(ByVal v As Object, ByVal fmt As String) As String
-            If TypeOf v Is TimeSpan Then v = Date.MinValue.Add(CType(v, TimeSpan))
             If fmt = "" Then Return If(v Is Nothing, "", v.ToString())
             Return String.Format(fmt, v)
         End Function

@@ -3,15 +3,30 @@ Imports System.Threading
 
 Public Class LanguageTests
 
-    <Fact>
-    Public Sub MlStringFollowsTheUiCulture()
+    Private Shared Function TexteSous(culture As String, id As Integer) As String
         Dim saved = Thread.CurrentThread.CurrentUICulture
         Try
-            Thread.CurrentThread.CurrentUICulture = New CultureInfo("fr")
-            Assert.Null(SelsaTor.MLString.ml_string(1, ""))
+            SelsaTor.MLString.ml_UseCulture(New CultureInfo(culture))
+            Return SelsaTor.MLString.ml_string(id, "")
         Finally
             Thread.CurrentThread.CurrentUICulture = saved
         End Try
+    End Function
+
+    <Fact>
+    Public Sub MlStringFollowsTheUiCulture()
+        Assert.Equal("Annuler", TexteSous("fr", 22))
+        Assert.Equal("Cancel", TexteSous("en", 22))
+        ' The leading space is kept: the code concatenates it.
+        Assert.Equal(" au ", TexteSous("fr", 580))
+        Assert.Equal(" to ", TexteSous("en", 580))
+    End Sub
+
+    <Fact>
+    Public Sub SqlTextIsTheSameInEveryLanguage()
+        Dim sql = "(CASE quJrCoupure WHEN 2 THEN 'Lundi' WHEN 3 THEN 'Mardi' WHEN 4 THEN 'Mercredi' WHEN 5 THEN 'Jeudi' WHEN 6 THEN "
+        Assert.Equal(sql, TexteSous("fr", 729))
+        Assert.Equal(sql, TexteSous("en", 729))
     End Sub
 
 End Class

@@ -72,7 +72,9 @@ Namespace Global.System.Data.OleDb
                     Dim lignes As New List(Of Object())
                     While xl.Read()
                         Dim ligne(xl.FieldCount - 1) As Object
-                        xl.GetValues(ligne)
+                        For i = 0 To xl.FieldCount - 1
+                            ligne(i) = xl.GetValue(i)
+                        Next
                         lignes.Add(ligne)
                     End While
                     Dim nom = xl.Name & "$"
@@ -87,7 +89,8 @@ Namespace Global.System.Data.OleDb
         ' below, and a value of another type reads as text in a text column, else as DBNull.
         Private Shared Function TableFeuille(ByVal lignes As List(Of Object()), ByVal nbCols As Integer) As DataTable
             Dim dt As New DataTable
-            For i = 0 To nbCols - 1
+            For c = 0 To nbCols - 1
+                Dim i = c
                 Dim entete = If(lignes.Count > 0, lignes(0)(i), Nothing)
                 Dim type = lignes.Skip(1).Select(Function(l) l(i)).FirstOrDefault(Function(v) v IsNot Nothing AndAlso v IsNot DBNull.Value)
                 dt.Columns.Add(If(entete Is Nothing OrElse entete.ToString = "", "F" & (i + 1), entete.ToString), If(type Is Nothing, GetType(String), type.GetType))

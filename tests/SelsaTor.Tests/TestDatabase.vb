@@ -12,7 +12,7 @@ Public Class TestDatabase
     Public ReadOnly Chemin As String
     Public ReadOnly ConnStr As String
 
-    Private Shared ReadOnly Racine As String = Path.Combine(Path.GetTempPath(), "selsator-tests-" & Process.GetCurrentProcess().Id)
+    Private Shared ReadOnly Racine As String = Path.Combine(Path.GetTempPath(), "selsator-tests", Process.GetCurrentProcess().Id.ToString)
     Private Shared Modele As String
     Private Shared Compteur As Integer
 
@@ -46,9 +46,12 @@ Public Class TestDatabase
     End Property
 
     Private Shared Function CreerModele() As String
+        ' The folders of earlier runs whose process is gone are removed.
+        For Each d In If(Directory.Exists(Path.GetDirectoryName(Racine)), Directory.GetDirectories(Path.GetDirectoryName(Racine)), {})
+            If Not Directory.Exists("/proc/" & Path.GetFileName(d)) Then Directory.Delete(d, True)
+        Next
         Dim modeleFdb = Path.Combine(Racine, "modele", "TS_DBASE.FDB")
         Lancer("bash", Path.Combine(DossierDepot, "setup-firebird.sh") & " " & modeleFdb)
-        AddHandler AppDomain.CurrentDomain.ProcessExit, Sub() Directory.Delete(Racine, True)
         Return modeleFdb
     End Function
 

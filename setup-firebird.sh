@@ -3,6 +3,7 @@
 # listening, makes it accept SYSDBA/masterkey, and when a database path is given that does not
 # exist yet, creates it from src/TS_DBASE.sql.  Usage: ./setup-firebird.sh [/folder/TS_DBASE.FDB]
 set -e
+db=${1:+$(realpath -m "$1")}
 cd "$(dirname "$0")"
 ecoute() { (exec 3<>/dev/tcp/127.0.0.1/3050) 2>/dev/null; }
 demarre() {
@@ -19,8 +20,8 @@ if ! fbsvcmgr localhost:service_mgr user SYSDBA password masterkey info_server_v
   sed -i 's/^ISC_PASSWORD=.*/ISC_PASSWORD="masterkey"/' /etc/firebird/3.0/SYSDBA.password
   demarre
 fi
-[ -z "$1" ] || [ -e "$1" ] && exit 0
-mkdir -p "$(dirname "$1")"
-chgrp firebird "$(dirname "$1")" && chmod g+rwx "$(dirname "$1")"
-{ echo "CREATE DATABASE 'localhost:$(realpath "$1")' USER 'SYSDBA' PASSWORD 'masterkey' PAGE_SIZE 8192 DEFAULT CHARACTER SET UTF8;"
-  cat src/TS_DBASE.sql; } | isql-fb -q -b -ch UTF8
+[ -z "$db" ] || [ -e "$db" ] && exit 0
+mkdir -p "$(dirname "$db")"
+chgrp firebird "$(dirname "$db")" && chmod g+rwx "$(dirname "$db")"
+{ echo "CREATE DATABASE 'localhost:$db' USER 'SYSDBA' PASSWORD 'masterkey' PAGE_SIZE 8192 DEFAULT CHARACTER SET UTF8;"
+  cat src/TS_DBASE.sql; } | isql-fb -q -b -ch UTF8 || { rm -f "$db"; exit 1; }

@@ -139,4 +139,33 @@ Public Class ReportTests
         Assert.Matches("Total : +\$115\.47$", LineWith(text, "^ +Total :"))
     End Sub
 
+    <Fact>
+    Public Sub TableAdaptersFillTheReportsDataSetFromTheDatabase()
+        Dim db As New TestDatabase
+        Dim cn = TestDatabase.OleDb("OleDbConnection", db.ConnStr)
+        cn.Open()
+        For Each requete In {"INSERT INTO TypeProjets (tpDescrAbr, tpDescrCode0) VALUES ('AB', 'Dessin')", "INSERT INTO Clients (clNom) VALUES ('Client')",
+                         "INSERT INTO Employes (emPrenom, emNom) VALUES ('Jean', 'Roy')",
+                         "INSERT INTO Projets (pjNoProjet, pjDescription, pjNoClient, pjNoTypeProjet) VALUES (12, 'Maison', 1, 1)",
+                         "INSERT INTO EnregTemps (etNoEmployes, etNoProjets, etNoCodeActivite, etDebut, etFin, etDureeDix, etFacteurTemps, etReference) VALUES (1, 1, 0, '2024-03-05 08:00', '2024-03-05 10:15', 2.25, 1, 'R7')",
+                         "INSERT INTO Depenses (depNoProjet, depDate, depDescription, depVendant) VALUES (1, '2024-03-06', 'Taxi', 42.5)",
+                         "INSERT INTO Pieces (piNumero, piDescription) VALUES ('P1', 'Vis')",
+                         "INSERT INTO PiecesProjets (pipNoProjet, pipNoPieces, pipQteLivree, pipQteRetournee, pipVendantUn) VALUES (1, 1, 10, 3, 2.5)"}
+            TestDatabase.OleDb("OleDbCommand", requete, cn).ExecuteNonQuery()
+        Next
+        cn.Close()
+        ConnectionsBDD.ConnStr = db.ConnStr
+        ' The report left on its designer's DataSet fills it through its table adapter.
+        Dim text = New XR_CompilTempsClient().CreateText()
+        Assert.Matches("^Client$", LineWith(text, "^Client"))
+        Assert.Matches("^2024-03-05 +AB000012 +Maison +Dessin +08:00 +10:15 +2\.25 +1\.00 +R7$", LineWith(text, "R7"))
+        Dim ds As New DS_CompilTempsClient
+        Assert.Equal(1, New DS_CompilTempsClientTableAdapters.DEPENSESTableAdapter().Fill(ds.DEPENSES))
+        Assert.Equal("Taxi", ds.DEPENSES(0)("DEPDESCRIPTION"))
+        Dim pieces As New DS_CompilTempsClientTableAdapters.V_PIECESPROJETSTableAdapter()
+        pieces.Fill(ds.V_PIECESPROJETS)
+        Assert.Equal(1, pieces.Fill(ds.V_PIECESPROJETS))
+        Assert.Equal({"P1 - Vis", "17.5"}, {ds.V_PIECESPROJETS(0).PIECEAULONG, CDec(ds.V_PIECESPROJETS(0)("VENDANTTOTAL")).ToString("0.##", CultureInfo.InvariantCulture)})
+    End Sub
+
 End Class

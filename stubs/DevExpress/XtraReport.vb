@@ -167,7 +167,7 @@ Namespace Global.DevExpress.XtraReports.UI
                 details.ForEach(Sub(d) d.Render(sb, width))
                 prev = row
             Next
-            footers.ForEach(Sub(f) PrintBand(f, prev, sb, width))
+            If items.Count > 0 Then footers.ForEach(Sub(f) PrintBand(f, prev, sb, width))
             PrintBands(Of ReportFooterBand)(prev, sb, width)
             PrintBands(Of PageFooterBand)(prev, sb, width)
             PrintBands(Of BottomMarginBand)(prev, sb, width)

@@ -5,6 +5,10 @@ Imports System.Threading
 Imports SelsaTor
 Imports DevExpress.XtraReports.UI
 
+' The program keeps its settings (server, data folder, taxes ...) in globals, which tests set: test
+' classes must not run at the same time.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
 ''' <summary>
 ''' The six reports, filled as their forms fill them (a DataTable from the query, the view name as
 ''' DataMember), laid out by the XtraReports stand-in.
@@ -154,7 +158,8 @@ Public Class ReportTests
             TestDatabase.OleDb("OleDbCommand", requete, cn).ExecuteNonQuery()
         Next
         cn.Close()
-        ConnectionsBDD.ConnStr = db.ConnStr
+        gsServeurDBase = TestDatabase.Serveur
+        sCheminData = db.Dossier
         ' The report left on its designer's DataSet fills it through its table adapter.
         Dim text = New XR_CompilTempsClient().CreateText()
         Assert.Matches("^Client$", LineWith(text, "^Client"))

@@ -3,36 +3,6 @@ Imports System.IO
 Imports System.Threading
 Imports SelsaTor
 
-''' <summary>
-''' Ferme chaque boîte de message que le code sous test ouvre (une minuterie tourne dans la boucle
-''' modale de la boîte, sur le même fil) et garde son titre, sans toucher au code du programme.
-''' </summary>
-Friend NotInheritable Class RepondeurMsgBox
-    Implements IDisposable
-
-    Private ReadOnly minuterie As New Windows.Forms.Timer With {.Interval = 50}
-    Public ReadOnly Titres As New List(Of String)
-
-    Public Sub New()
-        AddHandler minuterie.Tick, AddressOf Fermer
-        minuterie.Start()
-    End Sub
-
-    Private Sub Fermer(sender As Object, e As EventArgs)
-        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-            If f.GetType().Name.Contains("MessageBox") Then
-                Titres.Add(f.Text)
-                f.Close()
-            End If
-        Next
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        minuterie.Stop()
-        minuterie.Dispose()
-    End Sub
-End Class
-
 Public Class GlobalModuleTests
 
     <Fact>
@@ -172,11 +142,11 @@ Public Class GlobalModuleTests
         ExecuteQuery("INSERT INTO Clients (clNom) VALUES ('Utilisé')")
         ExecuteQuery("INSERT INTO Clients (clNom) VALUES ('Libre')")
         ExecuteQuery("INSERT INTO Projets (pjDescription, pjNoClient) VALUES ('Maison', 1)")
-        Using r As New RepondeurMsgBox
+        Using r As New Repondeur
             Assert.False(VerifSiEnregPeutEtreSupprime("SELECT COUNT(pjNoSeq) FROM Projets WHERE pjNoClient = 1", 1, "Clients", "clNom", "clNoSeq", "projet"))
-            Assert.Single(r.Titres)
+            Assert.Single(r.Messages)
             Assert.True(VerifSiEnregPeutEtreSupprime("SELECT COUNT(pjNoSeq) FROM Projets WHERE pjNoClient = 2", 2, "Clients", "clNom", "clNoSeq", "projet"))
-            Assert.Single(r.Titres)
+            Assert.Single(r.Messages)
         End Using
     End Sub
 

@@ -13,7 +13,7 @@ Public Class iGSubtotalManager
     Private Shared fShowSubtotalsInCells As Boolean
 
     'This method shows the subtotals for columns with indices in the colIndices array
-    Public Shared Sub ShowSubtotals(ByVal grid As iGrid, ByVal colIndices As Integer())
+    Public Shared Sub ShowSubtotals(ByVal grid As iGrid, ByVal ParamArray colIndices As Integer())
         If grid Is Nothing Then _
             Throw New ArgumentNullException("grid")
         If colIndices Is Nothing Then _

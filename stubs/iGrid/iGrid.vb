@@ -35,7 +35,7 @@ Namespace Global.TenTec.Windows.iGridLib
         Public ReadOnly Property UIStrings As New iGUIStrings
         ' Only row mode and whole-row selection are used: this setting is kept and changes nothing.
         Public Property RowSelectionInCellMode As iGRowSelectionInCellModeTypes
-        ' Edits reach the grid only through check-box cells, whatever this says (ReadOnly blocks them).
+        ' True blocks the check-box cells, the only cells a user edits here.
         Public Property [ReadOnly] As Boolean
 
         Public Sub New()

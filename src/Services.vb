@@ -127,7 +127,7 @@ Module Services
         LectureFBReader(rdr, "SELECT rcLabelTaxe1, rcLabelTaxe2, rcTaxe1, rcTaxe2, rcModeCalculTaxe, " &
                              "rcLabelEtatFacture1, rcLabelEtatFacture2, rcLabelEtatFacture3, rcLabelEtatFacture4, rcLabelEtatFacture5, " &
                              "rcVersionExploreStudio, rcModeInsertionTauxFacturation, rcNbreDecimalePrixPieces, rcTypeNoProjet, " &
-                             "rcSecuriteActive, rcVISION, rcACTION FROM ReglesCompil")
+                             "rcSecuriteActive, rcVISION, rcACTION, rcModeInsertionTemps FROM ReglesCompil")
         If Not rdr.Read() Then
             rdr.Close()
             Exit Sub
@@ -143,6 +143,8 @@ Module Services
         gLabelEtatFacture4 = rdr.GetValue(8).ToString
         gLabelEtatFacture5 = rdr.GetValue(9).ToString
 
+        gVersionExploreStudio = CInt(RetValeurNumerique(rdr.GetValue(10)))
+        gModeInsertionTemps = CInt(RetValeurNumerique(rdr.GetValue(17)))
         If rdr.GetValue(10).ToString = "1" Then
             sChampsCoutEnreg = "etCoutSpecial AS etCout"
             sChampsCoutEnreg2 = "etCoutSpecial"

@@ -5,10 +5,6 @@ Imports System.Threading
 Imports SelsaTor
 Imports DevExpress.XtraReports.UI
 
-' The program keeps its settings (server, data folder, taxes ...) in globals, which tests set: test
-' classes must not run at the same time.
-<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
-
 ''' <summary>
 ''' The six reports, filled as their forms fill them (a DataTable from the query, the view name as
 ''' DataMember), laid out by the XtraReports stand-in.

@@ -40,7 +40,6 @@ Partial Public Class Frm_Projets
     Private sTypeChampsGrid() As String
 
 
-    Public Const NB_ChampsFeuille As Integer = 21
 
     Public sChampsFeuille() As String
     Public sTitreChampsFeuille() As String

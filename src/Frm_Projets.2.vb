@@ -102,7 +102,9 @@ Partial Public Class Frm_Projets
                 End If
             End If
             ' ---------- Affichage conditionnel des colonnes
-            If bMiseEnFormeVisuelle = True Then
+            ' Binding a new table makes the grid's columns again under Mono (.NET keeps them), unformatted:
+            ' a key column that shows means they are new, and they are formatted again. Same in the grids below.
+            If bMiseEnFormeVisuelle = True Or .Columns(3).Visible Then
                 ' Column indexes follow the SELECT order, so the indexes here must change with the
                 ' query.
                 .Columns(0).HeaderText = ml_string(714, "ID") 'ID
@@ -219,7 +221,7 @@ Partial Public Class Frm_Projets
                 End If
             End If
             ' ---------- Affichage conditionnel des colonnes
-            If bMiseEnFormeVisuelle = True Then
+            If bMiseEnFormeVisuelle = True Or .Columns(4).Visible Then
                 .Columns(0).HeaderText = ml_string(468, "Date") 'Date
                 ' "d" and "c" format with the current culture's short date and currency.
                 .Columns(0).DefaultCellStyle.Format = "d" 'format date courte
@@ -364,7 +366,7 @@ Partial Public Class Frm_Projets
                 End If
             End If
             ' ---------- Affichage conditionnel des colonnes
-            If bMiseEnFormeVisuelle = True Then
+            If bMiseEnFormeVisuelle = True Or .Columns(7).Visible Then
                 .Columns(0).HeaderText = ml_string(468, "Date") 'date
                 .Columns(0).DefaultCellStyle.Format = "d" 'format date courte
                 .Columns(0).HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleCenter

@@ -176,7 +176,7 @@ Partial Public Class Frm_Projets
                 End If
             End If
 
-            If bMiseEnFormeVisuelle Then
+            If bMiseEnFormeVisuelle Or .Columns(3).Visible Then
 
                 .Columns(0).HeaderText = MLString.ml_string(714, "ID")
                 .Columns(1).HeaderText = MLString.ml_string(715, "Titre")
@@ -459,7 +459,7 @@ Partial Public Class Frm_Projets
                 End If
             End If
 
-            If bMiseEnFormeVisuelle Then
+            If bMiseEnFormeVisuelle Or .Columns(3).Visible Then
 
                 For X = 0 To 2 'La dernière c'est le no seq
                     .Columns(X).HeaderText = sTitreChampsGrid(X)

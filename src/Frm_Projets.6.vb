@@ -134,14 +134,14 @@ Partial Public Class Frm_Projets
     Private Sub DataGridViewDEP_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DataGridViewDEP.KeyUp
         RefreshNoSeqDEP()
     End Sub
-    Private Sub DataGridViewREV_CellDoubleClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub DataGridViewREV_CellDoubleClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridViewREV.CellDoubleClick
         ModifierREV()
     End Sub
 
-    Private Sub DataGridViewREV_CellMouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellMouseEventArgs)
+    Private Sub DataGridViewREV_CellMouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellMouseEventArgs) Handles DataGridViewREV.CellMouseUp
         RefreshNoSeqREV()
     End Sub
-    Private Sub DataGridViewREV_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub DataGridViewREV_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DataGridViewREV.KeyUp
         RefreshNoSeqREV()
     End Sub
 
@@ -413,11 +413,11 @@ Partial Public Class Frm_Projets
         ModifierImage()
     End Sub
 
-    Private Sub btnAjouterREV_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnAjouterREV_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAjouterREV.Click
         AjouterREV()
     End Sub
 
-    Private Sub btnModifierREV_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnModifierREV_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnModifierREV.Click
         ModifierREV()
     End Sub
 
@@ -472,7 +472,7 @@ Partial Public Class Frm_Projets
         RefreshDatagridDocuments(NoSeqEnCours, False, False, True, False)
     End Sub
 
-    Private Sub btnSupprimerREV_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnSupprimerREV_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSupprimerREV.Click
         Dim i As Integer
         Dim response As String
 

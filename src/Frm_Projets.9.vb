@@ -671,7 +671,7 @@ Partial Public Class Frm_Projets
             ' GESTION DES LIBELLES ET DES FORMULES DE CALCULS
             ' ######################################
 
-            If bMiseEnFormeVisuelle Then
+            If bMiseEnFormeVisuelle Or .Columns(15).Visible Then
 
                 ' Libellés personnalisés
                 .Columns(0).HeaderText = MLString.ml_string(1583, "Qté. prévue")

@@ -1,0 +1,229 @@
+Imports System.Reflection
+Imports SelsaTor
+
+''' <summary>
+''' Projects (issue 12): Frm_Projets opened as the main window's menu opens it, its dialogs filled
+''' and answered through Repondeur, on rows the test enters.
+''' </summary>
+Public Class ProjetsTests
+    Implements IDisposable
+
+    Private ReadOnly db As New TestDatabase
+
+    Public Sub New()
+        gsServeurDBase = TestDatabase.Serveur : sCheminData = db.Dossier : sCheminApp = db.Dossier
+        ChargerReglesCompil()
+        ExecuteQuery("INSERT INTO Clients (clNom, clAdresse, clVille) VALUES ('Alpha', '12 rue Haute', 'Laval')")
+        ExecuteQuery("INSERT INTO TypeProjets (tpDescrAbr, tpDescription, tpCodeActif, tpDescrCode0, tpDescrCode1) VALUES ('TP', 'Toiture', 1, 'Pose', 'Coupe')")
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        For Each f In Application.OpenForms.Cast(Of Form).ToList()
+            f.Close()
+        Next
+    End Sub
+
+    Private Shared Function Projets() As Frm_Projets
+        Dim f = SelsaTor.My.MyProject.Forms.Frm_Projets
+        f.Show()
+        Return f
+    End Function
+
+    Private Shared Function Valeur(sReq As String) As Object
+        Dim t As New DataTable
+        FillDataGrid(t, sReq)
+        Return If(t.Rows.Count = 0, Nothing, t.Rows(0)(0))
+    End Function
+
+    ''' <summary>Selects row i of a grid as a click does (CellMouseUp follows the selection).</summary>
+    Private Shared Sub Cliquer(g As DataGridView, i As Integer)
+        g.ClearSelection()
+        g.Rows(i).Selected = True
+        Declencher(g, "OnCellMouseUp", New DataGridViewCellMouseEventArgs(0, i, 1, 1, New MouseEventArgs(MouseButtons.Left, 1, 1, 1, 0)))
+    End Sub
+
+    ''' <summary>Raises a control's event as the user's action does (its protected On... method).</summary>
+    Private Shared Sub Declencher(c As Control, methode As String, e As EventArgs)
+        c.GetType().GetMethod(methode, BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {e.GetType()}, Nothing).Invoke(c, {e})
+    End Sub
+
+    ''' <summary>Types in a search box: the form sees the key go down, the text change, the key come up.</summary>
+    Private Shared Sub Taper(f As Form, boite As TextBox, texte As String)
+        boite.Focus()
+        Declencher(f, "OnKeyDown", New KeyEventArgs(Keys.A))
+        boite.Text = texte
+        Declencher(f, "OnKeyUp", New KeyEventArgs(Keys.A))
+    End Sub
+
+    ''' <summary>Adds a project through Ajouter and its dialog; returns its key.</summary>
+    Private Shared Function AjouterProjet(f As Frm_Projets, description As String) As Integer
+        Using r = New Repondeur().Sur("Frm_ProjetsAjoutModif", Sub(d)
+                                                                 With CType(d, Frm_ProjetsAjoutModif)
+                                                                     .Txt_Feuille2.Text = description
+                                                                     .btnEnregistrer.PerformClick()
+                                                                 End With
+                                                             End Sub)
+            f.btnAjouter.PerformClick()
+        End Using
+        Return CInt(Valeur("SELECT MAX(pjNoSeq) FROM Projets"))
+    End Function
+
+    <Fact>
+    Public Sub UnProjetSAjouteAvecLeNumeroSuivantSeModifieSeFermeSeRestaureEtSeCherche()
+        ExecuteQuery("UPDATE ReglesCompil SET rcCompteNoProjet = 41")
+        Dim f = Projets()
+        Dim premier = AjouterProjet(f, "Toit neuf")
+        Dim second = AjouterProjet(f, "Mur est")
+        Assert.Equal({42, 43}, {CInt(Valeur("SELECT pjNoProjet FROM Projets WHERE pjNoSeq = " & premier)), CInt(Valeur("SELECT pjNoProjet FROM Projets WHERE pjNoSeq = " & second))})
+        Assert.Equal(43, CInt(Valeur("SELECT rcCompteNoProjet FROM ReglesCompil")))
+        Assert.Equal("TP000043", f.Lbl_Feuille18.Text)
+        Assert.Equal("Alpha", f.Lbl_Feuille8.Text)
+
+        ' Modify: the new text reaches the row and the sheet.
+        Using r = New Repondeur().Sur("Frm_ProjetsAjoutModif", Sub(d)
+                                                                 With CType(d, Frm_ProjetsAjoutModif)
+                                                                     Assert.Equal("Mur est", .Txt_Feuille2.Text)
+                                                                     .Txt_Feuille2.Text = "Mur ouest"
+                                                                     .btnEnregistrer.PerformClick()
+                                                                 End With
+                                                             End Sub)
+            f.btnModifier.PerformClick()
+        End Using
+        Assert.Equal("Mur ouest", f.Lbl_Feuille4.Text)
+
+        ' Search on the description.
+        Taper(f, f.Txt_Rech1, "toit")
+        Assert.Equal(1, f.DataGridView1.Rows.Count)
+        Taper(f, f.Txt_Rech1, "")
+        Assert.Equal(2, f.DataGridView1.Rows.Count)
+
+        ' Close the first: it leaves the list of open projects, shows among the closed ones, comes back.
+        Cliquer(f.DataGridView1, 0)
+        Using r As New Repondeur()
+            f.btnSupprimer.PerformClick()
+        End Using
+        Assert.Equal(2, CInt(Valeur("SELECT pjEtat FROM Projets WHERE pjNoSeq = " & premier)))
+        Assert.Equal(1, f.DataGridView1.Rows.Count)
+        Declencher(f.ChkBox_ProjetsFermes, "OnClick", EventArgs.Empty)
+        Assert.Equal(2, f.DataGridView1.Rows.Count)
+        Dim ligne = f.DataGridView1.Rows.Cast(Of DataGridViewRow).First(Function(x) CInt(x.Cells(3).Value) = premier).Index
+        Cliquer(f.DataGridView1, ligne)
+        Assert.True(f.btnRestaurer.Visible)
+        Using r As New Repondeur()
+            f.btnRestaurer.PerformClick()
+        End Using
+        Assert.Equal(1, CInt(Valeur("SELECT pjEtat FROM Projets WHERE pjNoSeq = " & premier)))
+    End Sub
+
+    ''' <summary>An expense through Frm_DEPAjoutModif: its totals come from the quantity and unit prices.</summary>
+    Private Shared Sub AjouterDepense(f As Frm_Projets, description As String, qte As String, coutUn As String, vendantUn As String)
+        Using r = New Repondeur().Sur("Frm_DEPAjoutModif", Sub(d)
+                                                             With CType(d, Frm_DEPAjoutModif)
+                                                                 .Txt_Feuille1.Text = description
+                                                                 .Txt_Feuille6.Text = qte
+                                                                 .Txt_Feuille7.Text = coutUn
+                                                                 .Txt_Feuille8.Text = vendantUn
+                                                                 .btnEnregistrer.PerformClick()
+                                                             End With
+                                                         End Sub)
+            f.btnAjouterDEP.PerformClick()
+        End Using
+    End Sub
+
+    Private Shared Sub AjouterRevenu(f As Frm_Projets, description As String, montant As String)
+        Using r = New Repondeur().Sur("Frm_REVAjoutModif", Sub(d)
+                                                             With CType(d, Frm_REVAjoutModif)
+                                                                 .Txt_Feuille1.Text = description
+                                                                 .Txt_Feuille3.Text = montant
+                                                                 .btnEnregistrer.PerformClick()
+                                                             End With
+                                                         End Sub)
+            f.btnAjouterREV.PerformClick()
+        End Using
+    End Sub
+
+    ''' <summary>Time lines as the time sheets leave them (cost, billable, invoice), for employee 7.</summary>
+    Private Shared Sub SaisirTemps(projet As Integer, ParamArray lignes As String())
+        If Valeur("SELECT COUNT(*) FROM Employes") = 0 Then ExecuteQuery("INSERT INTO Employes (emNoEmpl, emPrenom, emNom) VALUES ('7', 'Ana', 'Roy')")
+        For Each t In lignes
+            ExecuteQuery("INSERT INTO EnregTemps (etNoEmployes, etNoProjets, etNoCodeActivite, etDebut, etFin, etDureeDix, etFacteurTemps, etCout, etVendant, etNoFacture) VALUES ((SELECT MAX(emNoSeq) FROM Employes), " & projet & ", " & t & ")")
+        Next
+    End Sub
+
+    Private Shared Function Montants(ParamArray etiquettes As Label()) As String()
+        Return etiquettes.Select(Function(l) l.Text).ToArray()
+    End Function
+
+    Private Shared Function Argent(ParamArray valeurs As Double()) As String()
+        Return valeurs.Select(Function(v) FormatCurrency(v, 2)).ToArray()
+    End Function
+
+    <Fact>
+    Public Sub DepensesEtRevenusSeSaisissentEtLaRentabiliteEstLaSommeDesLignes()
+        Dim f = Projets()
+        Dim projet = AjouterProjet(f, "Toit neuf")
+        f.TabControl1.SelectedTab = f.TabDepenses
+        SaisirTemps(projet, "0, '2024-03-04 08:00', '2024-03-04 10:30', 2.5, 1, 50, 125, 9", "1, '2024-03-05 08:00', '2024-03-05 12:00', 4, 1, 80, 200, 0", "0, '2024-03-06 08:00', '2024-03-06 09:00', 1, 1.5, 20, 60, 0")
+        AjouterDepense(f, "Bardeaux", "3", "10", "15")
+        AjouterDepense(f, "Clous", "2", "2.5", "4")
+        AjouterRevenu(f, "Acompte", "500")
+        AjouterRevenu(f, "Solde", "250.5")
+        Assert.Equal({"Bardeaux|30|45", "Clous|5|8"}, TableDe("SELECT depDescription, depMontant, depVendant FROM Depenses WHERE depNoProjet = " & projet & " ORDER BY depNoSeq"))
+        Assert.Equal(2, f.DataGridViewDEP.Rows.Count)
+        Assert.Equal(FormatCurrency(750.5, 2), f.Lbl_TotalREV.Text)
+
+        ' Cost, invoiced, to invoice and profit of labour, expenses and parts, then their totals.
+        f.RefreshFeuille()
+        Assert.Equal(Argent(150, 35, 0, 185), Montants(f.Lbl_CoutMDO, f.Lbl_CoutDEP, f.Lbl_CoutPIECES, f.Lbl_GrandTotalCout))
+        Assert.Equal(Argent(125, 0, 0, 125), Montants(f.Lbl_FactureMDO, f.Lbl_FactureDEP, f.Lbl_FacturePIECES, f.Lbl_GrandTotalFacture))
+        Assert.Equal(Argent(260, 53, 0, 313), Montants(f.Lbl_AFacturerMDO, f.Lbl_AFacturerDEP, f.Lbl_AFacturerPIECES, f.Lbl_GrandTotalAFacturer))
+        Assert.Equal(Argent(235, 18, 0, 253), Montants(f.Lbl_ProfitMDO, f.Lbl_ProfitDEP, f.Lbl_ProfitPIECES, f.Lbl_GrandTotalProfit))
+        Assert.Equal({Format(7.5, "n2"), Format(8, "n2")}, {f.lblTempsEffectue.Text, f.lblTempsInclSuppl.Text})
+
+        ' An invoiced expense can be neither modified nor deleted; another one can.
+        ExecuteQuery("UPDATE Depenses SET depNoFacture = 9 WHERE depDescription = 'Bardeaux'")
+        Cliquer(f.DataGridViewDEP, 0)
+        Using r As New Repondeur()
+            f.btnModifierDEP.PerformClick()
+            f.btnSupprimerDEP.PerformClick()
+            Assert.Equal({ml_string(1307, ""), ml_string(164, ""), ml_string(1308, "")}, r.Messages)
+        End Using
+        Cliquer(f.DataGridViewDEP, 1)
+        Using r = New Repondeur().Sur("Frm_DEPAjoutModif", Sub(d)
+                                                             With CType(d, Frm_DEPAjoutModif)
+                                                                 Assert.Equal("Clous", .Txt_Feuille1.Text)
+                                                                 .Txt_Feuille6.Text = "4"
+                                                                 .btnEnregistrer.PerformClick()
+                                                             End With
+                                                         End Sub)
+            f.btnModifierDEP.PerformClick()
+        End Using
+        Assert.Equal({"Bardeaux|30|45", "Clous|10|16"}, TableDe("SELECT depDescription, depMontant, depVendant FROM Depenses ORDER BY depNoSeq"))
+        Assert.Equal(Argent(45, 16), Montants(f.Lbl_FactureDEP, f.Lbl_AFacturerDEP))
+
+        ' Revenues: modify the second, delete the first.
+        Cliquer(f.DataGridViewREV, 1)
+        Using r = New Repondeur().Sur("Frm_REVAjoutModif", Sub(d)
+                                                             With CType(d, Frm_REVAjoutModif)
+                                                                 .Txt_Feuille3.Text = "300"
+                                                                 .btnEnregistrer.PerformClick()
+                                                             End With
+                                                         End Sub)
+            f.btnModifierREV.PerformClick()
+        End Using
+        Cliquer(f.DataGridViewREV, 0)
+        Using r As New Repondeur()
+            f.btnSupprimerREV.PerformClick()
+        End Using
+        Assert.Equal({"Solde|300"}, TableDe("SELECT revDescription, revMontant FROM Revenus"))
+        Assert.Equal(FormatCurrency(300, 2), f.Lbl_TotalREV.Text)
+    End Sub
+
+    ''' <summary>The rows of a query, each as its values joined by "|" (numbers without trailing zeros).</summary>
+    Private Shared Function TableDe(sReq As String) As String()
+        Dim t As New DataTable
+        FillDataGrid(t, sReq)
+        Return t.Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", r.ItemArray.Select(Function(v) If(TypeOf v Is Decimal, CDec(v).ToString("0.####", Globalization.CultureInfo.InvariantCulture), v.ToString())))).ToArray()
+    End Function
+
+End Class

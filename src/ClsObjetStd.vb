@@ -63,12 +63,13 @@ Module ClsObjetStd
 
     ''' <summary>
     ''' Liste "f0, f1, ..." des nb champs pour un INSERT, dans l'ordre du tableau (celui des
-    ''' valeurs). Les champs "image" n'y sont que si bAvecImages est vrai.
+    ''' valeurs). Avec bSansImages, les champs "image" n'y sont pas, comme les valeurs que les
+    ''' feuilles en tirent.
     ''' </summary>
-    Public Function RetListeChamps(ByVal nb As Integer, ByVal sChamps() As String, ByVal sTypeChamps() As String, ByVal sPrefixe As String, ByVal bAvecImages As Boolean) As String
+    Public Function RetListeChamps(ByVal nb As Integer, ByVal sChamps() As String, ByVal sTypeChamps() As String, ByVal sPrefixe As String, ByVal bSansImages As Boolean) As String
         Dim s As String = ""
         For i As Integer = 0 To nb - 1
-            If bAvecImages OrElse sTypeChamps(i) <> "image" Then
+            If Not bSansImages OrElse sTypeChamps(i) <> "image" Then
                 If s <> "" Then s &= ", "
                 s &= sPrefixe & sChamps(i)
             End If

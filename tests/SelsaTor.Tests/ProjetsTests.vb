@@ -1,3 +1,4 @@
+Imports System.Drawing
 Imports System.Reflection
 Imports SelsaTor
 
@@ -225,5 +226,131 @@ Public Class ProjetsTests
         FillDataGrid(t, sReq)
         Return t.Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", r.ItemArray.Select(Function(v) If(TypeOf v Is Decimal, CDec(v).ToString("0.####", Globalization.CultureInfo.InvariantCulture), v.ToString())))).ToArray()
     End Function
+
+    ''' <summary>Each row of the time grid: first cell, employee and duration, "*" marking a subtotal.</summary>
+    Private Shared Function LignesTemps(f As Frm_Projets) As String()
+        Return f.IGrid1.Rows.Cast(Of TenTec.Windows.iGridLib.iGRow).Select(Function(r) If(iGSubtotalManager.IsSubtotal(r), "*", "") & Convert.ToString(r.Cells(0).Value) & "|" & Convert.ToString(r.Cells(3).Value) & "|" & Convert.ToString(r.Cells(6).Value)).ToArray()
+    End Function
+
+    <Fact>
+    Public Sub LeTempsDuProjetSeGroupeAvecSesSousTotauxEtSeFiltreParEmployeActiviteEtPeriode()
+        Dim f = Projets()
+        Dim projet = AjouterProjet(f, "Toit neuf")
+        SaisirTemps(projet, "0, '2024-03-04 08:00', '2024-03-04 10:30', 2.5, 1, 50, 125, 0", "1, '2024-03-05 08:00', '2024-03-05 12:00', 4, 1, 80, 200, 0")
+        ExecuteQuery("INSERT INTO Employes (emNoEmpl, emPrenom, emNom) VALUES ('8', 'Luc', 'Gauthier')")
+        SaisirTemps(projet, "0, '2024-04-01 08:00', '2024-04-01 09:00', 1, 1, 20, 60, 0")
+        Cliquer(f.DataGridView1, 0)
+        f.TabControl1.SelectedTab = f.TabPage3
+        ' Grouped by activity, a subtotal below each group and the total below all.
+        Assert.Equal({"||", "Coupe|Ana Roy|4", "*||" & Format(4, "n2"), "||", "Pose|Ana Roy|2.5", "Pose|Luc Gauthier|1", "*||" & Format(3.5, "n2"), "*||" & Format(7.5, "n2")}, LignesTemps(f))
+
+        ' Grouped by employee, as the combo offers; the report groups the same way.
+        f.Cmb_GroupMDO.SelectedIndex = 2
+        Declencher(f.Cmb_GroupMDO, "OnSelectionChangeCommitted", EventArgs.Empty)
+        Assert.Equal("employe", gs5RappProjetGroupePar)
+        Assert.Equal({"Ana Roy", "Ana Roy", "", "Luc Gauthier", ""}, LignesTemps(f).Where(Function(l) l <> "||").Select(Function(l) l.Split("|"c)(1)).Take(5))
+
+        ' The filter of the print tab (labour ticked to print): both employees, the activity Pose only, March only.
+        f.TabControl1.SelectedTab = f.TabPage6
+        Declencher(f.Chk_PrintMDO, "OnClick", EventArgs.Empty)
+        Using r = New Repondeur().Sur("Frm_CompilTemps", Sub(d)
+                                                           With CType(d, Frm_CompilTemps)
+                                                               .DataGridView1.SelectAll()
+                                                               .ChkBoxActivite2.Checked = False
+                                                               .DTPickPer1.Value = #3/1/2024#
+                                                               .DTPickPer2.Value = #3/31/2024#
+                                                               .btnOK.PerformClick()
+                                                           End With
+                                                       End Sub)
+            f.btnDetailTemps.PerformClick()
+        End Using
+        Assert.Equal({"Pose|Ana Roy|2.5"}, LignesTemps(f).Where(Function(l) Not l.StartsWith("*") AndAlso l <> "||"))
+        Assert.Contains("Pose", f.lblCritActivite.Text)
+        Assert.Contains(Format(#3/31/2024#, "d"), f.lblCritPeriode.Text)
+
+        ' Cancelling the filter shows every line again.
+        f.Button1.PerformClick()
+        Assert.Equal(3, LignesTemps(f).Count(Function(l) Not l.StartsWith("*") AndAlso l <> "||"))
+        Assert.Equal(ml_string(720, ""), f.lblCritEmpl.Text)
+    End Sub
+
+    ''' <summary>
+    ''' The platform's default program, as the shell finds it (xdg-open on the PATH): this one writes
+    ''' what it was asked to open into ouverts.txt beside it. Returns that file.
+    ''' </summary>
+    Private Shared Function ProgrammeParDefaut() As String
+        Dim dossier = IO.Path.Combine(IO.Path.GetTempPath(), "selsator-xdg-" & Process.GetCurrentProcess().Id.ToString)
+        Dim ouverts = IO.Path.Combine(dossier, "ouverts.txt")
+        If Not IO.Directory.Exists(dossier) Then
+            IO.Directory.CreateDirectory(dossier)
+            IO.File.WriteAllText(IO.Path.Combine(dossier, "xdg-open"), "#!/bin/sh" & vbLf & "echo ""$1"" >> '" & ouverts & "'" & vbLf)
+            Process.Start("chmod", "+x " & IO.Path.Combine(dossier, "xdg-open")).WaitForExit()
+            Environment.SetEnvironmentVariable("PATH", dossier & ":" & Environment.GetEnvironmentVariable("PATH"))
+        End If
+        IO.File.WriteAllText(ouverts, "")
+        Return ouverts
+    End Function
+
+    Private Shared Function Ouverts(fichier As String) As String()
+        Dim fin = Date.Now.AddSeconds(10)
+        While IO.File.ReadAllText(fichier) = "" AndAlso Date.Now < fin
+            Threading.Thread.Sleep(50)
+        End While
+        Return IO.File.ReadAllLines(fichier)
+    End Function
+
+    <Fact>
+    Public Sub PhotosDocumentsEtAdresseSOuvrentAvecLeProgrammeParDefaut()
+        Dim journal = ProgrammeParDefaut()
+        Dim photo = IO.Path.Combine(db.Dossier, "toit.png"), devis = IO.Path.Combine(db.Dossier, "devis.pdf")
+        Using b As New Bitmap(4, 4) : b.Save(photo) : End Using
+        IO.File.WriteAllText(devis, "%PDF")
+        Dim f = Projets()
+        AjouterProjet(f, "Toit neuf")
+
+        f.TabControl1.SelectedTab = f.TabPage4
+        Using r = New Repondeur().Sur("Frm_ImagesAjoutModif", Sub(d)
+                                                                With CType(d, Frm_ImagesAjoutModif)
+                                                                    .Txt_Feuille1.Text = "Avant"
+                                                                    .Txt_Feuille2.Text = photo
+                                                                    Assert.NotNull(.PictureBox4.Image)
+                                                                    .btnEnregistrer.PerformClick()
+                                                                End With
+                                                            End Sub)
+            f.btnAjouterImage.PerformClick()
+        End Using
+        Cliquer(f.DataGridViewImages, 0)
+        f.btnOpenFileImage.PerformClick()
+        Assert.Equal({photo}, Ouverts(journal))
+
+        f.TabControl1.SelectedTab = f.TabPage5
+        Using r = New Repondeur().Sur("Frm_DocumentsAjoutModif", Sub(d)
+                                                                   With CType(d, Frm_DocumentsAjoutModif)
+                                                                       .Txt_Feuille1.Text = "Devis"
+                                                                       .Txt_Feuille2.Text = devis
+                                                                       .btnEnregistrer.PerformClick()
+                                                                   End With
+                                                               End Sub)
+            f.btnAjouterDocuments.PerformClick()
+        End Using
+        Cliquer(f.DataGridViewDocuments, 0)
+        IO.File.WriteAllText(journal, "")
+        f.btnOpenFileDoc.PerformClick()
+        Assert.Equal({devis}, Ouverts(journal))
+        Assert.Equal({"Avant|" & photo}, TableDe("SELECT ppTitre, ppChemin FROM PhotosProjets"))
+
+        ' A file that is gone is not handed on: the user is told.
+        IO.File.Delete(devis)
+        Using r As New Repondeur()
+            f.btnOpenFileDoc.PerformClick()
+            Assert.Equal({ml_string(718, "")}, r.Messages)
+        End Using
+
+        ' The client's address on a map.
+        f.TabControl1.SelectedTab = f.TabPage2
+        IO.File.WriteAllText(journal, "")
+        f.Button3.PerformClick()
+        Assert.Equal({"http://maps.google.com/maps?q=12+rue+Haute,+Laval,+"}, Ouverts(journal))
+    End Sub
 
 End Class

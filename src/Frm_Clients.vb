@@ -884,7 +884,7 @@ Handles btnModifier.Click
         ModifierEnreg()
     End Sub
     '
-    Private Sub Lbl_Feuille7_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Lbl_Feuille7_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Lbl_Feuille7.DoubleClick
         gChampsAModifier = sChampsFeuille(CInt(Mid(Lbl_Feuille7.Name, 12, 2)))
         ModifierEnreg()
     End Sub
@@ -1016,7 +1016,7 @@ Handles btnModifier.Click
             ' selected in the grid. Each non-empty part has its spaces turned into "+" and is
             ' followed by ",+". The postal code comes last, as typed. With only "Rue A" and "Ville
             ' B" filled, the query is "q=Rue+A,+Ville+B,+", and with every label empty the URL
-            ' ends at "q=". Process.Start hands the URL to the shell, which opens it in the
+            ' ends at "q=". OuvrirPageWeb opens the URL in the
             ' default browser. Any failure shows the exception message.
             URLstBulder.Append("http://maps.google.com/maps?q=")
             '
@@ -1042,7 +1042,7 @@ Handles btnModifier.Click
             End If
             '
             '
-            System.Diagnostics.Process.Start(URLstBulder.ToString)
+            OuvrirPageWeb(URLstBulder.ToString)
         Catch ex As Exception
             System.Windows.Forms.MessageBox.Show(ex.Message.ToString(), "Unable to Retrieve Map")
         End Try

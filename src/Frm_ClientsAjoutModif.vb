@@ -550,7 +550,7 @@ Public Class Frm_ClientsAjoutModif
         End If
     End Sub
 
-    Private Sub Txt_Feuille5_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub Txt_Feuille5_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Txt_Feuille5.KeyPress
         If e.KeyChar = Chr(13) Then
             Me.Enregistrer()
         End If

@@ -384,8 +384,16 @@ Module Services
     ' PAGES WEB
     ' ====================================================================
 
-    Private Sub OuvrirPageWeb(ByVal sURL As String)
-        Process.Start(sURL)
+    ''' <summary>
+    ''' Ouvre sURL dans le navigateur. Sous Mono, Process.Start d'une adresse ne lance aucun
+    ''' programme: xdg-open la reçoit.
+    ''' </summary>
+    Public Sub OuvrirPageWeb(ByVal sURL As String)
+        If Environment.OSVersion.Platform = PlatformID.Unix Then
+            Process.Start("xdg-open", """" & sURL.Replace("""", "%22") & """")
+        Else
+            Process.Start(sURL)
+        End If
     End Sub
 
     ''' <summary>Page web de commande du logiciel.</summary>

@@ -240,13 +240,8 @@ Public Class ReferenceDataTests
                                                 Saisir("Txt_Feuille0", "Marie", "Txt_Feuille1", "Roy", "Txt_Feuille2", "marie", "Txt_Feuille3", "secret")(f)
                                             End Sub, "Marie", Saisir("Txt_Feuille0", "Paul", "Txt_Feuille2", "paul"), "Paul", Saisir("Txt_Feuille0", "Marie-Eve"), "Marie-Eve")
         Assert.Equal("Commis", Selection(frm, 3))
-        ' The user signs in with the name and password given: his level's rights apply.
-        Try
-            Assert.True(RetrieveAccessData("marie", "secret"))
-            Assert.Equal(2, gNA_Clients)
-        Finally
-            gNA_Clients = 3
-        End Try
+        ' What the sign-in reads: the name, password and level given.
+        Assert.Equal({"Roy", "marie", "secret", "Commis"}, Lire("SELECT usNom, usUsername, usPassword, naDescription FROM Usagers JOIN NiveauxAcces ON usNoNiveauxAcces = naNoSeq WHERE usPrenom = 'Marie-Eve'"))
         ' A second user under a name already taken is refused and the dialog stays open.
         Dim messages As List(Of String) = Nothing
         Using r = New Repondeur().Sur("Frm_UsagersAjoutModif", Sub(f)

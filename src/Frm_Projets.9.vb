@@ -525,7 +525,7 @@ Partial Public Class Frm_Projets
             End If
 
             ' Lancer google maps
-            ShellExecute(0, "open", sAdresseConcatenee.ToString(), "", "", 3)
+            OuvrirPageWeb(sAdresseConcatenee.ToString())
 
         Catch ex As System.Exception
             MessageBox.Show(ex.Message.ToString(), MLString.ml_string(1611, "Impossible d'afficher la carte"))

@@ -304,9 +304,8 @@ Module Services
             psi.Verb = sOperation
             psi.WorkingDirectory = sRepertoire
             If nShowCmd = 3 Then psi.WindowStyle = ProcessWindowStyle.Maximized
-            ' Mono's shell execution hands a document or an address to no program: the desktop's
-            ' opener, xdg-open, is started for it.
-            If Environment.OSVersion.Platform = PlatformID.Unix Then psi = New ProcessStartInfo("xdg-open", """" & sFichier & """") With {.UseShellExecute = False}
+            ' Mono's shell execution hands a document to no program: xdg-open gets it, as a web page.
+            If Environment.OSVersion.Platform = PlatformID.Unix Then OuvrirPageWeb(sFichier) : Return 33
             Process.Start(psi)
             Return 33
         Catch ex As Exception

@@ -57,9 +57,10 @@ Public Class ProjetsTests
     End Sub
 
     ''' <summary>Adds a project through Ajouter and its dialog; returns its key.</summary>
-    Private Shared Function AjouterProjet(f As Frm_Projets, description As String) As Integer
+    Private Shared Function AjouterProjet(f As Frm_Projets, description As String, Optional client As Action(Of Frm_ProjetsAjoutModif) = Nothing) As Integer
         Using r = New Repondeur().Sur("Frm_ProjetsAjoutModif", Sub(d)
                                                                  With CType(d, Frm_ProjetsAjoutModif)
+                                                                     If client IsNot Nothing Then client(d)
                                                                      .Txt_Feuille2.Text = description
                                                                      .btnEnregistrer.PerformClick()
                                                                  End With
@@ -73,8 +74,28 @@ Public Class ProjetsTests
     Public Sub UnProjetSAjouteAvecLeNumeroSuivantSeModifieSeFermeSeRestaureEtSeCherche()
         ExecuteQuery("UPDATE ReglesCompil SET rcCompteNoProjet = 41")
         Dim f = Projets()
-        Dim premier = AjouterProjet(f, "Toit neuf")
-        Dim second = AjouterProjet(f, "Mur est")
+        ' The first one for a client made on the spot, the second for one picked in the client list.
+        Dim premier = AjouterProjet(f, "Toit neuf", Sub(d)
+                                                        Using r = New Repondeur().Sur("Frm_ClientsAjoutModif", Sub(c)
+                                                                                                                   CType(c, Frm_ClientsAjoutModif).Txt_Feuille0.Text = "Beta"
+                                                                                                                   CType(c, Frm_ClientsAjoutModif).btnEnregistrer.PerformClick()
+                                                                                                               End Sub)
+                                                            d.btnAjoutClient.PerformClick()
+                                                        End Using
+                                                        Assert.Equal("Beta", d.ComboBox4.Text)
+                                                    End Sub)
+        Dim second = AjouterProjet(f, "Mur est", Sub(d)
+                                                     Using r = New Repondeur().Sur("Frm_Clients", Sub(c)
+                                                                                                      With CType(c, Frm_Clients)
+                                                                                                          Cliquer(.DataGridView1, .DataGridView1.Rows.Cast(Of DataGridViewRow).First(Function(x) CStr(x.Cells(0).Value) = "Alpha").Index)
+                                                                                                          .btnOK.PerformClick()
+                                                                                                      End With
+                                                                                                  End Sub)
+                                                         d.ComboBox4.SelectedIndex = 1
+                                                         d.Button1.PerformClick()
+                                                     End Using
+                                                 End Sub)
+        Assert.Equal({"Toit neuf|Beta", "Mur est|Alpha"}, TableDe("SELECT pjDescription, clNom FROM Projets JOIN Clients ON pjNoClient = clNoSeq ORDER BY pjNoSeq"))
         Assert.Equal({42, 43}, {CInt(Valeur("SELECT pjNoProjet FROM Projets WHERE pjNoSeq = " & premier)), CInt(Valeur("SELECT pjNoProjet FROM Projets WHERE pjNoSeq = " & second))})
         Assert.Equal(43, CInt(Valeur("SELECT rcCompteNoProjet FROM ReglesCompil")))
         Assert.Equal("TP000043", f.Lbl_Feuille18.Text)

@@ -1,3 +1,4 @@
+Imports System.Text.RegularExpressions
 Imports System.Drawing
 Imports System.Reflection
 Imports SelsaTor
@@ -372,6 +373,92 @@ Public Class ProjetsTests
         IO.File.WriteAllText(journal, "")
         f.Button3.PerformClick()
         Assert.Equal({"http://maps.google.com/maps?q=12+rue+Haute,+Laval,+"}, Ouverts(journal))
+    End Sub
+
+    <Fact>
+    Public Sub UnProjetFermeSeSupprimeDefinitivementAvecToutCeQuiLuiEstLie()
+        Dim f = Projets()
+        Dim garde = AjouterProjet(f, "Garde")
+        Dim projet = AjouterProjet(f, "Toit neuf")
+        Dim lies = {"EnregTemps|etNoProjets", "Revenus|revNoProjet", "Depenses|depNoProjet", "DocumentsProjets|dpNoProjet", "PhotosProjets|ppNoProjet", "PiecesProjets|pipNoProjet"}
+        For Each t In lies
+            For Each p In {garde, projet}
+                ExecuteQuery("INSERT INTO " & t.Split("|"c)(0) & " (" & t.Split("|"c)(1) & ") VALUES (" & p & ")")
+            Next
+        Next
+        ' Only a closed project offers the permanent delete; both questions are answered yes.
+        Assert.False(f.btnSupprimerDef.Visible)
+        Using r As New Repondeur()
+            f.btnSupprimer.PerformClick()
+        End Using
+        Declencher(f.ChkBox_ProjetsFermes, "OnClick", EventArgs.Empty)
+        Cliquer(f.DataGridView1, f.DataGridView1.Rows.Cast(Of DataGridViewRow).First(Function(x) CInt(x.Cells(3).Value) = projet).Index)
+        Using r As New Repondeur()
+            f.btnSupprimerDef.PerformClick()
+            Assert.Equal(2, r.Messages.Count)
+        End Using
+        Assert.Equal({garde.ToString}, TableDe("SELECT pjNoSeq FROM Projets"))
+        For Each t In lies
+            Assert.Equal({garde.ToString}, TableDe("SELECT " & t.Split("|"c)(1) & " FROM " & t.Split("|"c)(0)))
+        Next
+    End Sub
+
+    ''' <summary>The first line of a report text that holds the amounts given, in that order.</summary>
+    Private Shared Function LigneAvec(texte As String, debut As String, ParamArray montants As Double()) As String
+        Dim motif = "^" & Regex.Escape(debut) & ".*" & String.Join("\s+", montants.Select(Function(m) Regex.Escape(FormatCurrency(m, 2))))
+        Return texte.Split({vbCr, vbLf}, StringSplitOptions.RemoveEmptyEntries).FirstOrDefault(Function(l) Regex.IsMatch(l.Trim(), motif))
+    End Function
+
+    ''' <summary>A project with time, expenses and a part, its print options all ticked.</summary>
+    Private Function ProjetARapporter() As Frm_Projets
+        Dim f = Projets()
+        Dim projet = AjouterProjet(f, "Toit neuf")
+        SaisirTemps(projet, "0, '2024-03-04 08:00', '2024-03-04 10:30', 2.5, 1, 50, 125, 0", "1, '2024-03-05 08:00', '2024-03-05 12:00', 4, 1.5, 80, 200, 0")
+        f.TabControl1.SelectedTab = f.TabDepenses
+        AjouterDepense(f, "Bardeaux", "3", "10", "15")
+        AjouterDepense(f, "Clous", "2", "2.5", "4")
+        AjouterRevenu(f, "Acompte", "500")
+        ExecuteQuery("INSERT INTO Pieces (piNumero, piDescription) VALUES ('P-1', 'Solive')")
+        ExecuteQuery("INSERT INTO PiecesProjets (pipNoProjet, pipNoPieces, pipQteLivree, pipQteRetournee, pipCoutUn, pipVendantUn) VALUES (" & projet & ", (SELECT MAX(piNoSeq) FROM Pieces), 5, 1, 7, 12)")
+        Cliquer(f.DataGridView1, 0)
+        f.TabControl1.SelectedTab = f.TabPage6
+        For Each c In {f.Chk_PrintMDO, f.Chk_PrintDEP, f.Chk_PrintPIECES, f.chkAffDetailMDO, f.chkAffDetailDEP, f.chkAffDetailPIECES, f.chkAffCoutMDO, f.chkAffCoutDEP, f.chkAffCoutPIECES}
+            Declencher(c, "OnClick", EventArgs.Empty)
+        Next
+        Return f
+    End Function
+
+    ''' <summary>What the print button wrote (the XtraReports stand-in prints to a text file).</summary>
+    Private Shared Function Imprimer(bouton As Button, rapport As String) As String
+        Dim fichier = IO.Path.Combine(IO.Path.GetTempPath(), "SelsaTor-" & rapport & ".txt")
+        IO.File.Delete(fichier)
+        bouton.PerformClick()
+        Return IO.File.ReadAllText(fichier)
+    End Function
+
+    <Fact>
+    Public Sub LeRapportDuProjetTotaliseLaMainDOeuvreLesDepensesEtLesPieces()
+        Dim f = ProjetARapporter()
+        Dim texte = Imprimer(f.btnPrint, "XR_CompilTempsProjets")
+        ' Each activity, then expenses and parts, with the sums of their rows.
+        Assert.NotNull(LigneAvec(texte, "Sous-total", 80, 200, 0))
+        Assert.NotNull(LigneAvec(texte, "Sous-total", 50, 125, 0))
+        Assert.NotNull(LigneAvec(texte, "Sous-total", 35, 53, 0))
+        Assert.NotNull(LigneAvec(texte, "Total", 28, 48, 0))
+        Assert.Contains("Temps total avec facteur : 8.50", texte)
+        ' Cost, invoiced, to invoice and profit.
+        Assert.NotNull(LigneAvec(texte, "Main-d'oeuvre", 130, 0, 325, 195))
+        Assert.NotNull(LigneAvec(texte, "Grand total", 193, 0, 426, 233))
+
+        ' The preview, grouped by employee.
+        f.ComboBox1.SelectedIndex = 2
+        Declencher(f.ComboBox1, "OnSelectionChangeCommitted", EventArgs.Empty)
+        f.btnShow.PerformClick()
+        Dim apercu = Application.OpenForms.Cast(Of Form).Last(Function(x) x.Text = "XR_CompilTempsProjets")
+        texte = apercu.Controls(0).Text
+        apercu.Close()
+        Assert.Matches("(?m)^ Ana Roy\r?$", texte)
+        Assert.NotNull(LigneAvec(texte, "Sous-total", 130, 325, 0))
     End Sub
 
 End Class

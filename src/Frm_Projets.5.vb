@@ -264,8 +264,70 @@ Partial Public Class Frm_Projets
         End If
 
     End Sub
+    ''' <summary>
+    ''' The revenue and expense report of the selected project on XR_CompilTempsProjets: its header
+    ''' filled as LanceImpression fills it, the project's expenses in their section with their sums,
+    ''' and its revenues, then their total, in the section that lists expenses without detail. The
+    ''' labour and parts sections, the criteria and the time and profitability footer stay out.
+    ''' bShowOnly previews it; otherwise it is printed.
+    ''' </summary>
     Public Sub LanceImpressionRevenus(ByVal bShowOnly As Boolean)
+        Dim rpt As New XR_CompilTempsProjets
+        Dim dtDEP As New DataTable
+        Dim dtREV As New DataTable
+        Dim FBReader As OleDbDataReader = Nothing
 
+        FillDataGrid(dtDEP, "SELECT depVendantUn, depCoutUn, depQte, depDate, depMontant, depVendant, depReference, depDescription, MontantFacture, depNoFacture FROM V_Depenses WHERE PJNOSEQ = " & NoSeqEnCours.ToString & " ORDER BY depDate")
+        FillDataGrid(dtREV, "SELECT revDate, (revDescription || '  ' || revReference) AS AffFacture, revMontant AS MontantFacture FROM Revenus WHERE revNoProjet = " & NoSeqEnCours.ToString & " ORDER BY revDate, revNoSeq")
+        For Each r As DataRow In dtREV.Rows
+            r("AffFacture") = Format(r("revDate"), "d") & "  " & r("AffFacture").ToString
+        Next
+        dtREV.Rows.Add(DBNull.Value, Lbl_AffTotalREV.Text, If(dtREV.Rows.Count = 0, 0, dtREV.Compute("SUM(MontantFacture)", "")))
+
+        LectureFBReader(FBReader, "SELECT rcTypeNoProjet, rcCIEName FROM ReglesCompil", Nothing)
+        FBReader.Read()
+        rpt.lblNoProjet.Text = If(FBReader.GetValue(0).ToString = "2", Lbl_Feuille20.Text, Lbl_Feuille18.Text)
+        rpt.lblHeader.Text = FBReader.GetString(1)
+        rpt.lblFooter.Text = FBReader.GetString(1)
+        FBReader.Close()
+        rpt.lblTitre.Text = GroupBox4.Text & " / " & rpt.lblDEPTitre.Text
+        rpt.lblDescription.Text = Lbl_Feuille4.Text
+        rpt.lblCreeLe.Text = Lbl_Feuille0.Text
+        rpt.lblCLNom.Text = Lbl_Feuille8.Text
+        rpt.lblCLAdresse.Text = Lbl_Feuille11.Text
+        rpt.lblCLVille.Text = Lbl_Feuille12.Text
+        rpt.lblCLContact.Text = Lbl_Feuille10.Text
+        rpt.lblCLTelephone.Text = Lbl_Feuille9.Text
+        rpt.lblAffCritere.Visible = False
+        rpt.lblCritEmployes.Visible = False
+        rpt.lblCritPeriode.Visible = False
+        rpt.lblCritActivites.Visible = False
+        rpt.DetailReport_MDO.Visible = False
+        rpt.DetailReport_MDOSansDetail.Visible = False
+        rpt.DetailReport_PIECES.Visible = False
+        rpt.DetailReport_PIECESSansDetail.Visible = False
+        rpt.ReportFooterBand1.Visible = False
+
+        ' The expenses, all in one group.
+        rpt.DetailReport_DEP.DataSource = dtDEP
+        rpt.lblGroupementDEP.Visible = False
+        rpt.lblAffFactureDEP.Visible = False
+
+        ' The revenues: their description and amount only.
+        rpt.DetailReport_DEPSansDetail.DataSource = dtREV
+        rpt.XrLabel37.Text = GroupBox4.Text
+        rpt.lblGroupeFactureSansDetail.Text = ""
+        rpt.lblAffFactureDEPSansDetail.Text = ml_string(868, "Montant")
+        rpt.lblAffCoutDEPSansDetail.Visible = False
+        rpt.lblCoutDEPSansDetail.Visible = False
+        rpt.lblAffFacturableDEPSansDetail.Visible = False
+        rpt.lblFacturableDEPSansDetail.Visible = False
+
+        If bShowOnly = False Then
+            rpt.PrintDialog()
+        Else
+            rpt.ShowPreview()
+        End If
     End Sub
     Public Sub RefreshNoSeqREV()
         Dim Lbls As New List(Of Label)

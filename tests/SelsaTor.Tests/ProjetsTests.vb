@@ -461,4 +461,21 @@ Public Class ProjetsTests
         Assert.NotNull(LigneAvec(texte, "Sous-total", 130, 325, 0))
     End Sub
 
+    <Fact>
+    Public Sub LeRapportDesRevenusEtDepensesListeLesLignesDuProjetEtLeursTotaux()
+        Dim f = ProjetARapporter()
+        AjouterRevenu(f, "Solde", "250.5")
+        Dim texte = Imprimer(f.btnPrintRevDep, "XR_CompilTempsProjets")
+        Assert.NotNull(LigneAvec(texte, "Sous-total", 35, 53, 0))
+        Assert.NotNull(LigneAvec(texte, Format(Date.Today, "d") & "  Acompte", 500))
+        Assert.NotNull(LigneAvec(texte, Format(Date.Today, "d") & "  Solde", 250.5))
+        Assert.NotNull(LigneAvec(texte, f.Lbl_AffTotalREV.Text, 750.5))
+        Assert.DoesNotContain("Main-d'oeuvre", texte)
+        ' The preview likewise.
+        f.btnShowRevDep.PerformClick()
+        Dim apercu = Application.OpenForms.Cast(Of Form).Last(Function(x) x.Text = "XR_CompilTempsProjets")
+        Assert.NotNull(LigneAvec(apercu.Controls(0).Text, f.Lbl_AffTotalREV.Text, 750.5))
+        apercu.Close()
+    End Sub
+
 End Class

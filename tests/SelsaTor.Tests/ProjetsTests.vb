@@ -478,4 +478,46 @@ Public Class ProjetsTests
         apercu.Close()
     End Sub
 
+    <Fact>
+    Public Sub UnProjetATauxFixeSeFactureAuxMontantsConvenus()
+        ExecuteQuery("UPDATE ReglesCompil SET rcTaxe1 = 5, rcTaxe2 = 9.5")
+        ChargerReglesCompil()
+        Dim f = Projets()
+        Dim projet = AjouterProjet(f, "Toit neuf")
+        SaisirTemps(projet, "0, '2024-03-04 08:00', '2024-03-04 10:30', 2.5, 1, 50, 125, 0")
+        ' Made fixed-rate: labour 5000, parts 200, expenses 300.
+        Using r = New Repondeur().Sur("Frm_ProjetsAjoutModif", Sub(d)
+                                                                 With CType(d, Frm_ProjetsAjoutModif)
+                                                                     .ChkBox7.Checked = True
+                                                                     .Txt_Feuille8.Text = "5000"
+                                                                     .Txt_Feuille9.Text = "200"
+                                                                     .Txt_Feuille10.Text = "300"
+                                                                     .btnEnregistrer.PerformClick()
+                                                                 End With
+                                                             End Sub)
+            f.btnModifier.PerformClick()
+        End Using
+        Assert.True(f.btnGenererFacture.Visible)
+        Assert.False(f.btnAccesFacturation.Visible)
+        Assert.Equal(Argent(5000, 300, 200), Montants(f.Lbl_AFacturerMDO, f.Lbl_AFacturerDEP, f.Lbl_AFacturerPIECES))
+
+        Dim proposes As String() = Nothing
+        Using r = New Repondeur().Sur("Frm_FactureTauxFixeAjoutModif", Sub(d)
+                                                                         With CType(d, Frm_FactureTauxFixeAjoutModif)
+                                                                             proposes = {.Txt_Feuille6.Text, .Txt_Feuille7.Text, .Txt_Feuille8.Text}
+                                                                             .Txt_Feuille1.Text = "1001"
+                                                                             .Txt_Feuille6.Text = "2000"
+                                                                             .btnEnregistrer.PerformClick()
+                                                                         End With
+                                                                     End Sub)
+            f.btnGenererFacture.PerformClick()
+        End Using
+        Assert.Equal(Argent(5000, 200, 300), proposes)
+        Assert.Equal({"1001|1|" & projet & "|Alpha|2000|200|300|5|9.5"}, TableDe("SELECT faNumero, faFactureATauxFixe, faNoProjet, faClNom, faVendantTemps, faVendantPiecesProjets, faVendantDepenses, faTaxe1, faTaxe2 FROM Factures"))
+        ' What the invoice bills is billed, the rest of the agreed amounts is still to bill.
+        Assert.Equal(Argent(2000, 300, 200), Montants(f.Lbl_FactureMDO, f.Lbl_FactureDEP, f.Lbl_FacturePIECES))
+        Assert.Equal(Argent(3000, 0, 0, 3000), Montants(f.Lbl_AFacturerMDO, f.Lbl_AFacturerDEP, f.Lbl_AFacturerPIECES, f.Lbl_GrandTotalAFacturer))
+        Assert.Equal(Argent(5000 - 50, 5500 - 50), Montants(f.Lbl_ProfitMDO, f.Lbl_GrandTotalProfit))
+    End Sub
+
 End Class

@@ -314,9 +314,9 @@ Public Class Frm_ImportExcel
                     msgVBEnregEnCours = MsgBox(ml_string(1625, "L'unité de mesure inscrite dans la cellule ") & RetLettreSelonChiffre(iIndexLoc + 1).ToString & iNoLigneDbase.ToString & ml_string(1626, " du fichier excel est introuvable dans la base de données. Voulez-vous continuer la validation du fichier?"), MsgBoxStyle.ApplicationModal + MsgBoxStyle.YesNo, "SelsaTor").ToString
 
                     Select Case msgVBEnregEnCours
-                        Case MsgBoxResult.No
+                        Case MsgBoxResult.No.ToString
                             GoTo Etape2
-                        Case MsgBoxResult.Cancel
+                        Case MsgBoxResult.Cancel.ToString
                             GoTo Etape2
                     End Select
                 End If
@@ -326,15 +326,15 @@ Public Class Frm_ImportExcel
 
                 'Valide que le no de pièce est du texte
                 iIndexLoc = RetIndexChampsExcel(DataGridView1.Rows(2).Cells(1).Value)
-                If FbReader.GetFieldType(iIndexLoc).ToString <> "System.String" Then
+                If iIndexLoc > -1 AndAlso FbReader.GetFieldType(iIndexLoc).ToString <> "System.String" Then
 
                     bErreurDetectee = True
                     iIndexLoc = RetIndexChampsExcel(DataGridView1.Rows(2).Cells(1).Value)
                     msgVBEnregEnCours = MsgBox(ml_string(1693, "La cellule associé au numéro de pièce doit être au format 'Texte'. Cellule ") & RetLettreSelonChiffre(iIndexLoc + 1).ToString & iNoLigneDbase.ToString & ml_string(1694, ". Voulez-vous continuer la validation du fichier?"), MsgBoxStyle.ApplicationModal + MsgBoxStyle.YesNo, "SelsaTor").ToString
                     Select Case msgVBEnregEnCours
-                        Case MsgBoxResult.No
+                        Case MsgBoxResult.No.ToString
                             GoTo Etape2
-                        Case MsgBoxResult.Cancel
+                        Case MsgBoxResult.Cancel.ToString
                             GoTo Etape2
                         Case Else
                             GoTo Etape3
@@ -347,9 +347,9 @@ Public Class Frm_ImportExcel
                     iIndexLoc = RetIndexChampsExcel(DataGridView1.Rows(2).Cells(1).Value)
                     msgVBEnregEnCours = MsgBox("Le numéro de pièce dans la cellule " & RetLettreSelonChiffre(iIndexLoc + 1).ToString & iNoLigneDbase.ToString & ml_string(1695, " est vide. Voulez-vous continuer la validation du fichier?"), MsgBoxStyle.ApplicationModal + MsgBoxStyle.YesNo, "SelsaTor").ToString
                     Select Case msgVBEnregEnCours
-                        Case MsgBoxResult.No
+                        Case MsgBoxResult.No.ToString
                             GoTo Etape2
-                        Case MsgBoxResult.Cancel
+                        Case MsgBoxResult.Cancel.ToString
                             GoTo Etape2
                         Case Else
                             GoTo Etape3
@@ -366,9 +366,9 @@ Public Class Frm_ImportExcel
                     msgVBEnregEnCours = MsgBox(ml_string(1632, "Le numéro de pièce inscrit dans la cellule ") & RetLettreSelonChiffre(iIndexLoc + 1).ToString & iNoLigneDbase.ToString & ml_string(1696, " du fichier excel existe déjà dans la base de données. Vous ne pouvez inscrire deux pièces avec le même numéro dans la base de données. Voulez-vous continuer la validation du fichier?"), MsgBoxStyle.ApplicationModal + MsgBoxStyle.YesNo, "SelsaTor").ToString
 
                     Select Case msgVBEnregEnCours
-                        Case MsgBoxResult.No
+                        Case MsgBoxResult.No.ToString
                             GoTo Etape2
-                        Case MsgBoxResult.Cancel
+                        Case MsgBoxResult.Cancel.ToString
                             GoTo Etape2
                     End Select
                 End If
@@ -384,9 +384,9 @@ Etape3:         If CheckApos(sValChampsPourInsert(5)) <> "" Then
                         msgVBEnregEnCours = MsgBox(ml_string(1627, "La date inscrite dans la cellule ") & RetLettreSelonChiffre(iIndexLoc + 1).ToString & iNoLigneDbase.ToString & ml_string(1628, " du fichier excel est invalide. Voulez-vous continuer la validation du fichier?"), MsgBoxStyle.ApplicationModal + MsgBoxStyle.YesNo, "SelsaTor").ToString
 
                         Select Case msgVBEnregEnCours
-                            Case MsgBoxResult.No
+                            Case MsgBoxResult.No.ToString
                                 GoTo Etape2
-                            Case MsgBoxResult.Cancel
+                            Case MsgBoxResult.Cancel.ToString
                                 GoTo Etape2
                         End Select
                     End If
@@ -404,9 +404,9 @@ Etape3:         If CheckApos(sValChampsPourInsert(5)) <> "" Then
                         msgVBEnregEnCours = MsgBox(ml_string(1629, "Le fournisseur inscrit dans la cellule ") & RetLettreSelonChiffre(iIndexLoc + 1).ToString & iNoLigneDbase.ToString & ml_string(1626, " du fichier excel est introuvable dans la base de données. Voulez-vous continuer la validation du fichier?"), MsgBoxStyle.ApplicationModal + MsgBoxStyle.YesNo, "SelsaTor").ToString
 
                         Select Case msgVBEnregEnCours
-                            Case MsgBoxResult.No
+                            Case MsgBoxResult.No.ToString
                                 GoTo Etape2
-                            Case MsgBoxResult.Cancel
+                            Case MsgBoxResult.Cancel.ToString
                                 GoTo Etape2
                         End Select
                     End If
@@ -429,9 +429,9 @@ Etape3:         If CheckApos(sValChampsPourInsert(5)) <> "" Then
                                 iIndexLoc = RetIndexChampsExcel(DataGridView1.Rows(i).Cells(1).Value)
                                 msgVBEnregEnCours = MsgBox(ml_string(1630, "La valeur inscrite dans la cellule ") & RetLettreSelonChiffre(iIndexLoc + 1).ToString & iNoLigneDbase.ToString & ml_string(1631, " du fichier excel doit être numérique. Voulez-vous continuer la validation du fichier?"), MsgBoxStyle.ApplicationModal + MsgBoxStyle.YesNo, "SelsaTor").ToString
                                 Select Case msgVBEnregEnCours
-                                    Case MsgBoxResult.No
+                                    Case MsgBoxResult.No.ToString
                                         GoTo Etape2
-                                    Case MsgBoxResult.Cancel
+                                    Case MsgBoxResult.Cancel.ToString
                                         GoTo Etape2
                                 End Select
                             End If
@@ -447,9 +447,9 @@ Etape3:         If CheckApos(sValChampsPourInsert(5)) <> "" Then
                     iIndexLoc = RetIndexChampsExcel(DataGridView1.Rows(4).Cells(1).Value)
                     msgVBEnregEnCours = MsgBox(ml_string(1693, "La cellule associé au numéro de pièce doit être au format 'Texte'. Cellule ") & RetLettreSelonChiffre(iIndexLoc + 1).ToString & iNoLigneDbase.ToString & ml_string(1694, ". Voulez-vous continuer la validation du fichier?"), MsgBoxStyle.ApplicationModal + MsgBoxStyle.YesNo, "SelsaTor").ToString
                     Select Case msgVBEnregEnCours
-                        Case MsgBoxResult.No
+                        Case MsgBoxResult.No.ToString
                             GoTo Etape2
-                        Case MsgBoxResult.Cancel
+                        Case MsgBoxResult.Cancel.ToString
                             GoTo Etape2
                         Case Else
                             GoTo Etape1
@@ -462,9 +462,9 @@ Etape3:         If CheckApos(sValChampsPourInsert(5)) <> "" Then
                     iIndexLoc = RetIndexChampsExcel(DataGridView1.Rows(4).Cells(1).Value)
                     msgVBEnregEnCours = MsgBox(ml_string(1697, "Le numéro de pièce dans la cellule ") & RetLettreSelonChiffre(iIndexLoc + 1).ToString & iNoLigneDbase.ToString & ml_string(1695, " est vide. Voulez-vous continuer la validation du fichier?"), MsgBoxStyle.ApplicationModal + MsgBoxStyle.YesNo, "SelsaTor").ToString
                     Select Case msgVBEnregEnCours
-                        Case MsgBoxResult.No
+                        Case MsgBoxResult.No.ToString
                             GoTo Etape2
-                        Case MsgBoxResult.Cancel
+                        Case MsgBoxResult.Cancel.ToString
                             GoTo Etape2
                     End Select
                 End If
@@ -479,9 +479,9 @@ Etape1:         LectureFBReader2(FbReader2, "SELECT COUNT(piNoSeq) FROM Pieces W
                     iIndexLoc = RetIndexChampsExcel(DataGridView1.Rows(4).Cells(1).Value)
                     msgVBEnregEnCours = MsgBox(ml_string(1632, "Le numéro de pièce inscrit dans la cellule ") & RetLettreSelonChiffre(iIndexLoc + 1).ToString & iNoLigneDbase.ToString & ml_string(1626, " du fichier excel est introuvable dans la base de données. Voulez-vous continuer la validation du fichier?"), MsgBoxStyle.ApplicationModal + MsgBoxStyle.YesNo, "SelsaTor").ToString
                     Select Case msgVBEnregEnCours
-                        Case MsgBoxResult.No
+                        Case MsgBoxResult.No.ToString
                             GoTo Etape2
-                        Case MsgBoxResult.Cancel
+                        Case MsgBoxResult.Cancel.ToString
                             GoTo Etape2
                     End Select
                 End If
@@ -496,9 +496,9 @@ Etape1:         LectureFBReader2(FbReader2, "SELECT COUNT(piNoSeq) FROM Pieces W
                         iIndexLoc = RetIndexChampsExcel(DataGridView1.Rows(3).Cells(1).Value)
                         msgVBEnregEnCours = MsgBox(ml_string(1627, "La date inscrite dans la cellule ") & RetLettreSelonChiffre(iIndexLoc + 1).ToString & iNoLigneDbase.ToString & ml_string(1628, " du fichier excel est invalide. Voulez-vous continuer la validation du fichier?"), MsgBoxStyle.ApplicationModal + MsgBoxStyle.YesNo, "SelsaTor").ToString
                         Select Case msgVBEnregEnCours
-                            Case MsgBoxResult.No
+                            Case MsgBoxResult.No.ToString
                                 GoTo Etape2
-                            Case MsgBoxResult.Cancel
+                            Case MsgBoxResult.Cancel.ToString
                                 GoTo Etape2
                         End Select
                     End If
@@ -516,9 +516,9 @@ Etape1:         LectureFBReader2(FbReader2, "SELECT COUNT(piNoSeq) FROM Pieces W
                                 iIndexLoc = RetIndexChampsExcel(DataGridView1.Rows(i).Cells(1).Value)
                                 msgVBEnregEnCours = MsgBox(ml_string(1630, "La valeur inscrite dans la cellule ") & RetLettreSelonChiffre(iIndexLoc + 1).ToString & iNoLigneDbase.ToString & ml_string(1631, " du fichier excel doit être numérique. Voulez-vous continuer la validation du fichier?"), MsgBoxStyle.ApplicationModal + MsgBoxStyle.YesNo, "SelsaTor").ToString
                                 Select Case msgVBEnregEnCours
-                                    Case MsgBoxResult.No
+                                    Case MsgBoxResult.No.ToString
                                         GoTo Etape2
-                                    Case MsgBoxResult.Cancel
+                                    Case MsgBoxResult.Cancel.ToString
                                         GoTo Etape2
                                 End Select
                             End If
@@ -538,9 +538,9 @@ Etape1:         LectureFBReader2(FbReader2, "SELECT COUNT(piNoSeq) FROM Pieces W
                     msgVBEnregEnCours = MsgBox(ml_string(1625, "L'unité de mesure inscrite dans la cellule ") & RetLettreSelonChiffre(iIndexLoc + 1).ToString & iNoLigneDbase.ToString & ml_string(1626, " du fichier excel est introuvable dans la base de données. Voulez-vous continuer la validation du fichier?"), MsgBoxStyle.ApplicationModal + MsgBoxStyle.YesNo, "SelsaTor").ToString
 
                     Select Case msgVBEnregEnCours
-                        Case MsgBoxResult.No
+                        Case MsgBoxResult.No.ToString
                             GoTo Etape2
-                        Case MsgBoxResult.Cancel
+                        Case MsgBoxResult.Cancel.ToString
                             GoTo Etape2
                     End Select
                 End If
@@ -555,9 +555,9 @@ Etape1:         LectureFBReader2(FbReader2, "SELECT COUNT(piNoSeq) FROM Pieces W
                         iIndexLoc = RetIndexChampsExcel(DataGridView1.Rows(7).Cells(1).Value)
                         msgVBEnregEnCours = MsgBox(ml_string(1627, "La date inscrite dans la cellule ") & RetLettreSelonChiffre(iIndexLoc + 1).ToString & iNoLigneDbase.ToString & ml_string(1628, " du fichier excel est invalide. Voulez-vous continuer la validation du fichier?"), MsgBoxStyle.ApplicationModal + MsgBoxStyle.YesNo, "SelsaTor").ToString
                         Select Case msgVBEnregEnCours
-                            Case MsgBoxResult.No
+                            Case MsgBoxResult.No.ToString
                                 GoTo Etape2
-                            Case MsgBoxResult.Cancel
+                            Case MsgBoxResult.Cancel.ToString
                                 GoTo Etape2
                         End Select
                     End If
@@ -575,9 +575,9 @@ Etape1:         LectureFBReader2(FbReader2, "SELECT COUNT(piNoSeq) FROM Pieces W
                         msgVBEnregEnCours = MsgBox(ml_string(1629, "Le fournisseur inscrit dans la cellule ") & RetLettreSelonChiffre(iIndexLoc + 1).ToString & iNoLigneDbase.ToString & ml_string(1626, " du fichier excel est introuvable dans la base de données. Voulez-vous continuer la validation du fichier?"), MsgBoxStyle.ApplicationModal + MsgBoxStyle.YesNo, "SelsaTor").ToString
 
                         Select Case msgVBEnregEnCours
-                            Case MsgBoxResult.No
+                            Case MsgBoxResult.No.ToString
                                 GoTo Etape2
-                            Case MsgBoxResult.Cancel
+                            Case MsgBoxResult.Cancel.ToString
                                 GoTo Etape2
                         End Select
                     End If
@@ -600,9 +600,9 @@ Etape1:         LectureFBReader2(FbReader2, "SELECT COUNT(piNoSeq) FROM Pieces W
                                 iIndexLoc = RetIndexChampsExcel(DataGridView1.Rows(i).Cells(1).Value)
                                 msgVBEnregEnCours = MsgBox(ml_string(1630, "La valeur inscrite dans la cellule ") & RetLettreSelonChiffre(iIndexLoc + 1).ToString & iNoLigneDbase.ToString & ml_string(1631, " du fichier excel doit être numérique. Voulez-vous continuer la validation du fichier?"), MsgBoxStyle.ApplicationModal + MsgBoxStyle.YesNo, "SelsaTor").ToString
                                 Select Case msgVBEnregEnCours
-                                    Case MsgBoxResult.No
+                                    Case MsgBoxResult.No.ToString
                                         GoTo Etape2
-                                    Case MsgBoxResult.Cancel
+                                    Case MsgBoxResult.Cancel.ToString
                                         GoTo Etape2
                                 End Select
                             End If

@@ -412,8 +412,8 @@ Public Class Frm_Pieces
     End Sub
 
     Private Sub btnAnnuler_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnAnnuler.Click
-        Dispose()
         Close()
+        Dispose()
     End Sub
 
 
@@ -438,16 +438,16 @@ Public Class Frm_Pieces
     Sub OK()
         If NoSeqEnCours > 0 Then
             gNoPieceSelEnCours = NoSeqEnCours
-            Dispose()
             Close()
+            Dispose()
         Else
             MsgBox(ml_string(1572, "Vous devez sélectionner une pièce!"), MsgBoxStyle.Exclamation, ml_string(571, "Attention"))
         End If
     End Sub
 
     Private Sub btnQuitter_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnQuitter.Click
-        Dispose()
         Close()
+        Dispose()
     End Sub
 
     Private Sub DataGridView1_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.CellContentClick

@@ -55,7 +55,7 @@ Partial Public Class Frm_PiecesAjoutModif
     Dim ComboBox As ComboBox
     Dim ListeCasesTexte As New List(Of TextBox)
 
-    Private Sub FrmAjMod_Gabarit_Activated(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub FrmAjMod_Gabarit_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Activated
         SetFocusControle() 'Met le focus au premier champ des feuilles Ajout/Modif
     End Sub
 
@@ -400,8 +400,8 @@ Partial Public Class Frm_PiecesAjoutModif
     End Sub
 
     Private Sub btnAnnuler_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAnnuler.Click
-        Me.Dispose()
         Me.Close()
+        Me.Dispose()
     End Sub
 
     Public Function RetQueryINSERTINTO() As String
@@ -466,12 +466,13 @@ Partial Public Class Frm_PiecesAjoutModif
             Frm_Pieces.RefreshGrid(True, True, False, False, 0, 0)
         End If
 
-        Me.Dispose()
         Me.Close()
+
+        Me.Dispose()
 
     End Sub
 
-    Private Sub Txt_Feuille0_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Txt_Feuille2.KeyPress
+    Private Sub Txt_Feuille0_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
         If e.KeyChar = Microsoft.VisualBasic.ChrW(Keys.Return) Then  '*** ENTER ***
 
             Enregistrer()
@@ -541,7 +542,7 @@ Partial Public Class Frm_PiecesAjoutModif
             sChampsEditable(9) = "piNote"
 
             sValAjoutParDefautChampsEditable(0) = Format("0", "Standard")
-            sValAjoutParDefautChampsEditable(1) = "1" 'UniteMesure
+            sValAjoutParDefautChampsEditable(1) = "0" 'UniteMesure
             sValAjoutParDefautChampsEditable(2) = ""
             sValAjoutParDefautChampsEditable(3) = "" 'Description
             sValAjoutParDefautChampsEditable(4) = Format("0", "currency")

@@ -27,15 +27,28 @@ Public Class ExcelTests
         Assert.Equal({"P-1", 12.5, "P'2", DBNull.Value}, {dt.Rows(0)(0), dt.Rows(0)(1), dt.Rows(1)(0), dt.Rows(1)(1)})
     End Sub
 
-    <Fact>
-    Public Sub UnXlsxSeLitParLaRouteExcel()
-        Dim fichier = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString & ".xlsx")
-        Dim texte = Function(ref As String, s As String) "<c r=""" & ref & """ t=""inlineStr""><is><t>" & s & "</t></is></c>"
+    ''' <summary>
+    ''' Writes a one-sheet .xlsx: each row's cells from column A, a String as text, a number as a
+    ''' value, Nothing as no cell.
+    ''' </summary>
+    Friend Shared Sub EcrireXlsx(fichier As String, feuille As String, ParamArray lignes()() As Object)
+        Dim cellules As New StringBuilder
+        For l = 0 To lignes.Length - 1
+            cellules.Append("<row r=""" & (l + 1) & """>")
+            For c = 0 To lignes(l).Length - 1
+                Dim ref = Chr(65 + c) & (l + 1), v = lignes(l)(c)
+                If TypeOf v Is String Then
+                    cellules.Append("<c r=""" & ref & """ t=""inlineStr""><is><t>" & v & "</t></is></c>")
+                ElseIf v IsNot Nothing Then
+                    cellules.Append("<c r=""" & ref & """><v>" & CDbl(v).ToString(Globalization.CultureInfo.InvariantCulture) & "</v></c>")
+                End If
+            Next
+            cellules.Append("</row>")
+        Next
         Dim parties As New Dictionary(Of String, String) From {
-            {"xl/workbook.xml", "<workbook xmlns=""http://schemas.openxmlformats.org/spreadsheetml/2006/main"" xmlns:r=""http://schemas.openxmlformats.org/officeDocument/2006/relationships""><sheets><sheet name=""Feuil1"" sheetId=""1"" r:id=""rId1""/></sheets></workbook>"},
+            {"xl/workbook.xml", "<workbook xmlns=""http://schemas.openxmlformats.org/spreadsheetml/2006/main"" xmlns:r=""http://schemas.openxmlformats.org/officeDocument/2006/relationships""><sheets><sheet name=""" & feuille & """ sheetId=""1"" r:id=""rId1""/></sheets></workbook>"},
             {"xl/_rels/workbook.xml.rels", "<Relationships xmlns=""http://schemas.openxmlformats.org/package/2006/relationships""><Relationship Id=""rId1"" Type=""http://schemas.openxmlformats.org/officeDocument/2006/relationships/worksheet"" Target=""worksheets/sheet1.xml""/></Relationships>"},
-            {"xl/worksheets/sheet1.xml", "<worksheet xmlns=""http://schemas.openxmlformats.org/spreadsheetml/2006/main""><sheetData><row r=""1"">" & texte("A1", "Numero") & texte("B1", "Prix") &
-                "</row><row r=""2"">" & texte("A2", "P-1") & "<c r=""B2""><v>12.5</v></c></row><row r=""3"">" & texte("A3", "P'2") & "</row></sheetData></worksheet>"}}
+            {"xl/worksheets/sheet1.xml", "<worksheet xmlns=""http://schemas.openxmlformats.org/spreadsheetml/2006/main""><sheetData>" & cellules.ToString & "</sheetData></worksheet>"}}
         Using zip As New ZipArchive(File.Create(fichier), ZipArchiveMode.Create)
             For Each p In parties
                 Using w As New StreamWriter(zip.CreateEntry(p.Key).Open())
@@ -43,6 +56,12 @@ Public Class ExcelTests
                 End Using
             Next
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub UnXlsxSeLitParLaRouteExcel()
+        Dim fichier = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString & ".xlsx")
+        EcrireXlsx(fichier, "Feuil1", {"Numero", "Prix"}, {"P-1", 12.5}, {"P'2"})
         Verifier(LireCommeImportExcel(fichier))
     End Sub
 

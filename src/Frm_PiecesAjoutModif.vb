@@ -467,7 +467,6 @@ Partial Public Class Frm_PiecesAjoutModif
         End If
 
         Me.Close()
-
         Me.Dispose()
 
     End Sub

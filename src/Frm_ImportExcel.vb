@@ -442,7 +442,7 @@ Etape3:         If CheckApos(sValChampsPourInsert(5)) <> "" Then
             ElseIf sTypeImportation = "PiecesProjets" Then
 
                 'Valide que le no de pièce est du texte
-                If FbReader.GetFieldType(4).ToString <> "System.String" Then
+                If FbReader.GetFieldType(RetIndexChampsExcel(DataGridView1.Rows(4).Cells(1).Value)).ToString <> "System.String" Then
                     bErreurDetectee = True
                     iIndexLoc = RetIndexChampsExcel(DataGridView1.Rows(4).Cells(1).Value)
                     msgVBEnregEnCours = MsgBox(ml_string(1693, "La cellule associé au numéro de pièce doit être au format 'Texte'. Cellule ") & RetLettreSelonChiffre(iIndexLoc + 1).ToString & iNoLigneDbase.ToString & ml_string(1694, ". Voulez-vous continuer la validation du fichier?"), MsgBoxStyle.ApplicationModal + MsgBoxStyle.YesNo, "SelsaTor").ToString

@@ -44,6 +44,16 @@ Public Class ProjetsTests
         Declencher(g, "OnCellMouseUp", New DataGridViewCellMouseEventArgs(0, i, 1, 1, New MouseEventArgs(MouseButtons.Left, 1, 1, 1, 0)))
     End Sub
 
+    ''' <summary>Ticks a box as the user clicks it, when it is not ticked yet (the form keeps it from a test to the next).</summary>
+    Private Shared Sub Cocher(c As CheckBox)
+        If Not c.Checked Then Declencher(c, "OnClick", EventArgs.Empty)
+    End Sub
+
+    Private Shared Sub Choisir(c As ComboBox, i As Integer)
+        c.SelectedIndex = i
+        Declencher(c, "OnSelectionChangeCommitted", EventArgs.Empty)
+    End Sub
+
     ''' <summary>Raises a control's event as the user's action does (its protected On... method).</summary>
     Private Shared Sub Declencher(c As Control, methode As String, e As EventArgs)
         c.GetType().GetMethod(methode, BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {e.GetType()}, Nothing).Invoke(c, {e})
@@ -127,7 +137,7 @@ Public Class ProjetsTests
         End Using
         Assert.Equal(2, CInt(Valeur("SELECT pjEtat FROM Projets WHERE pjNoSeq = " & premier)))
         Assert.Equal(1, f.DataGridView1.Rows.Count)
-        Declencher(f.ChkBox_ProjetsFermes, "OnClick", EventArgs.Empty)
+        Cocher(f.ChkBox_ProjetsFermes)
         Assert.Equal(2, f.DataGridView1.Rows.Count)
         Dim ligne = f.DataGridView1.Rows.Cast(Of DataGridViewRow).First(Function(x) CInt(x.Cells(3).Value) = premier).Index
         Cliquer(f.DataGridView1, ligne)
@@ -263,18 +273,18 @@ Public Class ProjetsTests
         SaisirTemps(projet, "0, '2024-04-01 08:00', '2024-04-01 09:00', 1, 1, 20, 60, 0")
         Cliquer(f.DataGridView1, 0)
         f.TabControl1.SelectedTab = f.TabPage3
+        Choisir(f.Cmb_GroupMDO, 0)
         ' Grouped by activity, a subtotal below each group and the total below all.
         Assert.Equal({"||", "Coupe|Ana Roy|4", "*||" & Format(4, "n2"), "||", "Pose|Ana Roy|2.5", "Pose|Luc Gauthier|1", "*||" & Format(3.5, "n2"), "*||" & Format(7.5, "n2")}, LignesTemps(f))
 
         ' Grouped by employee, as the combo offers; the report groups the same way.
-        f.Cmb_GroupMDO.SelectedIndex = 2
-        Declencher(f.Cmb_GroupMDO, "OnSelectionChangeCommitted", EventArgs.Empty)
+        Choisir(f.Cmb_GroupMDO, 2)
         Assert.Equal("employe", gs5RappProjetGroupePar)
         Assert.Equal({"Ana Roy", "Ana Roy", "", "Luc Gauthier", ""}, LignesTemps(f).Where(Function(l) l <> "||").Select(Function(l) l.Split("|"c)(1)).Take(5))
 
         ' The filter of the print tab (labour ticked to print): both employees, the activity Pose only, March only.
         f.TabControl1.SelectedTab = f.TabPage6
-        Declencher(f.Chk_PrintMDO, "OnClick", EventArgs.Empty)
+        Cocher(f.Chk_PrintMDO)
         Using r = New Repondeur().Sur("Frm_CompilTemps", Sub(d)
                                                            With CType(d, Frm_CompilTemps)
                                                                .DataGridView1.SelectAll()
@@ -391,7 +401,7 @@ Public Class ProjetsTests
         Using r As New Repondeur()
             f.btnSupprimer.PerformClick()
         End Using
-        Declencher(f.ChkBox_ProjetsFermes, "OnClick", EventArgs.Empty)
+        Cocher(f.ChkBox_ProjetsFermes)
         Cliquer(f.DataGridView1, f.DataGridView1.Rows.Cast(Of DataGridViewRow).First(Function(x) CInt(x.Cells(3).Value) = projet).Index)
         Using r As New Repondeur()
             f.btnSupprimerDef.PerformClick()
@@ -423,7 +433,7 @@ Public Class ProjetsTests
         Cliquer(f.DataGridView1, 0)
         f.TabControl1.SelectedTab = f.TabPage6
         For Each c In {f.Chk_PrintMDO, f.Chk_PrintDEP, f.Chk_PrintPIECES, f.chkAffDetailMDO, f.chkAffDetailDEP, f.chkAffDetailPIECES, f.chkAffCoutMDO, f.chkAffCoutDEP, f.chkAffCoutPIECES}
-            Declencher(c, "OnClick", EventArgs.Empty)
+            Cocher(c)
         Next
         Return f
     End Function
@@ -439,6 +449,7 @@ Public Class ProjetsTests
     <Fact>
     Public Sub LeRapportDuProjetTotaliseLaMainDOeuvreLesDepensesEtLesPieces()
         Dim f = ProjetARapporter()
+        Choisir(f.ComboBox1, 0)
         Dim texte = Imprimer(f.btnPrint, "XR_CompilTempsProjets")
         ' Each activity, then expenses and parts, with the sums of their rows.
         Assert.NotNull(LigneAvec(texte, "Sous-total", 80, 200, 0))
@@ -451,8 +462,7 @@ Public Class ProjetsTests
         Assert.NotNull(LigneAvec(texte, "Grand total", 193, 0, 426, 233))
 
         ' The preview, grouped by employee.
-        f.ComboBox1.SelectedIndex = 2
-        Declencher(f.ComboBox1, "OnSelectionChangeCommitted", EventArgs.Empty)
+        Choisir(f.ComboBox1, 2)
         f.btnShow.PerformClick()
         Dim apercu = Application.OpenForms.Cast(Of Form).Last(Function(x) x.Text = "XR_CompilTempsProjets")
         texte = apercu.Controls(0).Text
@@ -518,6 +528,71 @@ Public Class ProjetsTests
         Assert.Equal(Argent(2000, 300, 200), Montants(f.Lbl_FactureMDO, f.Lbl_FactureDEP, f.Lbl_FacturePIECES))
         Assert.Equal(Argent(3000, 0, 0, 3000), Montants(f.Lbl_AFacturerMDO, f.Lbl_AFacturerDEP, f.Lbl_AFacturerPIECES, f.Lbl_GrandTotalAFacturer))
         Assert.Equal(Argent(5000 - 50, 5500 - 50), Montants(f.Lbl_ProfitMDO, f.Lbl_GrandTotalProfit))
+    End Sub
+
+    <Fact>
+    Public Sub LesPiecesDuProjetSeChoisissentSeModifientEtSImportentDExcel()
+        ExecuteQuery("INSERT INTO UniteMesure (umNomUnite) VALUES ('pc')")
+        ExecuteQuery("INSERT INTO Pieces (piNumero, piDescription, piCout, piVendant, piNoUniteMesure) VALUES ('P-1', 'Solive', 7, 12, 1)")
+        ExecuteQuery("INSERT INTO Pieces (piNumero, piDescription, piCout, piVendant, piNoUniteMesure) VALUES ('P-2', 'Planche', 3, 5, 1)")
+        Dim f = Projets()
+        Dim projet = AjouterProjet(f, "Toit neuf")
+        f.TabControl1.SelectedTab = f.tpPieces
+        ' The part picked in the parts list, 10 delivered and 2 returned, at the part's own prices.
+        Using r = New Repondeur().Sur("Frm_PiecesProjetsAjoutModif", Sub(d)
+                                                                       With CType(d, Frm_PiecesProjetsAjoutModif)
+                                                                           Using p = New Repondeur().Sur("Frm_Pieces", Sub(l)
+                                                                                                                           With CType(l, Frm_Pieces)
+                                                                                                                               Cliquer(.DataGridView1, .DataGridView1.Rows.Cast(Of DataGridViewRow).First(Function(x) CStr(x.Cells(2).Value) = "P-2").Index)
+                                                                                                                               .btnOK.PerformClick()
+                                                                                                                           End With
+                                                                                                                       End Sub)
+                                                                               .Button1.PerformClick()
+                                                                           End Using
+                                                                           .Txt_Feuille2.Text = "10"
+                                                                           .Txt_Feuille4.Text = "2"
+                                                                           Assert.Equal(Format(8, "n2"), .Txt_QteFinale.Text)
+                                                                           .Button3.PerformClick()
+                                                                           .Button4.PerformClick()
+                                                                           .btnEnregistrer.PerformClick()
+                                                                       End With
+                                                                   End Sub)
+            f.btnAjouterPiecesProjets.PerformClick()
+        End Using
+        Assert.Equal({"P-2|10|2|3|5"}, TableDe("SELECT piNumero, pipQteLivree, pipQteRetournee, pipCoutUn, pipVendantUn FROM PiecesProjets JOIN Pieces ON pipNoPieces = piNoSeq"))
+        Assert.Equal(Argent(24, 40), Montants(f.Lbl_CoutPIECES, f.Lbl_AFacturerPIECES))
+
+        ' Nothing returned after all.
+        Cliquer(f.dgvPiecesProjets, 0)
+        Using r = New Repondeur().Sur("Frm_PiecesProjetsAjoutModif", Sub(d)
+                                                                       CType(d, Frm_PiecesProjetsAjoutModif).Txt_Feuille4.Text = "0"
+                                                                       CType(d, Frm_PiecesProjetsAjoutModif).btnEnregistrer.PerformClick()
+                                                                   End Sub)
+            f.btnModifierPiecesProjets.PerformClick()
+        End Using
+        Assert.Equal(Argent(30, 50), Montants(f.Lbl_CoutPIECES, f.Lbl_AFacturerPIECES))
+
+        ' Two more lines from a sheet: number and quantity delivered, prices from the parts.
+        Dim fichier = IO.Path.Combine(db.Dossier, "pieces.xlsx")
+        ExcelTests.EcrireXlsx(fichier, "Livraison", {"Numero", "Livree"}, {"P-1", 4}, {"P-2", 1})
+        Dim ie = SelsaTor.My.MyProject.Forms.Frm_ImportExcel
+        Using r As New Repondeur()
+            r.Sur("", Sub(d)
+                          ie.OpenFileDialog1.FileName = fichier
+                          d.DialogResult = DialogResult.OK
+                      End Sub)
+            r.Sur("Frm_ImportExcel", Sub(d) d.BeginInvoke(New Action(Sub()
+                                                                          ie.btnSelImage2.PerformClick()
+                                                                          ie.DataGridView1.Rows(1).Cells(1).Value = "Livree"
+                                                                          ie.DataGridView1.Rows(4).Cells(1).Value = "Numero"
+                                                                          ie.Button1.PerformClick()
+                                                                          ie.Button2.PerformClick()
+                                                                          d.Close()
+                                                                      End Sub)))
+            f.Button4.PerformClick()
+        End Using
+        Assert.Equal({"P-2|10|3|5", "P-1|4|7|12", "P-2|1|3|5"}, TableDe("SELECT piNumero, pipQteLivree, pipCoutUn, pipVendantUn FROM PiecesProjets JOIN Pieces ON pipNoPieces = piNoSeq WHERE pipNoProjet = " & projet & " ORDER BY pipNoSeq"))
+        Assert.Equal(3, f.dgvPiecesProjets.Rows.Count)
     End Sub
 
 End Class

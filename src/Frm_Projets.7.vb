@@ -475,6 +475,12 @@ Partial Public Class Frm_Projets
             ' are reset before their labels are refreshed.
             FillLabelsFeuille()
 
+            ' Mono binds a grid again when its window is made, with new unformatted columns: the
+            ' grids of the tabs not shown yet get their window before they are filled.
+            For Each g As DataGridView In {DataGridViewDEP, dgvPiecesProjets, DataGridViewImages, DataGridViewDocuments}
+                g.Handle.ToString()
+            Next
+
             RefreshGrid(True, False, False, True, 0, 0)
 
             InitVariableMemCriteres()

@@ -250,6 +250,13 @@ Public Class ProjetsTests
         End Using
         Assert.Equal({"Solde|300"}, TableDe("SELECT revDescription, revMontant FROM Revenus"))
         Assert.Equal(FormatCurrency(300, 2), f.Lbl_TotalREV.Text)
+
+        ' Opened again, the expenses tab shows its grid as formatted when the project was read.
+        f.Close()
+        f = Projets()
+        f.TabControl1.SelectedTab = f.TabDepenses
+        Application.DoEvents()
+        Assert.Equal({ml_string(468, ""), ml_string(1280, ""), ml_string(43, ""), ml_string(635, ""), ml_string(868, ""), ml_string(914, "")}, f.DataGridViewDEP.Columns.Cast(Of DataGridViewColumn).Where(Function(c) c.Visible).Select(Function(c) c.HeaderText))
     End Sub
 
     ''' <summary>The rows of a query, each as its values joined by "|" (numbers without trailing zeros).</summary>

@@ -484,6 +484,9 @@ Partial Public Class Frm_Rapports
             FillLabelsFeuilleEmpl()
             RefreshGridEmpl(True, False, False, True, 0, 0)
 
+            ' The client grid sits on the tab not shown yet: its window is made now, or it binds again
+            ' when that tab is first shown and loses the titles, widths and hidden key column set here.
+            Dim hGrilleClient As IntPtr = DataGridViewClient.Handle
             FillLabelsFeuilleClient()
             RefreshGridClient(True, False, False, True, 0, 0)
 

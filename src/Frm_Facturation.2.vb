@@ -131,7 +131,7 @@ Partial Public Class Frm_Facturation
         iGSubtotalManager.ShowSubtotals(IGridTEMPS, 8, 10, 11)
     End Sub
 
-    Private Sub ComboBox1_SelectionChangeCommitted(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ComboBox1_SelectionChangeCommitted(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBox1.SelectionChangeCommitted
         IGridTEMPS.GroupObject.Clear()
 
         If ComboBox1.SelectedIndex = 0 Then

@@ -262,30 +262,30 @@ Partial Public Class Frm_Facturation
         Next
     End Sub
       
-    Private Sub DataGridView1_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub DataGridView1_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.CellDoubleClick
         ' The column that was double-clicked selects the field the edit dialog should target.
         gChampsAModifier = sChampsGrid(e.ColumnIndex)
         Call ModifierEnreg()
     End Sub
      
-    Private Sub DataGridView1_CellMouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellMouseEventArgs)
+    Private Sub DataGridView1_CellMouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellMouseEventArgs) Handles DataGridView1.CellMouseUp
         Call RefreshFeuille()
     End Sub
 
     Private Sub DataGridView1_ColumnAdded(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewColumnEventArgs)
     End Sub
 
-    Private Sub DataGridView1_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub DataGridView1_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DataGridView1.KeyUp
         Call RefreshFeuille()
     End Sub
 
 
-    Public Sub btnModifier_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Public Sub btnModifier_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnModifier.Click
         Call ModifierEnreg()
     End Sub
 
 
-    Public Sub btnAjouter_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Public Sub btnAjouter_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAjouter.Click
         Call AjouterEnreg()
     End Sub
 
@@ -318,7 +318,7 @@ Partial Public Class Frm_Facturation
         End If
     End Sub
 
-    Private Sub btnSupprimer_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btnSupprimer_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnSupprimer.Click
         Dim gNbRowAvant As Integer
         gNbRowAvant = DataGridView1.RowCount
         Dim sMessageSuppression As String
@@ -354,48 +354,48 @@ Partial Public Class Frm_Facturation
         End If
     End Sub
 
-    Private Sub Lbl_Feuille0_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Lbl_Feuille0_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Lbl_Feuille0.DoubleClick
         ' The number in the label's name picks the sheet field the edit dialog should target.
         gChampsAModifier = sChampsFeuille(CInt(Mid(Lbl_Feuille0.Name, 12, 2)))
         Call ModifierEnreg()
     End Sub
 
-    Private Sub Lbl_Feuille1_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Lbl_Feuille1_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Lbl_Feuille1.DoubleClick
         gChampsAModifier = sChampsFeuille(CInt(Mid(Lbl_Feuille1.Name, 12, 2)))
         Call ModifierEnreg()
     End Sub
 
-    Private Sub Lbl_Feuille2_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Lbl_Feuille2_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Lbl_Feuille2.DoubleClick
         gChampsAModifier = sChampsFeuille(CInt(Mid(Lbl_Feuille2.Name, 12, 2)))
         Call ModifierEnreg()
     End Sub
 
-    Private Sub Lbl_Feuille3_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Lbl_Feuille3_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Lbl_Feuille3.DoubleClick
         gChampsAModifier = sChampsFeuille(CInt(Mid(Lbl_Feuille3.Name, 12, 2)))
         Call ModifierEnreg()
     End Sub
 
-    Private Sub Lbl_Feuille4_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Lbl_Feuille4_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Lbl_Feuille4.DoubleClick
         gChampsAModifier = sChampsFeuille(CInt(Mid(Lbl_Feuille4.Name, 12, 2)))
         Call ModifierEnreg()
     End Sub
 
-    Private Sub Lbl_Feuille5_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Lbl_Feuille5_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Lbl_Feuille5.DoubleClick
         gChampsAModifier = sChampsFeuille(CInt(Mid(Lbl_Feuille5.Name, 12, 2)))
         Call ModifierEnreg()
     End Sub
 
-    Private Sub Lbl_Feuille6_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Lbl_Feuille6_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Lbl_Feuille6.DoubleClick
         gChampsAModifier = sChampsFeuille(CInt(Mid(Lbl_Feuille6.Name, 12, 2)))
         Call ModifierEnreg()
     End Sub
 
-    Private Sub Lbl_Feuille7_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Lbl_Feuille7_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Lbl_Feuille7.DoubleClick
         gChampsAModifier = sChampsFeuille(CInt(Mid(Lbl_Feuille7.Name, 12, 2)))
         Call ModifierEnreg()
     End Sub
 
-    Private Sub Lbl_Feuille8_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Lbl_Feuille8_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Lbl_Feuille20.DoubleClick
         gChampsAModifier = sChampsFeuille(CInt(Mid(Lbl_Feuille20.Name, 12, 2)))
         Call ModifierEnreg()
     End Sub
@@ -405,21 +405,21 @@ Partial Public Class Frm_Facturation
         Call ModifierEnreg()
     End Sub
 
-    Private Sub Lbl_Feuille10_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Lbl_Feuille10_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Lbl_Feuille19.DoubleClick
         gChampsAModifier = sChampsFeuille(CInt(Mid(Lbl_Feuille19.Name, 12, 2)))
         Call ModifierEnreg()
     End Sub
-    Private Sub Lbl_Feuille11_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Lbl_Feuille11_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Lbl_Feuille13.DoubleClick
         gChampsAModifier = sChampsFeuille(CInt(Mid(Lbl_Feuille13.Name, 12, 2)))
         Call ModifierEnreg()
     End Sub
 
-    Private Sub Lbl_Feuille12_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Lbl_Feuille12_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Lbl_Feuille14.DoubleClick
         gChampsAModifier = sChampsFeuille(CInt(Mid(Lbl_Feuille14.Name, 12, 2)))
         Call ModifierEnreg()
     End Sub
 
-    Private Sub Lbl_Feuille13_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Lbl_Feuille13_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Lbl_Feuille15.DoubleClick
         gChampsAModifier = sChampsFeuille(CInt(Mid(Lbl_Feuille15.Name, 12, 2)))
         Call ModifierEnreg()
     End Sub
@@ -434,12 +434,12 @@ Partial Public Class Frm_Facturation
         Call ModifierEnreg()
     End Sub
 
-    Private Sub Lbl_Feuille16_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Lbl_Feuille16_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Lbl_Feuille16.DoubleClick
         gChampsAModifier = sChampsFeuille(CInt(Mid(Lbl_Feuille16.Name, 12, 2)))
         Call ModifierEnreg()
     End Sub
 
-    Private Sub Lbl_Feuille17_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Lbl_Feuille17_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Lbl_Feuille17.DoubleClick
         gChampsAModifier = sChampsFeuille(CInt(Mid(Lbl_Feuille17.Name, 12, 2)))
         Call ModifierEnreg()
     End Sub

@@ -18,13 +18,13 @@ Partial Public Class Frm_Facturation
         ModifierEnreg()
     End Sub
 
-    Private Sub Lbl_Feuille25_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Lbl_Feuille25_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Lbl_Feuille25.DoubleClick
         ' Same scheme: "25" from Lbl_Feuille25 selects sChampsFeuille(25).
         gChampsAModifier = sChampsFeuille(Mid(Lbl_Feuille25.Name, 12, 2))
         ModifierEnreg()
     End Sub
 
-    Private Sub Lbl_Feuille26_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Lbl_Feuille26_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Lbl_Feuille26.DoubleClick
         ' Same scheme: "26" from Lbl_Feuille26 selects sChampsFeuille(26).
         gChampsAModifier = sChampsFeuille(Mid(Lbl_Feuille26.Name, 12, 2))
         ModifierEnreg()
@@ -122,7 +122,7 @@ Partial Public Class Frm_Facturation
 
     End Sub
 
-    Private Sub btnQuitter_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btnQuitter_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnQuitter.Click
         Me.Close()
     End Sub
 
@@ -191,12 +191,12 @@ Partial Public Class Frm_Facturation
 
     End Sub
 
-    Private Sub btnModifierAJUS_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnModifierAJUS_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnModifierAJUS.Click
         ModifierAJ()
     End Sub
 
     '======= Procedure permettant d'ajouter un poste dans le DataGridView =====
-    Private Sub btnAjouterAJUS_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnAjouterAJUS_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAjouterAJUS.Click
         AjouterAJ()
 
     End Sub
@@ -215,14 +215,14 @@ Partial Public Class Frm_Facturation
 
     End Sub
 
-    Private Sub DataGridViewAjustements_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub DataGridViewAjustements_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridViewAjustements.CellDoubleClick
 
         ModifierAJ()
 
     End Sub
 
     '======= Procedure permettant de supprimer plusieurs postes dans la DataGridView =====
-    Private Sub btnSupprimerAJUS_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnSupprimerAJUS_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSupprimerAJUS.Click
 
         Dim Msgbox_Mess As String
 
@@ -319,7 +319,7 @@ Partial Public Class Frm_Facturation
         End If
     End Sub
 
-    Private Sub DataGridView1_Sorted(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub DataGridView1_Sorted(ByVal sender As Object, ByVal e As EventArgs) Handles DataGridView1.Sorted
         RefreshCouleurGrid()
     End Sub
 

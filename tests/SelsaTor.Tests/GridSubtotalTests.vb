@@ -1,6 +1,5 @@
 Imports TenTec.Windows.iGridLib
 
-' Out of the test build until iGSubtotalManager.vb is in the program's (it reads frm_Projets, issue 12).
 Public Class GridSubtotalTests
 
     ' Two groups, as Frm_Projets and Frm_Facturation group their time lines by activity.

@@ -701,7 +701,8 @@ Public Class Frm_FacturationFinalisation
 
                     ' This call must come before the insert. It refills the amount labels and the
                     ' p tax fields for this row's group, which the INSERT below reads. It also
-                    ' leaves sReqSelFacture pointing at this row.
+                    ' leaves sReqSelFacture pointing at this row. The taxes follow this row's client.
+                    Me.lNoSeqClientEnCours = CLng(IGridFactures.Rows(i).Cells("NoSeqClient").Value)
                     CalculMontants(IGridFactures.Rows(i).Cells("ColNoSeq").Value)
 
                     LectureFBReader(drTheDataReader, "SELECT CLContact, CLTel1, CLTel2, CLFax, CLCourriel, CLNom FROM Clients WHERE clNoSeq = " & IGridFactures.Rows(i).Cells("NoSeqClient").Value.ToString, mConn2)

@@ -49,13 +49,10 @@ Public Class Frm_FacturationModif
             Me.Text = ml_string(2039, "Modification de facture")
             FillLblAff_Feuille()
             LoadDataFeuille()
+            SetFocusControle()
 
         End If
 
-    End Sub
-
-    Private Sub Frm_FacturationModif_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
-        SetFocusControle()
     End Sub
 
     'Placer le focus sur le champ double-cliqué
@@ -64,7 +61,7 @@ Public Class Frm_FacturationModif
             If String.Equals(sChampsEditable(i), gChampsAModifier, StringComparison.OrdinalIgnoreCase) Then
                 Dim ctl As Control = RetControleChamps(i)
                 If TypeOf ctl Is TextBox Then CType(ctl, TextBox).SelectAll()
-                ctl.Focus()
+                Me.ActiveControl = ctl
                 Exit For
             End If
         Next

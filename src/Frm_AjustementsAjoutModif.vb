@@ -7,7 +7,7 @@ Public Class Frm_AjustementsAjoutModif
 
 #Region "Variables"
 
-    Private FeuilleAppelante As New Frm_Facturation
+    Private FeuilleAppelante As New Frm_Departements
     'Numéro de séquence potentiel qui sera utilisé pour un enregistrement
     Private NouvNoSeq As Integer = 0
 

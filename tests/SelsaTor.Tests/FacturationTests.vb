@@ -14,6 +14,7 @@ Public Class FacturationTests
         Dim db As New TestDatabase
         gsServeurDBase = TestDatabase.Serveur : sCheminData = db.Dossier : sCheminApp = db.Dossier
         gs20EtatFacture1 = "1" : gs21EtatFacture2 = "1" : gs22EtatFacture3 = "1" : gs23EtatFacture4 = "1" : gs24EtatFacture5 = "1"
+        g31RappFactureImpDetailMDO = 0 : g32RappFactureImpDetailDEP = 0 : g33RappFactureImpDetailAJU = 0 : g38RappFactureImpDetailPIECES = 0
         For Each req In {
             "UPDATE ReglesCompil SET rcTaxe1 = 5, rcTaxe2 = 9.5, rcProchainNoFacture = 1500, rcLabelEtatFacture1 = 'Ouverte', rcLabelEtatFacture2 = 'Envoyée', rcLabelEtatFacture3 = 'Payée', rcLabelEtatFacture4 = 'En retard', rcLabelEtatFacture5 = 'Annulée'",
             "INSERT INTO TypeProjets (tpNoSeq, tpDescrAbr, tpDescription, tpDescrCode0, tpCode0TauxFacturation) VALUES (1, 'SO', 'Soudure', 'Soudure', 50)",
@@ -89,7 +90,7 @@ Public Class FacturationTests
     ' Two invoices of Acier Nord (1400, open, with time, an expense, a part and an adjustment; 1401,
     ' sent) and one of Bois Sud (1402, paid).
     Private Shared Sub Factures()
-        ExecuteQuery("INSERT INTO Factures (faNumero, faDate, faEtat, faNoClient, faTaxe1, faTaxe2, faCLNom, faVendantTemps, faVendantDepenses, faVendantPiecesProjets, faTerm) VALUES (1400, '2024-06-30', 0, 1, 5, 9.5, 'Acier Nord', 300, 40, 20, 'Net 30')")
+        ExecuteQuery("INSERT INTO Factures (faNumero, faDate, faEtat, faNoClient, faTaxe1, faTaxe2, faCLNom, faVendantTemps, faVendantDepenses, faVendantPiecesProjets, faTerm) VALUES (1400, '2024-06-30', 0, 1, 5, 9.5, 'Acier Nord', 250, 40, 20, 'Net 30')")
         ExecuteQuery("INSERT INTO Factures (faNumero, faDate, faEtat, faNoClient, faTaxe1, faTaxe2, faCLNom, faVendantTemps) VALUES (1401, '2024-06-30', 1, 1, 5, 9.5, 'Acier Nord', 50)")
         ExecuteQuery("INSERT INTO Factures (faNumero, faDate, faEtat, faNoClient, faNoProjet, faTaxe1, faTaxe2, faCLNom, faVendantTemps) VALUES (1402, '2024-06-30', 2, 2, 3, 0, 9.5, 'Bois Sud', 200)")
         ExecuteQuery("UPDATE EnregTemps SET etNoFacture = 1 WHERE etNoSeq IN (1, 2)")
@@ -120,7 +121,7 @@ Public Class FacturationTests
 
             Choisir(f, Numeros(f).IndexOf("1400"))
             Assert.Equal({"1400", "Ouverte", "Acier Nord", "Québec"}, {f.Lbl_Feuille0.Text, f.Lbl_Feuille2.Text, f.Lbl_Feuille13.Text, f.Lbl_Feuille9.Text})
-            Assert.Equal(Format(385D, "c2"), f.Lbl_Feuille26.Text)
+            Assert.Equal(Format(335D, "c2"), f.Lbl_Feuille26.Text)
             Dim tempsFactures = (From i In Enumerable.Range(0, f.IGridTEMPS.Rows.Count) Let r = f.IGridTEMPS.Rows(i)
                                  Where r.Type = TenTec.Windows.iGridLib.iGRowType.Normal AndAlso Not iGSubtotalManager.IsSubtotal(r)
                                  Select CInt(r.Cells(12).Value)).OrderBy(Function(n) n)
@@ -167,7 +168,7 @@ Public Class FacturationTests
         End Try
     End Sub
 
-    ' Invoice 1400: lines 385.00; taxes 7 % then 9.5 % on the subtotal plus tax 1.
+    ' Invoice 1400: lines 335.00; taxes 7 % then 9.5 % on the subtotal plus tax 1.
     <Fact>
     Public Sub LesTauxDeTaxesDUneFactureSeChangentDepuisSesLibellesEtRefontSonTotal()
         Donnees()
@@ -187,7 +188,7 @@ Public Class FacturationTests
             Assert.Equal(Format(7.0, "n1"), f.Lbl_Feuille23.Text)
             Dim ligne = f.DataGridView1.SelectedRows(0)
             Assert.Equal("1400", CStr(ligne.Cells(0).Value))
-            Assert.Equal(385 + 26.95 + (385 + 26.95) * 0.095, CDbl(ligne.Cells(11).Value), 6)
+            Assert.Equal(335 + 23.45 + (335 + 23.45) * 0.095, CDbl(ligne.Cells(11).Value), 6)
         Finally
             Fermer()
         End Try
@@ -335,6 +336,36 @@ Public Class FacturationTests
             Assert.Equal(ml_string(2038), r.Messages.Single())
             Assert.Equal(3, CInt(Valeur("SELECT COUNT(*) FROM Factures")))
             Assert.Equal(1503, CInt(Valeur("SELECT rcProchainNoFacture FROM ReglesCompil")))
+        Finally
+            Fermer()
+        End Try
+    End Sub
+
+    ' Invoice 1400 with every detail shown: its time, part, expense and adjustment lines, then
+    ' 335.00, 5 % and 9.5 % of it, and their total.
+    <Fact>
+    Public Sub LaFactureImprimeeTientSesLignesSesTaxesEtSonTotal()
+        Donnees()
+        Factures()
+        Try
+            Dim f = Ouvrir()
+            Choisir(f, "1400")
+            For Each c In {f.chkAffDetailMDO, f.chkAffDetailDEP, f.chkAffDetailPIECES, f.chkAffDetailAJU}
+                Invoquer(c, "OnClick", EventArgs.Empty)
+            Next
+            Dim fichier = IO.Path.Combine(IO.Path.GetTempPath(), "SelsaTor-XR_Facture.txt")
+            IO.File.Delete(fichier)
+            f.btnPrint.PerformClick()
+            Dim texte = IO.File.ReadAllText(fichier)
+            For Each attendu In {"1400", "Acier Nord", "Net 30", "Atelier", "B-10 - Boulon", "Essence", "Transport",
+                                 Format(250D, "c"), Format(335D, "c"), "TPS (" & Format(5, "n1") & "%)", Format(16.75D, "c"), Format(31.83D, "c"), Format(383.58D, "c")}
+                Assert.Contains(attendu, texte)
+            Next
+            Assert.Equal(1, g31RappFactureImpDetailMDO)
+
+            f.btnShow.PerformClick()
+            Dim apercu = Application.OpenForms.Cast(Of Form).Single(Function(x) x.Text = "XR_Facture")
+            Assert.Contains(Format(383.58D, "c"), apercu.Controls(0).Text)
         Finally
             Fermer()
         End Try

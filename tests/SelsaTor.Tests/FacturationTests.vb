@@ -371,4 +371,28 @@ Public Class FacturationTests
         End Try
     End Sub
 
+    ' Read-only access (gNA_Facturation 2): no add, modify or delete, nor the edit by double-click.
+    <Fact>
+    Public Sub EnLectureSeuleAucuneFactureNeSeModifie()
+        Donnees()
+        Factures()
+        gNA_Facturation = 2
+        Try
+            Dim f = Ouvrir()
+            Assert.False(f.btnAjouter.Enabled Or f.btnModifier.Enabled Or f.btnSupprimer.Enabled)
+            Choisir(f, "1400")
+            Dim ouvertes = 0
+            Using New Repondeur().Sur("Frm_FacturationModif", Sub(d)
+                                                                   ouvertes += 1
+                                                                   d.Close()
+                                                               End Sub)
+                Invoquer(f.Lbl_Feuille5, "OnDoubleClick", EventArgs.Empty)
+            End Using
+            Assert.Equal(0, ouvertes)
+        Finally
+            gNA_Facturation = 3
+            Fermer()
+        End Try
+    End Sub
+
 End Class

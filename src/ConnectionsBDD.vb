@@ -45,12 +45,13 @@ Module ConnectionsBDD
     End Property
 
     ''' <summary>
-    ''' Ouvre cn au besoin. Une connexion absente est créée, une ConnectionString vide reçoit
-    ''' ConnStr; une connexion donnée avec sa propre chaîne (Excel) la garde.
+    ''' Ouvre cn au besoin. Une connexion absente est créée, une ConnectionString vide ou celle,
+    ''' fermée, d'une base Firebird reçoit ConnStr (le serveur ou le dossier a pu changer); une
+    ''' connexion donnée avec sa propre chaîne (Excel) la garde.
     ''' </summary>
     Private Sub OuvrirConnexion(ByRef cn As OleDbConnection)
         If cn Is Nothing Then cn = New OleDbConnection(ConnStr)
-        If cn.ConnectionString = "" Then cn.ConnectionString = ConnStr
+        If cn.ConnectionString = "" OrElse (cn.State <> ConnectionState.Open AndAlso cn.ConnectionString.StartsWith("Provider=Firebird")) Then cn.ConnectionString = ConnStr
         If cn.State <> ConnectionState.Open Then cn.Open()
     End Sub
 

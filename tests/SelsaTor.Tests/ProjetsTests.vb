@@ -15,6 +15,8 @@ Public Class ProjetsTests
     Public Sub New()
         gsServeurDBase = TestDatabase.Serveur : sCheminData = db.Dossier : sCheminApp = db.Dossier
         ChargerReglesCompil()
+        ' Security off: every right, whatever a test before left.
+        gNA_Projets = 3 : gNA_Couts = 3 : gNA_Rapports = 3
         ExecuteQuery("INSERT INTO Clients (clNom, clAdresse, clVille) VALUES ('Alpha', '12 rue Haute', 'Laval')")
         ExecuteQuery("INSERT INTO TypeProjets (tpDescrAbr, tpDescription, tpCodeActif, tpDescrCode0, tpDescrCode1) VALUES ('TP', 'Toiture', 1, 'Pose', 'Coupe')")
     End Sub

@@ -604,4 +604,16 @@ Public Class ProjetsTests
         Assert.Equal(3, f.dgvPiecesProjets.Rows.Count)
     End Sub
 
+    <Fact>
+    Public Sub LaFacturationSOuvreDepuisUnProjetFactureALaLigne()
+        Dim f = Projets()
+        Dim projet = AjouterProjet(f, "Toit neuf")
+        ExecuteQuery("INSERT INTO Factures (faNumero, faDate, faEtat, faNoClient, faNoProjet, faClNom, faVendantTemps) VALUES (1400, '2024-06-30', 0, 1, " & projet & ", 'Alpha', 250)")
+        Assert.False(f.btnGenererFacture.Visible)
+        f.btnAccesFacturation.PerformClick()
+        Dim facturation = Application.OpenForms.OfType(Of Frm_Facturation).Single()
+        Assert.True(facturation.Visible)
+        Assert.Contains("1400", facturation.DataGridView1.Rows.Cast(Of DataGridViewRow).Select(Function(r) Convert.ToString(r.Cells(0).Value)))
+    End Sub
+
 End Class

@@ -72,12 +72,12 @@ Public Class ProjetsTests
     ''' <summary>Adds a project through Ajouter and its dialog; returns its key.</summary>
     Private Shared Function AjouterProjet(f As Frm_Projets, description As String, Optional client As Action(Of Frm_ProjetsAjoutModif) = Nothing) As Integer
         Using r = New Repondeur().Sur("Frm_ProjetsAjoutModif", Sub(d)
-                                                                 With CType(d, Frm_ProjetsAjoutModif)
-                                                                     If client IsNot Nothing Then client(d)
-                                                                     .Txt_Feuille2.Text = description
-                                                                     .btnEnregistrer.PerformClick()
-                                                                 End With
-                                                             End Sub)
+            With CType(d, Frm_ProjetsAjoutModif)
+                If client IsNot Nothing Then client(d)
+                .Txt_Feuille2.Text = description
+                .btnEnregistrer.PerformClick()
+            End With
+        End Sub)
             f.btnAjouter.PerformClick()
         End Using
         Return CInt(Valeur("SELECT MAX(pjNoSeq) FROM Projets"))
@@ -88,26 +88,28 @@ Public Class ProjetsTests
         ExecuteQuery("UPDATE ReglesCompil SET rcCompteNoProjet = 41")
         Dim f = Projets()
         ' The first one for a client made on the spot, the second for one picked in the client list.
+        Dim vu As String = Nothing
         Dim premier = AjouterProjet(f, "Toit neuf", Sub(d)
-                                                        Using r = New Repondeur().Sur("Frm_ClientsAjoutModif", Sub(c)
-                                                                                                                   CType(c, Frm_ClientsAjoutModif).Txt_Feuille0.Text = "Beta"
-                                                                                                                   CType(c, Frm_ClientsAjoutModif).btnEnregistrer.PerformClick()
-                                                                                                               End Sub)
-                                                            d.btnAjoutClient.PerformClick()
-                                                        End Using
-                                                        Assert.Equal("Beta", d.ComboBox4.Text)
-                                                    End Sub)
+            Using r = New Repondeur().Sur("Frm_ClientsAjoutModif", Sub(c)
+                CType(c, Frm_ClientsAjoutModif).Txt_Feuille0.Text = "Beta"
+                CType(c, Frm_ClientsAjoutModif).btnEnregistrer.PerformClick()
+            End Sub)
+                d.btnAjoutClient.PerformClick()
+            End Using
+            vu = d.ComboBox4.Text
+        End Sub)
+        Assert.Equal("Beta", vu)
         Dim second = AjouterProjet(f, "Mur est", Sub(d)
-                                                     Using r = New Repondeur().Sur("Frm_Clients", Sub(c)
-                                                                                                      With CType(c, Frm_Clients)
-                                                                                                          Cliquer(.DataGridView1, .DataGridView1.Rows.Cast(Of DataGridViewRow).First(Function(x) CStr(x.Cells(0).Value) = "Alpha").Index)
-                                                                                                          .btnOK.PerformClick()
-                                                                                                      End With
-                                                                                                  End Sub)
-                                                         d.ComboBox4.SelectedIndex = 1
-                                                         d.Button1.PerformClick()
-                                                     End Using
-                                                 End Sub)
+            Using r = New Repondeur().Sur("Frm_Clients", Sub(c)
+                With CType(c, Frm_Clients)
+                    Cliquer(.DataGridView1, .DataGridView1.Rows.Cast(Of DataGridViewRow).First(Function(x) CStr(x.Cells(0).Value) = "Alpha").Index)
+                    .btnOK.PerformClick()
+                End With
+            End Sub)
+                d.ComboBox4.SelectedIndex = 1
+                d.Button1.PerformClick()
+            End Using
+        End Sub)
         Assert.Equal({"Toit neuf|Beta", "Mur est|Alpha"}, TableDe("SELECT pjDescription, clNom FROM Projets JOIN Clients ON pjNoClient = clNoSeq ORDER BY pjNoSeq"))
         Assert.Equal({42, 43}, {CInt(Valeur("SELECT pjNoProjet FROM Projets WHERE pjNoSeq = " & premier)), CInt(Valeur("SELECT pjNoProjet FROM Projets WHERE pjNoSeq = " & second))})
         Assert.Equal(43, CInt(Valeur("SELECT rcCompteNoProjet FROM ReglesCompil")))
@@ -116,14 +118,15 @@ Public Class ProjetsTests
 
         ' Modify: the new text reaches the row and the sheet.
         Using r = New Repondeur().Sur("Frm_ProjetsAjoutModif", Sub(d)
-                                                                 With CType(d, Frm_ProjetsAjoutModif)
-                                                                     Assert.Equal("Mur est", .Txt_Feuille2.Text)
-                                                                     .Txt_Feuille2.Text = "Mur ouest"
-                                                                     .btnEnregistrer.PerformClick()
-                                                                 End With
-                                                             End Sub)
+            With CType(d, Frm_ProjetsAjoutModif)
+                vu = .Txt_Feuille2.Text
+                .Txt_Feuille2.Text = "Mur ouest"
+                .btnEnregistrer.PerformClick()
+            End With
+        End Sub)
             f.btnModifier.PerformClick()
         End Using
+        Assert.Equal("Mur est", vu)
         Assert.Equal("Mur ouest", f.Lbl_Feuille4.Text)
 
         ' Search on the description.
@@ -153,26 +156,26 @@ Public Class ProjetsTests
     ''' <summary>An expense through Frm_DEPAjoutModif: its totals come from the quantity and unit prices.</summary>
     Private Shared Sub AjouterDepense(f As Frm_Projets, description As String, qte As String, coutUn As String, vendantUn As String)
         Using r = New Repondeur().Sur("Frm_DEPAjoutModif", Sub(d)
-                                                             With CType(d, Frm_DEPAjoutModif)
-                                                                 .Txt_Feuille1.Text = description
-                                                                 .Txt_Feuille6.Text = qte
-                                                                 .Txt_Feuille7.Text = coutUn
-                                                                 .Txt_Feuille8.Text = vendantUn
-                                                                 .btnEnregistrer.PerformClick()
-                                                             End With
-                                                         End Sub)
+            With CType(d, Frm_DEPAjoutModif)
+                .Txt_Feuille1.Text = description
+                .Txt_Feuille6.Text = qte
+                .Txt_Feuille7.Text = coutUn
+                .Txt_Feuille8.Text = vendantUn
+                .btnEnregistrer.PerformClick()
+            End With
+        End Sub)
             f.btnAjouterDEP.PerformClick()
         End Using
     End Sub
 
     Private Shared Sub AjouterRevenu(f As Frm_Projets, description As String, montant As String)
         Using r = New Repondeur().Sur("Frm_REVAjoutModif", Sub(d)
-                                                             With CType(d, Frm_REVAjoutModif)
-                                                                 .Txt_Feuille1.Text = description
-                                                                 .Txt_Feuille3.Text = montant
-                                                                 .btnEnregistrer.PerformClick()
-                                                             End With
-                                                         End Sub)
+            With CType(d, Frm_REVAjoutModif)
+                .Txt_Feuille1.Text = description
+                .Txt_Feuille3.Text = montant
+                .btnEnregistrer.PerformClick()
+            End With
+        End Sub)
             f.btnAjouterREV.PerformClick()
         End Using
     End Sub
@@ -208,7 +211,7 @@ Public Class ProjetsTests
         Assert.Equal(FormatCurrency(750.5, 2), f.Lbl_TotalREV.Text)
 
         ' Cost, invoiced, to invoice and profit of labour, expenses and parts, then their totals.
-        f.RefreshFeuille()
+        Cliquer(f.DataGridView1, 0)
         Assert.Equal(Argent(150, 35, 0, 185), Montants(f.Lbl_CoutMDO, f.Lbl_CoutDEP, f.Lbl_CoutPIECES, f.Lbl_GrandTotalCout))
         Assert.Equal(Argent(125, 0, 0, 125), Montants(f.Lbl_FactureMDO, f.Lbl_FactureDEP, f.Lbl_FacturePIECES, f.Lbl_GrandTotalFacture))
         Assert.Equal(Argent(260, 53, 0, 313), Montants(f.Lbl_AFacturerMDO, f.Lbl_AFacturerDEP, f.Lbl_AFacturerPIECES, f.Lbl_GrandTotalAFacturer))
@@ -224,26 +227,28 @@ Public Class ProjetsTests
             Assert.Equal({ml_string(1307, ""), ml_string(164, ""), ml_string(1308, "")}, r.Messages)
         End Using
         Cliquer(f.DataGridViewDEP, 1)
+        Dim vu As String = Nothing
         Using r = New Repondeur().Sur("Frm_DEPAjoutModif", Sub(d)
-                                                             With CType(d, Frm_DEPAjoutModif)
-                                                                 Assert.Equal("Clous", .Txt_Feuille1.Text)
-                                                                 .Txt_Feuille6.Text = "4"
-                                                                 .btnEnregistrer.PerformClick()
-                                                             End With
-                                                         End Sub)
+            With CType(d, Frm_DEPAjoutModif)
+                vu = .Txt_Feuille1.Text
+                .Txt_Feuille6.Text = "4"
+                .btnEnregistrer.PerformClick()
+            End With
+        End Sub)
             f.btnModifierDEP.PerformClick()
         End Using
+        Assert.Equal("Clous", vu)
         Assert.Equal({"Bardeaux|30|45", "Clous|10|16"}, TableDe("SELECT depDescription, depMontant, depVendant FROM Depenses ORDER BY depNoSeq"))
         Assert.Equal(Argent(45, 16), Montants(f.Lbl_FactureDEP, f.Lbl_AFacturerDEP))
 
         ' Revenues: modify the second, delete the first.
         Cliquer(f.DataGridViewREV, 1)
         Using r = New Repondeur().Sur("Frm_REVAjoutModif", Sub(d)
-                                                             With CType(d, Frm_REVAjoutModif)
-                                                                 .Txt_Feuille3.Text = "300"
-                                                                 .btnEnregistrer.PerformClick()
-                                                             End With
-                                                         End Sub)
+            With CType(d, Frm_REVAjoutModif)
+                .Txt_Feuille3.Text = "300"
+                .btnEnregistrer.PerformClick()
+            End With
+        End Sub)
             f.btnModifierREV.PerformClick()
         End Using
         Cliquer(f.DataGridViewREV, 0)
@@ -295,14 +300,14 @@ Public Class ProjetsTests
         f.TabControl1.SelectedTab = f.TabPage6
         Cocher(f.Chk_PrintMDO)
         Using r = New Repondeur().Sur("Frm_CompilTemps", Sub(d)
-                                                           With CType(d, Frm_CompilTemps)
-                                                               .DataGridView1.SelectAll()
-                                                               .ChkBoxActivite2.Checked = False
-                                                               .DTPickPer1.Value = #3/1/2024#
-                                                               .DTPickPer2.Value = #3/31/2024#
-                                                               .btnOK.PerformClick()
-                                                           End With
-                                                       End Sub)
+            With CType(d, Frm_CompilTemps)
+                .DataGridView1.SelectAll()
+                .ChkBoxActivite2.Checked = False
+                .DTPickPer1.Value = #3/1/2024#
+                .DTPickPer2.Value = #3/31/2024#
+                .btnOK.PerformClick()
+            End With
+        End Sub)
             f.btnDetailTemps.PerformClick()
         End Using
         Assert.Equal({"Pose|Ana Roy|2.5"}, LignesTemps(f).Where(Function(l) Not l.StartsWith("*") AndAlso l <> "||"))
@@ -316,18 +321,14 @@ Public Class ProjetsTests
     End Sub
 
     ''' <summary>
-    ''' The platform's default program, as the shell finds it (xdg-open on the PATH): this one writes
-    ''' what it was asked to open into ouverts.txt beside it. Returns that file.
+    ''' The platform's default program, as it is found (xdg-open on the PATH): this one, first on the
+    ''' PATH until the test puts it back, writes what it is asked to open into the file returned.
     ''' </summary>
-    Private Shared Function ProgrammeParDefaut() As String
-        Dim dossier = IO.Path.Combine(IO.Path.GetTempPath(), "selsator-xdg-" & Process.GetCurrentProcess().Id.ToString)
-        Dim ouverts = IO.Path.Combine(dossier, "ouverts.txt")
-        If Not IO.Directory.Exists(dossier) Then
-            IO.Directory.CreateDirectory(dossier)
-            IO.File.WriteAllText(IO.Path.Combine(dossier, "xdg-open"), "#!/bin/sh" & vbLf & "echo ""$1"" >> '" & ouverts & "'" & vbLf)
-            Process.Start("chmod", "+x " & IO.Path.Combine(dossier, "xdg-open")).WaitForExit()
-            Environment.SetEnvironmentVariable("PATH", dossier & ":" & Environment.GetEnvironmentVariable("PATH"))
-        End If
+    Private Function ProgrammeParDefaut() As String
+        Dim ouverts = IO.Path.Combine(db.Dossier, "ouverts.txt")
+        IO.File.WriteAllText(IO.Path.Combine(db.Dossier, "xdg-open"), "#!/bin/sh" & vbLf & "echo ""$1"" >> '" & ouverts & "'" & vbLf)
+        Process.Start("chmod", "+x " & IO.Path.Combine(db.Dossier, "xdg-open")).WaitForExit()
+        Environment.SetEnvironmentVariable("PATH", db.Dossier & ":" & Environment.GetEnvironmentVariable("PATH"))
         IO.File.WriteAllText(ouverts, "")
         Return ouverts
     End Function
@@ -342,7 +343,15 @@ Public Class ProjetsTests
 
     <Fact>
     Public Sub PhotosDocumentsEtAdresseSOuvrentAvecLeProgrammeParDefaut()
-        Dim journal = ProgrammeParDefaut()
+        Dim chemin = Environment.GetEnvironmentVariable("PATH")
+        Try
+            OuvrirAvecLeProgrammeParDefaut(ProgrammeParDefaut())
+        Finally
+            Environment.SetEnvironmentVariable("PATH", chemin)
+        End Try
+    End Sub
+
+    Private Sub OuvrirAvecLeProgrammeParDefaut(journal As String)
         Dim photo = IO.Path.Combine(db.Dossier, "toit.png"), devis = IO.Path.Combine(db.Dossier, "devis.pdf")
         Using b As New Bitmap(4, 4) : b.Save(photo) : End Using
         IO.File.WriteAllText(devis, "%PDF")
@@ -350,28 +359,30 @@ Public Class ProjetsTests
         AjouterProjet(f, "Toit neuf")
 
         f.TabControl1.SelectedTab = f.TabPage4
+        Dim apercu As Image = Nothing
         Using r = New Repondeur().Sur("Frm_ImagesAjoutModif", Sub(d)
-                                                                With CType(d, Frm_ImagesAjoutModif)
-                                                                    .Txt_Feuille1.Text = "Avant"
-                                                                    .Txt_Feuille2.Text = photo
-                                                                    Assert.NotNull(.PictureBox4.Image)
-                                                                    .btnEnregistrer.PerformClick()
-                                                                End With
-                                                            End Sub)
+            With CType(d, Frm_ImagesAjoutModif)
+                .Txt_Feuille1.Text = "Avant"
+                .Txt_Feuille2.Text = photo
+                apercu = .PictureBox4.Image
+                .btnEnregistrer.PerformClick()
+            End With
+        End Sub)
             f.btnAjouterImage.PerformClick()
         End Using
+        Assert.NotNull(apercu)
         Cliquer(f.DataGridViewImages, 0)
         f.btnOpenFileImage.PerformClick()
         Assert.Equal({photo}, Ouverts(journal))
 
         f.TabControl1.SelectedTab = f.TabPage5
         Using r = New Repondeur().Sur("Frm_DocumentsAjoutModif", Sub(d)
-                                                                   With CType(d, Frm_DocumentsAjoutModif)
-                                                                       .Txt_Feuille1.Text = "Devis"
-                                                                       .Txt_Feuille2.Text = devis
-                                                                       .btnEnregistrer.PerformClick()
-                                                                   End With
-                                                               End Sub)
+            With CType(d, Frm_DocumentsAjoutModif)
+                .Txt_Feuille1.Text = "Devis"
+                .Txt_Feuille2.Text = devis
+                .btnEnregistrer.PerformClick()
+            End With
+        End Sub)
             f.btnAjouterDocuments.PerformClick()
         End Using
         Cliquer(f.DataGridViewDocuments, 0)
@@ -506,14 +517,14 @@ Public Class ProjetsTests
         SaisirTemps(projet, "0, '2024-03-04 08:00', '2024-03-04 10:30', 2.5, 1, 50, 125, 0")
         ' Made fixed-rate: labour 5000, parts 200, expenses 300.
         Using r = New Repondeur().Sur("Frm_ProjetsAjoutModif", Sub(d)
-                                                                 With CType(d, Frm_ProjetsAjoutModif)
-                                                                     .ChkBox7.Checked = True
-                                                                     .Txt_Feuille8.Text = "5000"
-                                                                     .Txt_Feuille9.Text = "200"
-                                                                     .Txt_Feuille10.Text = "300"
-                                                                     .btnEnregistrer.PerformClick()
-                                                                 End With
-                                                             End Sub)
+            With CType(d, Frm_ProjetsAjoutModif)
+                .ChkBox7.Checked = True
+                .Txt_Feuille8.Text = "5000"
+                .Txt_Feuille9.Text = "200"
+                .Txt_Feuille10.Text = "300"
+                .btnEnregistrer.PerformClick()
+            End With
+        End Sub)
             f.btnModifier.PerformClick()
         End Using
         Assert.True(f.btnGenererFacture.Visible)
@@ -522,13 +533,13 @@ Public Class ProjetsTests
 
         Dim proposes As String() = Nothing
         Using r = New Repondeur().Sur("Frm_FactureTauxFixeAjoutModif", Sub(d)
-                                                                         With CType(d, Frm_FactureTauxFixeAjoutModif)
-                                                                             proposes = {.Txt_Feuille6.Text, .Txt_Feuille7.Text, .Txt_Feuille8.Text}
-                                                                             .Txt_Feuille1.Text = "1001"
-                                                                             .Txt_Feuille6.Text = "2000"
-                                                                             .btnEnregistrer.PerformClick()
-                                                                         End With
-                                                                     End Sub)
+            With CType(d, Frm_FactureTauxFixeAjoutModif)
+                proposes = {.Txt_Feuille6.Text, .Txt_Feuille7.Text, .Txt_Feuille8.Text}
+                .Txt_Feuille1.Text = "1001"
+                .Txt_Feuille6.Text = "2000"
+                .btnEnregistrer.PerformClick()
+            End With
+        End Sub)
             f.btnGenererFacture.PerformClick()
         End Using
         Assert.Equal(Argent(5000, 200, 300), proposes)
@@ -548,35 +559,37 @@ Public Class ProjetsTests
         Dim projet = AjouterProjet(f, "Toit neuf")
         f.TabControl1.SelectedTab = f.tpPieces
         ' The part picked in the parts list, 10 delivered and 2 returned, at the part's own prices.
+        Dim finale As String = Nothing
         Using r = New Repondeur().Sur("Frm_PiecesProjetsAjoutModif", Sub(d)
-                                                                       With CType(d, Frm_PiecesProjetsAjoutModif)
-                                                                           Using p = New Repondeur().Sur("Frm_Pieces", Sub(l)
-                                                                                                                           With CType(l, Frm_Pieces)
-                                                                                                                               Cliquer(.DataGridView1, .DataGridView1.Rows.Cast(Of DataGridViewRow).First(Function(x) CStr(x.Cells(2).Value) = "P-2").Index)
-                                                                                                                               .btnOK.PerformClick()
-                                                                                                                           End With
-                                                                                                                       End Sub)
-                                                                               .Button1.PerformClick()
-                                                                           End Using
-                                                                           .Txt_Feuille2.Text = "10"
-                                                                           .Txt_Feuille4.Text = "2"
-                                                                           Assert.Equal(Format(8, "n2"), .Txt_QteFinale.Text)
-                                                                           .Button3.PerformClick()
-                                                                           .Button4.PerformClick()
-                                                                           .btnEnregistrer.PerformClick()
-                                                                       End With
-                                                                   End Sub)
+            With CType(d, Frm_PiecesProjetsAjoutModif)
+                Using p = New Repondeur().Sur("Frm_Pieces", Sub(l)
+                    With CType(l, Frm_Pieces)
+                        Cliquer(.DataGridView1, .DataGridView1.Rows.Cast(Of DataGridViewRow).First(Function(x) CStr(x.Cells(2).Value) = "P-2").Index)
+                        .btnOK.PerformClick()
+                    End With
+                End Sub)
+                    .Button1.PerformClick()
+                End Using
+                .Txt_Feuille2.Text = "10"
+                .Txt_Feuille4.Text = "2"
+                finale = .Txt_QteFinale.Text
+                .Button3.PerformClick()
+                .Button4.PerformClick()
+                .btnEnregistrer.PerformClick()
+            End With
+        End Sub)
             f.btnAjouterPiecesProjets.PerformClick()
         End Using
+        Assert.Equal(Format(8, "n2"), finale)
         Assert.Equal({"P-2|10|2|3|5"}, TableDe("SELECT piNumero, pipQteLivree, pipQteRetournee, pipCoutUn, pipVendantUn FROM PiecesProjets JOIN Pieces ON pipNoPieces = piNoSeq"))
         Assert.Equal(Argent(24, 40), Montants(f.Lbl_CoutPIECES, f.Lbl_AFacturerPIECES))
 
         ' Nothing returned after all.
         Cliquer(f.dgvPiecesProjets, 0)
         Using r = New Repondeur().Sur("Frm_PiecesProjetsAjoutModif", Sub(d)
-                                                                       CType(d, Frm_PiecesProjetsAjoutModif).Txt_Feuille4.Text = "0"
-                                                                       CType(d, Frm_PiecesProjetsAjoutModif).btnEnregistrer.PerformClick()
-                                                                   End Sub)
+            CType(d, Frm_PiecesProjetsAjoutModif).Txt_Feuille4.Text = "0"
+            CType(d, Frm_PiecesProjetsAjoutModif).btnEnregistrer.PerformClick()
+        End Sub)
             f.btnModifierPiecesProjets.PerformClick()
         End Using
         Assert.Equal(Argent(30, 50), Montants(f.Lbl_CoutPIECES, f.Lbl_AFacturerPIECES))
@@ -587,9 +600,9 @@ Public Class ProjetsTests
         Dim ie = SelsaTor.My.MyProject.Forms.Frm_ImportExcel
         Using r As New Repondeur()
             r.Sur("", Sub(d)
-                          ie.OpenFileDialog1.FileName = fichier
-                          d.DialogResult = DialogResult.OK
-                      End Sub)
+                ie.OpenFileDialog1.FileName = fichier
+                d.DialogResult = DialogResult.OK
+            End Sub)
             r.Sur("Frm_ImportExcel", Sub(d) d.BeginInvoke(New Action(Sub()
                                                                           ie.btnSelImage2.PerformClick()
                                                                           ie.DataGridView1.Rows(1).Cells(1).Value = "Livree"

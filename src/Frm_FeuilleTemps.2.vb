@@ -12,7 +12,7 @@ Partial Public Class Frm_FeuilleTemps
     Private Sub Frm_FeuilleTemps_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
     End Sub
-    Sub btnJourClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Sub btnJourClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
         ' The sender must be one of ListeBtnJour; IndexOf returns -1 otherwise, and label -1 does
         ' not exist.
         ClickButtonJour(ListeBtnJour.IndexOf(sender))
@@ -153,7 +153,9 @@ Partial Public Class Frm_FeuilleTemps
         With DataGridView1
             .DataSource = dtRecordset
 
-            If bMiseEnFormeVisuelle Then 'Option:  mise en forme visuelle seulement si necessaire
+            ' Mono makes new columns at each new DataSource (the hidden key column shows again):
+            ' they are laid out again too.
+            If bMiseEnFormeVisuelle Or .Columns(10).Visible Then 'Option:  mise en forme visuelle seulement si necessaire
 
                 .Columns(0).HeaderText = (MLString.ml_string(587, "Projet"))
                 .Columns(1).HeaderText = (MLString.ml_string(497, "Client"))
@@ -207,10 +209,11 @@ Partial Public Class Frm_FeuilleTemps
                 End If
             End If
 
-            ' Runs after the NoRowAPointer block, so it wins when both are given.
+            ' Runs after the NoRowAPointer block, so it wins when both are given. (Mono's
+            ' GetLastRow(None) finds no row, so the last row is taken by its index.)
             If bPointeSurDernierEnreg And .Rows.Count > 0 Then
                 .ClearSelection()
-                .Rows(.Rows.GetLastRow(DataGridViewElementStates.None)).Selected = True
+                .Rows(.Rows.Count - 1).Selected = True
             End If
 
         End With

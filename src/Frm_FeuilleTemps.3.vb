@@ -339,7 +339,8 @@ Partial Public Class Frm_FeuilleTemps
     Private Sub DataGridView1_SelectionChanged(sender As Object, e As EventArgs) Handles DataGridView1.SelectionChanged
         ' C'EST POUR DÉSELECTIONNER TOUTES LES LIGNES SAUF LA PREMIERE
 
-        If DataGridView1.RowCount > 0 Then
+        ' (Under Mono, while a new DataSource is bound, the old rows stay a moment without columns.)
+        If DataGridView1.RowCount > 0 And DataGridView1.ColumnCount > 10 Then
             ' Only the first selected row is kept; the loop starts at 1 so that row is skipped.
             For i = 1 To DataGridView1.SelectedRows.Count - 1
                 DataGridView1.SelectedRows(i).Selected = False

@@ -76,13 +76,13 @@ Public Class Frm_InputNIP
     CmdP1 = False
   End Sub
 
-  Public Sub btnLettreClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+  Public Sub btnLettreClick(ByVal sender As Object, ByVal e As System.EventArgs)
     Dim Index As Integer = ListeBtnLettre.IndexOf(CType(sender, windows.Forms.Button))
     ' Capped at 25 characters; a full field beeps and keeps its text.
     If txtRef.Text.Length < 25 Then txtRef.Text = txtRef.Text + ListeBtnLettre(Index).Text Else Beep()
   End Sub
 
-  Public Sub btnChiffreClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+  Public Sub btnChiffreClick(ByVal sender As Object, ByVal e As System.EventArgs)
     Dim Index As Integer = ListeBtnChiffre.IndexOf(CType(sender, windows.Forms.Button))
     If txtRef.Text.Length < 25 Then txtRef.Text = txtRef.Text + ListeBtnChiffre(Index).Text Else Beep()
   End Sub

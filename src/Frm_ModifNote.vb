@@ -84,7 +84,7 @@ Public Class Frm_ModifNote
         CmdP1 = False
     End Sub
 
-    Public Sub btnLettreClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Public Sub btnLettreClick(ByVal sender As Object, ByVal e As System.EventArgs)
         Dim Index As Integer
         Index = ListeBtnLettre.IndexOf(CType(sender, Button))
         ' Checked before appending, so the note stops at 500 characters only while each key's text
@@ -95,7 +95,7 @@ Public Class Frm_ModifNote
             Beep()
         End If
     End Sub
-    Public Sub btnChiffreClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Public Sub btnChiffreClick(ByVal sender As Object, ByVal e As System.EventArgs)
         Dim Index As Integer
         Index = ListeBtnChiffre.IndexOf(CType(sender, Button))
         If txtNote.Text.Length < 500 Then

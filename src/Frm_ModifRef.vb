@@ -88,7 +88,7 @@ Public Class Frm_ModifRef
         CmdP1 = False
     End Sub
 
-    Sub btnLettreClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Sub btnLettreClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
         'Remplace le clic de tous les boutons lettres
         Dim NumBtn As Integer = ListeBtnLettre.IndexOf(CType(sender, Button))
 
@@ -101,7 +101,7 @@ Public Class Frm_ModifRef
         End If
     End Sub
 
-    Sub btnChiffreClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Sub btnChiffreClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
         'Remplace le clic de tous les boutons chiffres
         Dim NumBtn As Integer = ListeBtnChiffre.IndexOf(CType(sender, Button))
 

@@ -152,7 +152,7 @@ Public Class Frm_SelProjet
     ''' The character limit is 2 for the project type and 6 for the project number. Past that limit,
     ''' the key beeps and nothing is added.
     ''' </summary>
-    Public Sub btnLettreClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Public Sub btnLettreClick(ByVal sender As Object, ByVal e As System.EventArgs)
         Dim index As Integer = ListeBtnLettre.IndexOf(sender)
         If txtTypeProjet.Text.Length < 2 Then
             txtTypeProjet.Text = txtTypeProjet.Text & ListeBtnLettre(index).Text
@@ -162,7 +162,7 @@ Public Class Frm_SelProjet
         End If
     End Sub
 
-    Public Sub btnChiffreClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Public Sub btnChiffreClick(ByVal sender As Object, ByVal e As System.EventArgs)
         Dim index As Integer = ListeBtnChiffre.IndexOf(sender)
         If txtNoProjet.Text.Length < 6 Then
             txtNoProjet.Text = txtNoProjet.Text & ListeBtnChiffre(index).Text
@@ -205,7 +205,8 @@ Public Class Frm_SelProjet
         FillDataGrid(dtsTPs, "SELECT tpDescrAbr, tpDescription, tpNoSeq FROM TypeProjets WHERE tpDescrAbr LIKE '" & Replace(txtTypeProjet.Text, "'", "''") & "%' ORDER BY tpPos")
         With DataGridViewTP
             .DataSource = dtsTPs
-            If bMiseEnFormeVisuelle = True Then
+            ' Mono makes new columns at each new DataSource (the hidden key column shows again).
+            If bMiseEnFormeVisuelle = True Or .Columns(2).Visible Then
                 .Columns(0).HeaderText = ml_string(741, "Descr. abr.")
                 .Columns(1).HeaderText = ml_string(43, "Description")
                 .Columns(0).Width = 50
@@ -262,7 +263,7 @@ Public Class Frm_SelProjet
         FillDataGrid(Tbl, "SELECT " & sChampsProjet & ", clNom, pjDescription, pjNoSeq FROM Projets JOIN Clients ON clNoSeq = pjNoClient JOIN TypeProjets ON tpNoSeq = pjNoTypeProjet WHERE pjEtat <> 2 AND pjNoTypeProjet = " & NoTypeProjetEnCours.ToString & " AND pjNoProjet LIKE '" & Replace(txtNoProjet.Text, "'", "''") & "%' ORDER BY clNom")
         With DataGridViewPJ
             .DataSource = Tbl
-            If bMiseEnFormeVisuelle = True Then
+            If bMiseEnFormeVisuelle = True Or .Columns(3).Visible Then
                 .Columns(0).HeaderText = ml_string(587, "Projet")
                 .Columns(1).HeaderText = ml_string(497, "Client")
                 .Columns(2).HeaderText = ml_string(43, "Description")
@@ -391,6 +392,8 @@ Public Class Frm_SelProjet
 
     Dim DernNoTypeProjet As Integer = 0
     Dim DernNoProjet As Integer = 0
+    ' Each opening is a new form (Frm_FeuilleTemps clears it first), so the first opening is the form's own.
+    Dim bPremierOuverture As Boolean = True
     ''' <summary>
     ''' Each time the form is shown, the buttons of GroupBoxClavier are collected by name. Their
     ''' order follows the designer's Controls order, not the alphabet, so the click handlers find a
@@ -413,7 +416,7 @@ Public Class Frm_SelProjet
                 End If
             Next
 
-            ' Click handlers are attached only on the first opening, so one key press adds one
+            ' Click handlers are attached only on the form's first opening, so one key press adds one
             ' character. The loops assume at least 26 letter buttons and 10 digit buttons were
             ' collected.
             If bPremierOuverture Then

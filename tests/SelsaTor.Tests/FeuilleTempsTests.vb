@@ -1,0 +1,180 @@
+Imports System.Reflection
+Imports SelsaTor
+
+''' <summary>
+''' The time sheet (issue 16): from the employee's photo, through the PIN and the messages, to the
+''' lines entered, saved, warned about and locked once invoiced.
+''' </summary>
+Public Class FeuilleTempsTests
+
+    Private Shared ReadOnly Forms As SelsaTor.My.MyProject.MyForms = SelsaTor.My.MyProject.Forms
+    Private erreur As Exception
+
+    ''' <summary>Shift with an 8-hour day, Marie (cost 20/h, rate 50/h), a client and two projects of two clients.</summary>
+    Private Shared Function Base(Optional nip As String = "") As TestDatabase
+        Dim db As New TestDatabase
+        gsServeurDBase = TestDatabase.Serveur
+        sCheminData = db.Dossier
+        ExecuteQuery("INSERT INTO Quarts (quNom, quHreCoupure, quJrCoupure, quGenAvertJour, quGenAvertSem) VALUES ('Jour', '00:00:00', 1, 8, 40)")
+        ExecuteQuery("INSERT INTO Employes (emNoEmpl, emPrenom, emNom, emNIP, emSalCoutant, emTauxHoraireFacturation, emNoQuart) VALUES ('007', 'Marie', 'Tremblay', '" & nip & "', 20, 50, 1)")
+        ExecuteQuery("INSERT INTO Clients (clNom, clAdresse, clVille) VALUES ('Bouchard inc.', '12 rue Principale', 'Québec')")
+        ExecuteQuery("INSERT INTO Clients (clNom) VALUES ('Gagnon')")
+        ExecuteQuery("INSERT INTO TypeProjets (tpDescrAbr, tpDescription, tpCodeActif, tpDescrCode0, tpDescrCode1, tpCode1TauxFacturation) VALUES ('CO', 'Construction', 1, 'Plans', 'Chantier', 80)")
+        ExecuteQuery("INSERT INTO Projets (pjNoProjet, pjNumero, pjDescription, pjNoClient, pjNoTypeProjet) VALUES (12, 'P-12', 'Garage', 1, 1)")
+        ExecuteQuery("INSERT INTO Projets (pjNoProjet, pjNumero, pjDescription, pjNoClient, pjNoTypeProjet) VALUES (34, 'P-34', 'Remise', 2, 1)")
+        Module1.g2HreDebutParDefaut = #8:00:00 AM#
+        Return db
+    End Function
+
+    Private Shared Function Lire(sql As String) As DataRowCollection
+        Dim dt As New DataTable
+        FillDataGrid(dt, sql)
+        Return dt.Rows
+    End Function
+
+    ''' <summary>
+    ''' What a click on the employee's photo runs (Frm_Main.PicBoxClick, Frm_Main.2.vb:192), step
+    ''' for step and through the same forms, until Frm_Main is in the build.
+    ''' </summary>
+    Private Shared Sub CliquerPhoto(noEmpl As Integer)
+        gNoEmplEnCours = noEmpl
+        Dim nip = UCase(CStr(Lire("SELECT emNIP FROM Employes WHERE emNoSeq = " & noEmpl)(0)(0)))
+        If nip.Length > 0 AndAlso gNA_FeuilleTemps = 2 Then
+            Do While Not (gNIPEnCours = nip)
+                Forms.Frm_InputNIP = Nothing
+                Forms.Frm_InputNIP.ShowDialog()
+                If gbAnnulationEntreeFeuilleTemps Then
+                    gNIPEnCours = "" : gbAnnulationEntreeFeuilleTemps = False
+                    Exit Sub
+                ElseIf gNIPEnCours <> nip Then
+                    MsgBox(ml_string(655, "Le NIP saisi est invalide!"), MsgBoxStyle.OkOnly)
+                End If
+            Loop
+        End If
+        gNIPEnCours = "" : gbAnnulationEntreeFeuilleTemps = False
+        If CInt(Lire("SELECT COUNT(mesMessage) FROM MessagesEmpl JOIN Messages ON mempNoMessage = mesNoSeq WHERE mempNoEmpl = " & noEmpl & " AND mempLu = 0")(0)(0)) > 0 Then
+            Forms.Frm_AffMessage = Nothing
+            Forms.Frm_AffMessage.ShowDialog()
+        End If
+        Forms.Frm_FeuilleTemps = Nothing
+        Forms.Frm_FeuilleTemps.ShowDialog()
+    End Sub
+
+    ''' <summary>The time sheet as the photo opens it, but left open for the test to click.</summary>
+    Private Shared Function Ouvrir(noEmpl As Integer) As Frm_FeuilleTemps
+        gNoEmplEnCours = noEmpl
+        Forms.Frm_FeuilleTemps = Nothing
+        Forms.Frm_FeuilleTemps.Show()
+        Return Forms.Frm_FeuilleTemps
+    End Function
+
+    ''' <summary>
+    ''' Acts on a dialog once its modal loop runs, so that the dialogs it opens get answered too. A
+    ''' failure closes the dialog and is thrown again by Verifier.
+    ''' </summary>
+    Private Sub Agir(f As Form, action As Action)
+        f.BeginInvoke(Sub()
+                          Try
+                              action()
+                          Catch ex As Exception
+                              erreur = ex
+                              f.Close()
+                          End Try
+                      End Sub)
+    End Sub
+
+    Private Sub Verifier()
+        If erreur IsNot Nothing Then Throw New Exception("Dans un dialogue", erreur)
+    End Sub
+
+    ''' <summary>Frm_SelProjet answers with the project typed on its keypad, Frm_SelActivite with its activity.</summary>
+    Private Function ChoisirProjet(r As Repondeur, touches As String, activite As Integer) As Repondeur
+        Return r.Sur("Frm_SelProjet", Sub(p) Agir(p, Sub()
+                                                         Dim sp = CType(p, Frm_SelProjet)
+                                                         For Each c In touches
+                                                             CType(sp.GroupBoxClavier.Controls("btnChiffre" & c), Button).PerformClick()
+                                                         Next
+                                                         sp.btnOK.PerformClick()
+                                                     End Sub)) _
+                .Sur("Frm_SelActivite", Sub(a) Agir(a, Sub()
+                                                           CType(a.Controls("RadBtnActivite" & activite), RadioButton).Checked = True
+                                                           CType(a, Frm_SelActivite).btnOK.PerformClick()
+                                                       End Sub))
+    End Function
+
+    ''' <summary>Brings the hour box to hh:mm with the +15 and -15 buttons.</summary>
+    Private Shared Sub Heure(f As Frm_FeuilleTemps, cible As String)
+        For k = 1 To 96
+            If f.txtTemps.Text = cible Then Exit Sub
+            If CDate(f.txtTemps.Text) < CDate(cible) Then f.btnPlus15.PerformClick() Else f.btnMoins15.PerformClick()
+        Next
+    End Sub
+
+    ''' <summary>A new line on the project typed, from debut to fin, saved.</summary>
+    Private Sub Ligne(f As Frm_FeuilleTemps, r As Repondeur, projet As String, debut As String, fin As String)
+        ChoisirProjet(r, projet, 1)
+        f.btnAjouter.PerformClick()
+        Verifier()
+        Heure(f, debut)
+        f.btnDebut.PerformClick()
+        Heure(f, fin)
+        f.btnFin.PerformClick()
+        f.btnEnreg.PerformClick()
+    End Sub
+
+    Private Shared Sub Evenement(c As Control, nom As String, e As EventArgs)
+        c.GetType().GetMethod(nom, BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {e.GetType()}, Nothing).Invoke(c, {e})
+    End Sub
+
+    <Fact>
+    Public Sub LaPhotoDemandeLeNipJusquAuBonMontreLesMessagesPuisLaFeuilleEnregistreUneLigne()
+        Base(nip:="ab12")
+        ExecuteQuery("INSERT INTO Messages (mesDateCreation, mesMessage) VALUES (CURRENT_TIMESTAMP, 'Réunion lundi à 8 h')")
+        ExecuteQuery("INSERT INTO MessagesEmpl (mempNoMessage, mempNoEmpl) VALUES (1, 1)")
+        Dim essais As New Queue(Of String)({"AB21", "AB12"})
+        Dim message = ""
+        gNA_FeuilleTemps = 2
+        Try
+            Using r As New Repondeur
+                r.Sur("Frm_InputNIP", Sub(n) Agir(n, Sub()
+                                                         Dim fn = CType(n, Frm_InputNIP)
+                                                         For Each c In essais.Dequeue()
+                                                             CType(fn.GroupBoxClavier.Controls(If(Char.IsDigit(c), "btnChiffre", "btnLettre") & c), Button).PerformClick()
+                                                         Next
+                                                         fn.btnOK.PerformClick()
+                                                     End Sub))
+                r.Sur("Frm_AffMessage", Sub(m) Agir(m, Sub()
+                                                           message = CType(m, Frm_AffMessage).txtMessage.Text
+                                                           CType(m, Frm_AffMessage).btnOK.PerformClick()
+                                                       End Sub))
+                ChoisirProjet(r, "", 1)
+                r.Sur("Frm_FeuilleTemps", Sub(ft) Agir(ft, Sub()
+                                                              Dim f = CType(ft, Frm_FeuilleTemps)
+                                                              Assert.Equal("007 - Marie Tremblay", f.Lbl_Empl.Text)
+                                                              f.btnAjouter.PerformClick()
+                                                              Assert.Equal({"P-12", "Chantier", "Simple"}, {f.txtNoProjet.Text, f.txtActivite.Text, f.txtFacteur.Text})
+                                                              f.btnDebut.PerformClick()
+                                                              Heure(f, "10:30")
+                                                              f.btnPlus1.PerformClick()
+                                                              f.btnMoins1.PerformClick()
+                                                              f.btnFin.PerformClick()
+                                                              Assert.Equal("02:30", f.txtDuree.Text)
+                                                              f.btnEnreg.PerformClick()
+                                                              Assert.Equal({"2.500", "2.500"}, {f.txtHresJour.Text, f.txtHresSem.Text})
+                                                              f.btnQuitter.PerformClick()
+                                                          End Sub))
+                CliquerPhoto(1)
+                Verifier()
+                Assert.Equal({"Le NIP saisi est invalide!"}, r.Messages)
+            End Using
+        Finally
+            gNA_FeuilleTemps = 4
+        End Try
+        Assert.Contains("Réunion lundi à 8 h", message)
+        Assert.Equal({1S, True}, {Lire("SELECT mempLu FROM MessagesEmpl")(0)(0), Not IsDBNull(Lire("SELECT mempDateLu FROM MessagesEmpl")(0)(0))})
+        Dim l = Lire("SELECT etNoProjets, etNoClient, etNoCodeActivite, etDuree, etDureeDix, etFacteurTemps, etCout, etVendant, etVendantSelonTauxEmpl, etDebut, etFin FROM EnregTemps")
+        Assert.Equal(1, l.Count)
+        Assert.Equal(New Object() {1, 1, 1, "02:30", 2.5D, 1D, 50D, 200D, 125D, Today.AddHours(8), Today.AddHours(10.5)}, l(0).ItemArray)
+    End Sub
+
+End Class

@@ -154,6 +154,8 @@ Partial Public Class Frm_FeuilleTemps
                 Me.DataGridView1.Rows(Me.DataGridView1.SelectedRows(0).Index - 1).Selected = True
             End If
         End If
+        ' The boxes show the line now selected, as after a click or an arrow key in the grid.
+        UpdCaseTxt()
 
     End Sub
     Private Sub btnDescendre_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnDescendre.Click
@@ -162,6 +164,7 @@ Partial Public Class Frm_FeuilleTemps
                 Me.DataGridView1.Rows(Me.DataGridView1.SelectedRows(0).Index + 1).Selected = True
             End If
         End If
+        UpdCaseTxt()
 
     End Sub
     Private Sub Frm_FeuilleTemps_Resize(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Resize

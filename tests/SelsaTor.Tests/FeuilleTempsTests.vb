@@ -1,3 +1,4 @@
+Imports System.Drawing
 Imports System.Reflection
 Imports SelsaTor
 
@@ -25,6 +26,8 @@ Public Class FeuilleTempsTests
         Module1.g2HreDebutParDefaut = #8:00:00 AM#
         Return db
     End Function
+
+    Private Shared ReadOnly CouleurRouge As Color = Color.IndianRed
 
     Private Shared Function Lire(sql As String) As DataRowCollection
         Dim dt As New DataTable
@@ -133,8 +136,11 @@ Public Class FeuilleTempsTests
         ExecuteQuery("INSERT INTO MessagesEmpl (mempNoMessage, mempNoEmpl) VALUES (1, 1)")
         Dim essais As New Queue(Of String)({"AB21", "AB12"})
         Dim message = ""
+        Dim culture = Threading.Thread.CurrentThread.CurrentCulture
         gNA_FeuilleTemps = 2
         Try
+            ' As a French user's machine runs it.
+            Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("fr-CA")
             Using r As New Repondeur
                 r.Sur("Frm_InputNIP", Sub(n) Agir(n, Sub()
                                                          Dim fn = CType(n, Frm_InputNIP)
@@ -160,7 +166,7 @@ Public Class FeuilleTempsTests
                                                               f.btnFin.PerformClick()
                                                               Assert.Equal("02:30", f.txtDuree.Text)
                                                               f.btnEnreg.PerformClick()
-                                                              Assert.Equal({"2.500", "2.500"}, {f.txtHresJour.Text, f.txtHresSem.Text})
+                                                              Assert.Equal({"2,500", "2,500"}, {f.txtHresJour.Text, f.txtHresSem.Text})
                                                               f.btnQuitter.PerformClick()
                                                           End Sub))
                 CliquerPhoto(1)
@@ -169,12 +175,123 @@ Public Class FeuilleTempsTests
             End Using
         Finally
             gNA_FeuilleTemps = 4
+            Threading.Thread.CurrentThread.CurrentCulture = culture
         End Try
         Assert.Contains("Réunion lundi à 8 h", message)
         Assert.Equal({1S, True}, {Lire("SELECT mempLu FROM MessagesEmpl")(0)(0), Not IsDBNull(Lire("SELECT mempDateLu FROM MessagesEmpl")(0)(0))})
         Dim l = Lire("SELECT etNoProjets, etNoClient, etNoCodeActivite, etDuree, etDureeDix, etFacteurTemps, etCout, etVendant, etVendantSelonTauxEmpl, etDebut, etFin FROM EnregTemps")
         Assert.Equal(1, l.Count)
         Assert.Equal(New Object() {1, 1, 1, "02:30", 2.5D, 1D, 50D, 200D, 125D, Today.AddHours(8), Today.AddHours(10.5)}, l(0).ItemArray)
+    End Sub
+
+    <Fact>
+    Public Sub UneJourneeTropLongueEtDesTempsQuiSeChevauchentSontSignalesPuisEffaces()
+        Base()
+        Dim f = Ouvrir(1)
+        Try
+            Using r As New Repondeur
+                Ligne(f, r, "", "08:00", "17:00")
+                Assert.Equal({"Trop de temps a été inscrit pour cette journée (9 hres)"}, Lire("SELECT avMessage FROM Avertissements WHERE avTypeAvert = 1").Cast(Of DataRow).Select(Function(a) a(0)))
+                ' The second line, on the other project typed on the keypad, starts before the first ends.
+                Ligne(f, r, "3", "16:00", "17:30")
+                Verifier()
+                Assert.Equal({2, 2}, {CInt(Lire("SELECT etNoProjets FROM EnregTemps WHERE etNoSeq = 2")(0)(0)), f.DataGridView1.RowCount})
+                Assert.Equal(CouleurRouge, f.DataGridView1.Rows(1).DefaultCellStyle.BackColor)
+                Dim l = Lire("SELECT avTypeAvert, avNoEnregTemps, avDateDebutPeriodeProbleme FROM Avertissements ORDER BY avTypeAvert")
+                Assert.Equal(New Object() {3S, 2, Today}, l(1).ItemArray)
+                ' Its start moved to 17:00 in the time picker opened from the grid is saved at once.
+                r.Sur("Frm_ModifHeureFeuilleTemps", Sub(h) Agir(h, Sub()
+                                                                       CType(h, Frm_ModifHeureFeuilleTemps).DateTimePicker1.Value = Today.AddHours(17)
+                                                                       CType(h, Frm_ModifHeureFeuilleTemps).btnOK.PerformClick()
+                                                                   End Sub))
+                Evenement(f.DataGridView1, "OnCellMouseUp", New DataGridViewCellMouseEventArgs(4, 1, 0, 0, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0)))
+                Evenement(f.DataGridView1, "OnCellDoubleClick", New DataGridViewCellEventArgs(4, 1))
+                Verifier()
+                Assert.Equal({Today.AddHours(17), 0.5D}, Lire("SELECT etDebut, etDureeDix FROM EnregTemps WHERE etNoSeq = 2")(0).ItemArray)
+                Assert.Equal({1S}, Lire("SELECT avTypeAvert FROM Avertissements").Cast(Of DataRow).Select(Function(a) a(0)))
+                ' Once the long line is deleted the day is back under its limit.
+                f.btnMonter.PerformClick()
+                Assert.Equal("08:00", f.txtDebut.Text)
+                f.btnSupprimer.PerformClick()
+                Assert.Equal({"Êtes-vous certain de vouloir supprimer la ligne en cours?"}, r.Messages)
+                Assert.Equal(0, Lire("SELECT avNoSeq FROM Avertissements").Count)
+                Assert.Equal({"0.500", 1}, {f.txtHresJour.Text, Lire("SELECT etNoSeq FROM EnregTemps").Count})
+            End Using
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub UneLigneFactureeNeSeModifieNiNeSeSupprime()
+        Base()
+        ExecuteQuery("INSERT INTO EnregTemps (etNoEmployes, etNoProjets, etNoClient, etNoCodeActivite, etDebut, etFin, etDuree, etDureeDix, etNoFacture) VALUES (1, 1, 1, 1, " &
+                     FormatDateDBase(Today.AddHours(8), "") & ", " & FormatDateDBase(Today.AddHours(9), "") & ", '01:00', 1, 7)")
+        Dim f = Ouvrir(1)
+        Try
+            Using r As New Repondeur
+                f.btnFacteur.PerformClick()
+                Assert.Equal("Et demi", f.txtFacteur.Text)
+                f.btnEnreg.PerformClick()
+                f.btnSupprimer.PerformClick()
+                f.btnAnnuler.PerformClick()
+                f.btnSupprimer.PerformClick()
+                Assert.Equal({"Impossible de modifier cet enregistrement car il est déjà facturé.",
+                              "Impossible de supprimer cet enregistrement car il est déjà facturé."}, r.Messages)
+            End Using
+            Dim l = Lire("SELECT COUNT(*), MAX(etFacteurTemps) FROM EnregTemps")(0)
+            Assert.Equal({1D, 1D}, {CDec(l(0)), CDec(l(1))})
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub EnModeJournalierLaDureeSeulePasseAuJourChoisiDeLaSemainePrecedente()
+        Base()
+        ExecuteQuery("UPDATE ReglesCompil SET rcModeInsertionTemps = 1")
+        Dim f = Ouvrir(1)
+        Try
+            Using r As New Repondeur
+                Assert.Equal({False, True}, {f.GroupBox1.Visible, f.GroupBox2.Visible})
+                f.btnSemPrec.PerformClick()
+                f.btnJour1.PerformClick()
+                ChoisirProjet(r, "", 0)
+                f.btnAjouter.PerformClick()
+                r.Sur("Frm_ModifHeureFeuilleTemps", Sub(h) Agir(h, Sub()
+                                                                       CType(h, Frm_ModifHeureFeuilleTemps).DateTimePicker1.Value = Today.AddHours(1.75)
+                                                                       CType(h, Frm_ModifHeureFeuilleTemps).btnOK.PerformClick()
+                                                                   End Sub))
+                f.btnAjusDuree.PerformClick()
+                f.btnEnreg.PerformClick()
+                Verifier()
+                Assert.Empty(r.Messages)
+                Assert.Equal({"N/A", "01:45", "1.750"}, {f.txtDebut.Text, f.txtDuree.Text, f.txtHresJour.Text})
+                f.btnSemSuiv.PerformClick()
+                Assert.Equal("0.000", f.txtHresSem.Text)
+            End Using
+        Finally
+            f.Close()
+        End Try
+        Dim lundi = Today.AddDays(1 - Weekday(Today) - 6)
+        Assert.Equal(New Object() {lundi, lundi, "01:45", 1.75D, 0, 1S}, Lire("SELECT etDebut, etFin, etDuree, etDureeDix, etNoCodeActivite, etModeInsertionTemps FROM EnregTemps")(0).ItemArray)
+    End Sub
+
+    <Fact>
+    Public Sub EnLectureSeuleLaFeuilleSeConsulteSansSeModifier()
+        Base()
+        ExecuteQuery("INSERT INTO EnregTemps (etNoEmployes, etNoProjets, etNoClient, etDebut, etFin, etDuree, etDureeDix) VALUES (1, 1, 1, " &
+                     FormatDateDBase(Today.AddHours(8), "") & ", " & FormatDateDBase(Today.AddHours(9), "") & ", '01:00', 1)")
+        gNA_FeuilleTemps = 3
+        Dim f = Ouvrir(1)
+        Try
+            Assert.Equal("P-12", f.txtNoProjet.Text)
+            Assert.Equal({False, False, False, False, False, False, True, True},
+                         {f.btnAjouter.Enabled, f.btnSupprimer.Enabled, f.btnDebut.Enabled, f.btnPlus15.Enabled, f.btnFacteur.Enabled, f.btnNote.Enabled, f.btnDescendre.Enabled, f.btnQuitter.Enabled})
+        Finally
+            gNA_FeuilleTemps = 4
+            f.Close()
+        End Try
     End Sub
 
 End Class

@@ -20,13 +20,15 @@ Friend NotInheritable Class Repondeur
         minuterie.Start()
     End Sub
 
-    ''' <summary>Runs the action once on each modal dialog of that name (Form.Name) that opens.</summary>
+    ''' <summary>Runs the action once each time a modal dialog of that name (Form.Name) opens.</summary>
     Public Function Sur(nomForm As String, action As Action(Of Form)) As Repondeur
         actions(nomForm) = action
         Return Me
     End Function
 
     Private Sub Repondre(sender As Object, e As EventArgs)
+        ' A dialog closed and shown again (a default instance) is acted on again.
+        vus.RemoveWhere(Function(f) Not f.Visible)
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
             If f.GetType().Name = "MessageBoxForm" Then
                 If Not f.Visible OrElse vus.Contains(f) Then Continue For

@@ -527,8 +527,8 @@ WaitApresSem:
             End If
 
 
-            ' Starting a URL opens it in the default browser.
-            System.Diagnostics.Process.Start(builder.ToString)
+            ' OuvrirPageWeb opens the URL in the default browser.
+            OuvrirPageWeb(builder.ToString)
 
         Catch ex As Exception
             MessageBox.Show(ex.Message.ToString, ml_string(1345, "Impossible d'afficher la carte"))

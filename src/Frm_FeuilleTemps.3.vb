@@ -135,8 +135,8 @@ Partial Public Class Frm_FeuilleTemps
         End Try
 
         ' Times can be edited here only in insertion mode 2, and only from the start and end
-        ' columns.
-        If (e.ColumnIndex = 4 Or e.ColumnIndex = 5) And ModeInsertionTempsEnCours = 2 Then
+        ' columns; not on a read-only sheet (gNA_FeuilleTemps 3), as its buttons.
+        If (e.ColumnIndex = 4 Or e.ColumnIndex = 5) And ModeInsertionTempsEnCours = 2 And gNA_FeuilleTemps <> 3 Then
 
             LectureFBReader(FbReaderLOC, "SELECT etDebut, etFin FROM EnregTemps WHERE etNoSeq = " & NoSeqEnregTempsEnCours, Nothing)
             FbReaderLOC.Read()

@@ -23,6 +23,7 @@ Public Class FeuilleTempsTests
         ExecuteQuery("INSERT INTO TypeProjets (tpDescrAbr, tpDescription, tpCodeActif, tpDescrCode0, tpDescrCode1, tpCode1TauxFacturation) VALUES ('CO', 'Construction', 1, 'Plans', 'Chantier', 80)")
         ExecuteQuery("INSERT INTO Projets (pjNoProjet, pjNumero, pjDescription, pjNoClient, pjNoTypeProjet) VALUES (12, 'P-12', 'Garage', 1, 1)")
         ExecuteQuery("INSERT INTO Projets (pjNoProjet, pjNumero, pjDescription, pjNoClient, pjNoTypeProjet) VALUES (34, 'P-34', 'Remise', 2, 1)")
+        ChargerReglesCompil()
         Module1.g2HreDebutParDefaut = #8:00:00 AM#
         Return db
     End Function
@@ -158,7 +159,7 @@ Public Class FeuilleTempsTests
                                                               Dim f = CType(ft, Frm_FeuilleTemps)
                                                               Assert.Equal("007 - Marie Tremblay", f.Lbl_Empl.Text)
                                                               f.btnAjouter.PerformClick()
-                                                              Assert.Equal({"P-12", "Chantier", "Simple"}, {f.txtNoProjet.Text, f.txtActivite.Text, f.txtFacteur.Text})
+                                                              Assert.Equal({"CO000012", "Chantier", "Simple"}, {f.txtNoProjet.Text, f.txtActivite.Text, f.txtFacteur.Text})
                                                               f.btnDebut.PerformClick()
                                                               Heure(f, "10:30")
                                                               f.btnPlus1.PerformClick()
@@ -285,9 +286,18 @@ Public Class FeuilleTempsTests
         gNA_FeuilleTemps = 3
         Dim f = Ouvrir(1)
         Try
-            Assert.Equal("P-12", f.txtNoProjet.Text)
+            Assert.Equal("CO000012", f.txtNoProjet.Text)
             Assert.Equal({False, False, False, False, False, False, True, True},
                          {f.btnAjouter.Enabled, f.btnSupprimer.Enabled, f.btnDebut.Enabled, f.btnPlus15.Enabled, f.btnFacteur.Enabled, f.btnNote.Enabled, f.btnDescendre.Enabled, f.btnQuitter.Enabled})
+            ' Nor does a double-click on its start time open the time picker that saves it.
+            Using r As New Repondeur
+                r.Sur("Frm_ModifHeureFeuilleTemps", Sub(h) Agir(h, Sub()
+                                                                       CType(h, Frm_ModifHeureFeuilleTemps).DateTimePicker1.Value = Today.AddHours(10)
+                                                                       CType(h, Frm_ModifHeureFeuilleTemps).btnOK.PerformClick()
+                                                                   End Sub))
+                Evenement(f.DataGridView1, "OnCellDoubleClick", New DataGridViewCellEventArgs(4, 0))
+            End Using
+            Assert.Equal(Today.AddHours(8), Lire("SELECT etDebut FROM EnregTemps")(0)(0))
         Finally
             gNA_FeuilleTemps = 4
             f.Close()

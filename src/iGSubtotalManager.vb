@@ -311,7 +311,7 @@ Public Class iGSubtotalManager
                     End If
 
                     rw.Cells(colIndices(KK)).Value = "" & ss
-                    rw.Cells(colIndices(KK)).Font = New Font(grid.Font, FontStyle.Bold)
+                    rw.Cells(colIndices(KK)).Font = New Font(frm_Projets.Lbl_Feuille0.Font, FontStyle.Bold)
                     rw.Cells(colIndices(KK)).BackColor = Color.PeachPuff
 
                     'Reset to zero

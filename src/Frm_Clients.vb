@@ -417,7 +417,8 @@ Public Class Frm_Clients
             '****************************************************************************
             '****************************************************************************
             '****************************************************************************
-            If bMiseEnFormeVisuelle Then
+            ' Mono makes new columns at each new DataSource (the hidden key column shows again).
+            If bMiseEnFormeVisuelle Or .Columns(3).Visible Then
                 '****************************************************************************
                 ' FAIRE LA MISE EN FORME DES LIGNES DU GRID
                 '****************************************************************************
@@ -460,8 +461,8 @@ Public Class Frm_Clients
                     .Columns(ix).Width = LargeurColGrid(ix)
                 Next ix
                 ' Column 3 is the fourth grid column, the one after the three sChampsGrid fields.
-                ' It holds the NoSeq that this form reads back through Cells(3). It is hidden only
-                ' when bMiseEnFormeVisuelle is True. Every fixed index 3 in this form assumes
+                ' It holds the NoSeq that this form reads back through Cells(3). It is hidden each
+                ' time the columns are laid out. Every fixed index 3 in this form assumes
                 ' NB_ChampsGrid stays 3.
                 .Columns(3).Visible = False
                 '****************************************************************************

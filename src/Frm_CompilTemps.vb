@@ -331,13 +331,14 @@ Public Class Frm_CompilTemps
         Dim tmpTable As DataTable
 
         tmpTable = New DataTable
-        ' Each call binds a new DataTable. Headers, formats and widths are applied only when
-        ' bMiseEnFormeVisuelle is True.
+        ' Each call binds a new DataTable. Headers, formats and widths are applied when
+        ' bMiseEnFormeVisuelle is True or the grid's columns are new.
         FillDataGrid(tmpTable, RetQueryGrid)
         tmpGrid = DataGridView1
         tmpGrid.DataSource = tmpTable
 
-        If bMiseEnFormeVisuelle Then
+        ' Mono makes new columns at each new DataSource (the hidden key column shows again).
+        If bMiseEnFormeVisuelle Or tmpGrid.Columns(NB_ChampsGrid).Visible Then
             ' Pour nommer les colonnes
             For X = 0 To NB_ChampsGrid - 1
                 tmpGrid.Columns(X).HeaderText = sTitreChampsGrid(X)

@@ -288,7 +288,8 @@ Public Class Frm_Departements
                 End If
             End If
 
-            If bMiseEnFormeVisuelle = True Then
+            ' Mono makes new columns at each new DataSource (the hidden key column shows again).
+            If bMiseEnFormeVisuelle = True Or .Columns(2).Visible Then
                 Dim y As Integer
                 ' Formats only the two visible columns.
                 For y = 0 To 1

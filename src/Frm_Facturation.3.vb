@@ -342,7 +342,8 @@ Partial Public Class Frm_Facturation
                 End If
             End If
 
-            If bMiseEnFormeVisuelle Then
+            ' Mono makes new columns at each new DataSource (the hidden key column shows again).
+            If bMiseEnFormeVisuelle Or .Columns(NB_ChampsGrid).Visible Then
                 ' Fourteen columns (0 to 13) match NB_ChampsGrid. sTitreChampsGrid,
                 ' sTypeChampsGrid and LargeurColGrid each need at least 14 entries.
                 For i = 0 To 13

@@ -95,7 +95,8 @@ Public Class Frm_Fournisseurs
             .Sort(.Columns(DC.Name), If(iOrdreDeTri = SortOrder.Ascending, System.ComponentModel.ListSortDirection.Ascending, System.ComponentModel.ListSortDirection.Descending))
          End If
 
-         If bMiseEnFormeVisuelle Then
+         ' Mono makes new columns at each new DataSource (the hidden key column shows again).
+         If bMiseEnFormeVisuelle Or .Columns(NB_ChampsGrid).Visible Then
             For I As Integer = 0 To NB_ChampsGrid - 1
                .Columns(I).HeaderText = sTitreChampsGrid(I)
                .Columns(I).Width = LargeurColGrid(I)

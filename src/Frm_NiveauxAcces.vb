@@ -560,7 +560,8 @@ SortirDuFor:
         ' This assumes the query puts the grid fields first, in sChampsGrid order, with the key at
         ' index 1. That key column is hidden below and read by position as Cells(1) throughout the
         ' form.
-        If bMiseEnFormeVisuelle Then
+        ' Mono makes new columns at each new DataSource (the hidden key column shows again).
+        If bMiseEnFormeVisuelle Or MyDGV.Columns(1).Visible Then
             For tmp_i = 0 To NB_ChampsGrid - 1
 
                 MyDGV.Columns(tmp_i).HeaderText = sTitreChampsGrid(tmp_i)

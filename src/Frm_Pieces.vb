@@ -146,7 +146,8 @@ Public Class Frm_Pieces
                 End If
             End If
 
-            If bMiseEnFormeVisuelle = True Then
+            ' Mono makes new columns at each new DataSource (the hidden key column shows again).
+            If bMiseEnFormeVisuelle = True Or .Columns(NB_ChampsGrid).Visible Then
                 For I = 0 To NB_ChampsGrid - 1
                     .Columns(I).HeaderText = sTitreChampsGrid(I)
                     If sTypeChampsGrid(I) Like "argent*" Or sTypeChampsGrid(I) Like "nombre*" Then

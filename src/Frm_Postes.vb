@@ -294,7 +294,8 @@ Public Class Frm_Postes
 
          ' 2- Met en format adéquat chacune des colonnes, si demandé. Aussi met les bons titres sur les
          ' colonnes.
-         If bMiseEnFormeVisuelle Then
+         ' Mono makes new columns at each new DataSource (the hidden key column shows again).
+         If bMiseEnFormeVisuelle Or .Columns(2).Visible Then
             ' Comme le nombre de colonnes peuvent varier, ne sait jamais s'il y aurait
             ' plus de colonnes que prévu, on indique de lire la colonne créée dans la
             ' requete SQL puisqu'il n'y aura jamais moins de colonnes que prévu, au pire, 

@@ -218,7 +218,8 @@ Public Class Frm_Quarts
             End If
 
 
-            If bMiseEnFormeVisuelle Then
+            ' Mono makes new columns at each new DataSource (the hidden key column shows again).
+            If bMiseEnFormeVisuelle Or .Columns(4).Visible Then
                 'définitions des titres de colonnes et format
                 For i = 0 To NB_ChampsGrid - 1
                     .Columns(i).HeaderText = sTitreChampsGrid(i)

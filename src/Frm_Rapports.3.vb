@@ -28,7 +28,8 @@ Partial Public Class Frm_Rapports
         Dim datagridEmpl As DataGridView = DataGridViewEmpl
         datagridEmpl.DataSource = DataTablEmpl
 
-        If bMiseEnFormeVisuelle Then
+        ' Mono makes new columns at each new DataSource (the hidden key column shows again).
+        If bMiseEnFormeVisuelle Or datagridEmpl.Columns(5).Visible Then
 
             For iCpt = 0 To 4
                 datagridEmpl.Columns(iCpt).HeaderText = sTitreChampsGridEmpl(iCpt)
@@ -91,7 +92,8 @@ Partial Public Class Frm_Rapports
         Dim datagridClient As DataGridView = DataGridViewClient
         datagridClient.DataSource = DataTablClient
 
-        If bMiseEnFormeVisuelle Then
+        ' Mono makes new columns at each new DataSource (the hidden key column shows again).
+        If bMiseEnFormeVisuelle Or datagridClient.Columns(3).Visible Then
 
             For iCpt = 0 To 2
                 datagridClient.Columns(iCpt).HeaderText = sTitreChampsGridClient(iCpt)

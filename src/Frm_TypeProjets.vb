@@ -662,7 +662,8 @@ Public Class Frm_TypeProjets
             End If
 
             'Mise en forme visuelle du grid
-            If bMiseEnFormeVisuelle = True Then
+            ' Mono makes new columns at each new DataSource (the hidden key column shows again).
+            If bMiseEnFormeVisuelle = True Or .Columns(1).Visible Then
                 For i = 0 To NB_ChampsGrid - 1
 
                     ' Only the first NB_ChampsGrid columns are formatted. The extra column at

@@ -628,7 +628,7 @@ Partial Public Class Frm_TypeProjetsAjoutModif
     ''' Keeps a rate box usable only while its billable flag is checked, and empties it when the
     ''' flag is cleared.
     ''' </summary>
-    Public Sub ChkBoxClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Public Sub ChkBoxClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
         ' The sender is always one of CasesACocher, since the handler is only attached to boxes
         ' found in that list. A sender outside the list would give -1 and fail on the next line.
         Dim Indice As Integer = CasesACocher.IndexOf(sender)

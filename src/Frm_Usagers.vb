@@ -378,7 +378,8 @@ Public Class Frm_Usagers
             'BOUCLE-COLONNE : MISE EN FORME VISUELLE
 
             'Mettre les titres des colonnes ainsi que leur largeur
-            If bMiseEnFormeVisuelle Then
+            ' Mono makes new columns at each new DataSource (the hidden key column shows again).
+            If bMiseEnFormeVisuelle Or .Columns(NB_ChampsGrid).Visible Then
                 For i = 0 To NB_ChampsGrid - 1
                     .Columns(i).HeaderText = sTitreChampsGrid(i)
 

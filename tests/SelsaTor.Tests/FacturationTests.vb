@@ -114,6 +114,7 @@ Public Class FacturationTests
             Assert.Equal({"1400", "1401", "1402"}, Numeros(f).OrderBy(Function(s) s))
             f.Chk_Etat2.Checked = False
             Assert.Equal({"1400", "1402"}, Numeros(f).OrderBy(Function(s) s))
+            Assert.False(f.DataGridView1.Columns(14).Visible)
             Assert.Equal("0", gs21EtatFacture2)
             f.Chk_Etat1.Checked = False : f.Chk_Etat3.Checked = False
             Assert.Empty(Numeros(f))

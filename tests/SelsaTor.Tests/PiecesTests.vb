@@ -87,6 +87,7 @@ Public Class PiecesTests
             Dialogue(Of Form)(f.btnSupprimer, Nothing, DialogResult.Yes)
             Assert.Equal({"pc"}, Lire("SELECT umNomUnite FROM UniteMesure"))
             Assert.Equal(1, f.DataGridView1.RowCount)
+            Assert.False(f.DataGridView1.Columns(1).Visible)
         Finally
             f.Close()
         End Try
@@ -169,6 +170,7 @@ Public Class PiecesTests
         Taper(f.Txt_Rech1, "vis")
         Assert.Equal({"Vis à bois"}, f.DataGridView1.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(3).Value))
         Taper(f.Txt_Rech1, "")
+        Assert.False(f.DataGridView1.Columns(10).Visible)
 
         ExecuteQuery("INSERT INTO PiecesProjets (pipNoPieces) VALUES (1)")
         Choisir(f.DataGridView1, "C-1", 2)

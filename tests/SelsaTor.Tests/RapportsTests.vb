@@ -174,6 +174,7 @@ Public Class RapportsTests
         ligne.Selected = True
         GetType(DataGridView).GetMethod("OnCellMouseUp", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f.DataGridViewQuart, {New DataGridViewCellMouseEventArgs(0, ligne.Index, 1, 1, New MouseEventArgs(MouseButtons.Left, 1, 1, 1, 0))})
         Assert.Equal({"Paul Noir"}, f.DataGridViewEmpl.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(1).Value.ToString))
+        Assert.False(f.DataGridViewEmpl.Columns(5).Visible)
         texte = Rapport(f, "Empl", "XR_SommaireEmpl", True)
         Assert.Matches("(?m)Paul Noir +5\.00 +0\.00 +0\.00 +0\.00 +5\.00 +5\.00\r?$", texte)
         Assert.DoesNotContain("Jean Roy", texte)

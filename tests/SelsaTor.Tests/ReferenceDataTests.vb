@@ -37,6 +37,11 @@ Public Class ReferenceDataTests
         Return Ctl(Of DataGridView)(frm, "DataGridView1").SelectedRows(0).Cells(col).FormattedValue.ToString
     End Function
 
+    ' The titles of the columns shown (Mono makes new, unformatted columns at each new DataSource).
+    Private Shared Function Titres(frm As Form) As String()
+        Return Ctl(Of DataGridView)(frm, "DataGridView1").Columns.Cast(Of DataGridViewColumn).Where(Function(c) c.Visible).Select(Function(c) c.HeaderText).ToArray
+    End Function
+
     Private Shared Function Lire(sql As String) As Object()
         Dim dt As New DataTable
         FillDataGrid(dt, sql)
@@ -81,6 +86,7 @@ Public Class ReferenceDataTests
     Private Sub Cycle(frm As Form, dialogue As String, ajout1 As Action(Of Form), nom1 As String, ajout2 As Action(Of Form), nom2 As String,
                       modif As Action(Of Form), nomModifie As String, Optional champ0 As String = Nothing)
         frm.Show(principale)
+        Dim colonnes = Titres(frm)
         Using New Repondeur().Sur(dialogue, ajout1) : Cliquer(frm, "btnAjouter") : End Using
         Assert.Equal(nom1, Selection(frm))
         Using New Repondeur().Sur(dialogue, ajout2) : Cliquer(frm, "btnAjouter") : End Using
@@ -113,6 +119,7 @@ Public Class ReferenceDataTests
         End Using
         Assert.Equal(1, Lignes(frm))
         Assert.Equal(nomModifie, Selection(frm))
+        Assert.Equal(colonnes, Titres(frm))
     End Sub
 
     ' A delete refused while the selected row is used elsewhere: the list keeps it and says why.
@@ -264,9 +271,11 @@ Public Class ReferenceDataTests
         Dim frm = SelsaTor.My.MyProject.Forms.Frm_TypeProjets
         Dim facturable As Boolean
         Cycle(frm, "Frm_TypeProjetsAjoutModif", Sub(f)
-                                                    ' A click on the billable box of code 1 opens its rate box.
+                                                    ' A click (button down, up) on the billable box of code 1 opens its rate box.
                                                     Dim chk = Ctl(Of CheckBox)(f, "ChkBox34")
-                                                    GetType(CheckBox).GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(chk, {New MouseEventArgs(MouseButtons.Left, 1, 2, 2, 0)})
+                                                    For Each msg In {&H201, &H202}
+                                                        GetType(Control).GetMethod("WndProc", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(chk, {Message.Create(chk.Handle, msg, New IntPtr(If(msg = &H201, 1, 0)), New IntPtr(&H20002))})
+                                                    Next
                                                     facturable = Ctl(Of TextBox)(f, "Txt_Feuille64").Enabled
                                                     Saisir("Txt_Feuille0", "SO", "Txt_Feuille1", "Soudure", "Txt_Feuille3", "Coupe", "Txt_Feuille4", "Assemblage", "Txt_Feuille64", "55")(f)
                                                 End Sub, "Soudure", Saisir("Txt_Feuille0", "PE", "Txt_Feuille1", "Peinture"), "Peinture",

@@ -692,12 +692,12 @@ Public Class Frm_Messagerie
     Private Sub DataGridView1_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DataGridView1.KeyUp
         Call RefreshFeuille()
     End Sub
-    Private Sub DataGridViewMessEmpl_CellMouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellMouseEventArgs)
+    Private Sub DataGridViewMessEmpl_CellMouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellMouseEventArgs) Handles DataGridViewEmpl.CellMouseUp
         Call RefreshNoSeqMessEmpl()
 
     End Sub
 
-    Private Sub DataGridViewMessEmpl_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub DataGridViewMessEmpl_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DataGridViewEmpl.KeyUp
         Call RefreshNoSeqMessEmpl()
     End Sub
     Public Sub btnModifier_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnModifier.Click

@@ -164,6 +164,7 @@ Partial Class Frm_SelEmployes
         Me.Controls.Add(Me.DataGridView1)
         Me.Controls.Add(Me.btnAnnuler)
         Me.Controls.Add(Me.btnOK)
+        Me.KeyPreview = True
         Me.MaximizeBox = False
         Me.MinimizeBox = False
         Me.Name = "Frm_SelEmployes"

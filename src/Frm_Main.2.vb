@@ -3,48 +3,6 @@ Imports System.Data.OleDb
 Partial Public Class Frm_Main
     Inherits System.Windows.Forms.Form
 
-    Private WithEvents Lbl_Empl29 As System.Windows.Forms.Label
-    Private WithEvents Lbl_Empl30 As System.Windows.Forms.Label
-    Private WithEvents Lbl_Empl31 As System.Windows.Forms.Label
-    Private WithEvents Lbl_Empl32 As System.Windows.Forms.Label
-    Private WithEvents Lbl_Empl33 As System.Windows.Forms.Label
-    Private WithEvents Lbl_Empl34 As System.Windows.Forms.Label
-    Private WithEvents Lbl_Empl35 As System.Windows.Forms.Label
-    Private WithEvents Lbl_Empl36 As System.Windows.Forms.Label
-    Private WithEvents Lbl_Empl37 As System.Windows.Forms.Label
-    Private WithEvents Lbl_Empl38 As System.Windows.Forms.Label
-    Private WithEvents Lbl_Empl39 As System.Windows.Forms.Label
-    Private WithEvents Lbl_Empl40 As System.Windows.Forms.Label
-    Private WithEvents Lbl_Empl41 As System.Windows.Forms.Label
-    Private WithEvents Lbl_Empl42 As System.Windows.Forms.Label
-    Private WithEvents Lbl_Empl43 As System.Windows.Forms.Label
-    Private WithEvents Lbl_Empl44 As System.Windows.Forms.Label
-    Private WithEvents Lbl_Empl45 As System.Windows.Forms.Label
-    Private WithEvents Lbl_Empl46 As System.Windows.Forms.Label
-    Private WithEvents Lbl_Empl47 As System.Windows.Forms.Label
-    Private WithEvents Lbl_Empl48 As System.Windows.Forms.Label
-    Private WithEvents Lbl_Empl49 As System.Windows.Forms.Label
-    Private WithEvents Lbl_Empl50 As System.Windows.Forms.Label
-    Private WithEvents Lbl_Empl51 As System.Windows.Forms.Label
-    Private WithEvents Lbl_Empl52 As System.Windows.Forms.Label
-    Private WithEvents Lbl_Empl53 As System.Windows.Forms.Label
-    Private WithEvents Lbl_Empl54 As System.Windows.Forms.Label
-    Private WithEvents Lbl_Empl55 As System.Windows.Forms.Label
-    Private WithEvents Lbl_Empl56 As System.Windows.Forms.Label
-    Private WithEvents Lbl_Empl57 As System.Windows.Forms.Label
-    Private WithEvents Lbl_Empl58 As System.Windows.Forms.Label
-    Private WithEvents Lbl_Empl59 As System.Windows.Forms.Label
-    Private WithEvents Lbl_Empl60 As System.Windows.Forms.Label
-    Private WithEvents Lbl_Empl61 As System.Windows.Forms.Label
-    Private WithEvents Lbl_Empl62 As System.Windows.Forms.Label
-    Private WithEvents Lbl_Empl63 As System.Windows.Forms.Label
-    Private WithEvents Lbl_Empl64 As System.Windows.Forms.Label
-    Private WithEvents Lbl_Empl65 As System.Windows.Forms.Label
-    Private WithEvents Lbl_Empl66 As System.Windows.Forms.Label
-    Private WithEvents Lbl_Empl67 As System.Windows.Forms.Label
-    Private WithEvents Lbl_Empl68 As System.Windows.Forms.Label
-    Private WithEvents Lbl_Empl69 As System.Windows.Forms.Label
-
     ''' <summary>
     ''' Returns how many picture boxes fit across the window. A margin of one spacing is kept on
     ''' each side, and each box takes its width plus one spacing plus 2. For example, window 1000,

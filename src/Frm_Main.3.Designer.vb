@@ -31,26 +31,5 @@ Partial Class Frm_Main
     Friend WithEvents PiècesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents FournisseursToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents V_COMPILTEMPSPROJETSTableAdapter As SelsaTor.DS_CompilTempsClientTableAdapters.V_COMPILTEMPSPROJETSTableAdapter
-    Private WithEvents PicBox0 As System.Windows.Forms.PictureBox
-    Private WithEvents PicBox1 As System.Windows.Forms.PictureBox
-    Private WithEvents PicBox2 As System.Windows.Forms.PictureBox
-    Private WithEvents PicBox3 As System.Windows.Forms.PictureBox
-    Private WithEvents PicBox4 As System.Windows.Forms.PictureBox
-    Private WithEvents PicBox5 As System.Windows.Forms.PictureBox
-    Private WithEvents PicBox6 As System.Windows.Forms.PictureBox
-    Private WithEvents PicBox7 As System.Windows.Forms.PictureBox
-    Private WithEvents PicBox8 As System.Windows.Forms.PictureBox
-    Private WithEvents PicBox9 As System.Windows.Forms.PictureBox
-    Private WithEvents PicBox10 As System.Windows.Forms.PictureBox
-    Private WithEvents PicBox11 As System.Windows.Forms.PictureBox
-    Private WithEvents PicBox12 As System.Windows.Forms.PictureBox
-    Private WithEvents PicBox13 As System.Windows.Forms.PictureBox
-    Private WithEvents PicBox14 As System.Windows.Forms.PictureBox
-    Private WithEvents PicBox15 As System.Windows.Forms.PictureBox
-    Private WithEvents PicBox16 As System.Windows.Forms.PictureBox
-    Private WithEvents PicBox17 As System.Windows.Forms.PictureBox
-    Private WithEvents PicBox18 As System.Windows.Forms.PictureBox
-    Private WithEvents PicBox19 As System.Windows.Forms.PictureBox
-    Private WithEvents PicBox20 As System.Windows.Forms.PictureBox
 
 End Class

@@ -36,7 +36,7 @@ Partial Public Class Frm_Main
                         Exit For
                     Catch
                         If NB_Empl > i Then
-                            c.Image = Image.FromFile(Application.StartupPath & "\images\default.png")
+                            c.Image = Image.FromFile(sCheminApp & "/images/default.png")
                             c.Cursor = Cursors.Hand
                             c.BorderStyle = BorderStyle.FixedSingle
                             c.Tag = TablEmpl(0, i)
@@ -96,10 +96,12 @@ Partial Public Class Frm_Main
     End Sub
 
     ''' <summary>
-    ''' Appends all 70 pictures and labels in name order, so list index n holds PicBoxn and
-    ''' Lbl_Empln when the layout loop renames by index. The lists are not cleared here.
+    ''' Refills the lists with all 70 pictures and labels in name order, so list index n holds
+    ''' PicBoxn and Lbl_Empln when the layout loop renames by index.
     ''' </summary>
     Sub DisposePicBox()
+        PicBoxes.Clear()
+        LabelsEmpl.Clear()
         PicBoxes.Add(PicBox0)
         PicBoxes.Add(PicBox1)
         PicBoxes.Add(PicBox2)

@@ -602,7 +602,7 @@ Partial Public Class Frm_Main
         sApp = sCheminApp & "\nbackup.exe "
         ' The data path is wrapped in quotes so a folder with spaces stays one argument. -L locks
         ' the file so it can be copied at file level.
-        sTemp = " -U SYSDBA -P " & gMotPDBase & " -L " & """" & Trim(sCheminData) & "\TS_DBASE.gdb" & """"
+        sTemp = " -U SYSDBA -P " & gMotPDBase & " -L " & """" & Trim(sCheminData) & "/TS_DBASE.FDB" & """"
         sTemp2 = Nothing
         'on enregistre en .gbk
         '10 déc 2012
@@ -611,7 +611,7 @@ Partial Public Class Frm_Main
         FsO = CreateObject("Scripting.FileSystemObject")
         ' Errors are resumed from here on, so a failed copy still reaches the unlock step below.
         On Error Resume Next
-        FsO.copyfile(Trim(sCheminData) & "\TS_DBASE.gdb", sNomFichierDefaut)
+        FsO.copyfile(Trim(sCheminData) & "/TS_DBASE.FDB", sNomFichierDefaut)
         ' Errors 76 (path not found) and 53 (file not found) mean the data file is not reachable
         ' from this machine. Any other error number goes on with no message.
         If Err.Number = 76 Or Err.Number = 53 Then
@@ -619,7 +619,7 @@ Partial Public Class Frm_Main
         End If
         ' -N is the matching unlock for the -L above. It also runs with Wait True, so the sub
         ' returns only once the database is back to normal.
-        sTemp = " -U SYSDBA -P " & gMotPDBase & " -N " & """" & Trim(sCheminData) & "\TS_DBASE.gdb" & """" 'return the DBase file in the right state.
+        sTemp = " -U SYSDBA -P " & gMotPDBase & " -N " & """" & Trim(sCheminData) & "/TS_DBASE.FDB" & """" 'return the DBase file in the right state.
         Shell("""" & sCheminApp & "\nbackup.exe" & """" & " " & sTemp, AppWinStyle.NormalNoFocus, True)
         On Error GoTo 0
 

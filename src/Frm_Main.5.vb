@@ -67,11 +67,11 @@ Partial Public Class Frm_Main
 
     Private Sub AvertissementsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AvertissementsToolStripMenuItem.Click
         ' Opens as a modal dialog, so the main window stays blocked until it closes.
-        Frm_Parametres.ShowDialog()
+        Frm_OptionsAvertissements.ShowDialog()
     End Sub
 
     Private Sub ParametresToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ParametresToolStripMenuItem.Click
-
+        Frm_Parametres.ShowDialog()
     End Sub
 
     Private Sub ToolStripButton6_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton6.Click

@@ -46,4 +46,73 @@ Partial Public Class Frm_Main
     ''' as Nothing.
     ''' </summary>
     Dim FBReader As System.Data.OleDb.OleDbDataReader
+
+    ''' <summary>
+    ''' Durée de l'essai (VersionEssaiXJrs = "1"), en jours depuis la création de la base.
+    ''' </summary>
+    Const NB_JoursEssai As Integer = 30
+
+    ''' <summary>
+    ''' Démarrage: config.cfg et ses réglages, connexion à la base (Frm_InfoConnexion tant qu'elle
+    ''' échoue; son Annuler quitte), réglages de ReglesCompil, licence (un essai échu ne continue
+    ''' que par l'activation), ouverture de session quand la sécurité est active, droits d'accès et
+    ''' mur des photos des employés.
+    ''' </summary>
+    Private Sub Frm_Main_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+        ReadFile("config.cfg", 0, True)
+        ResW = Screen.PrimaryScreen.Bounds.Width.ToString
+        ResH = Screen.PrimaryScreen.Bounds.Height.ToString
+
+        bProvLoadApp = True
+        Do Until ConnexionEtablie()
+            Frm_InfoConnexion.ShowDialog()
+        Loop
+        bProvLoadApp = False
+        gConnexionOK = True
+        ChargerReglesCompil()
+
+        If VersionEssaiXJrs = "1" AndAlso EssaiEchu() Then
+            Frm_Activation.bVersionEchue = True
+            Frm_Activation.ShowDialog()
+            Frm_Activation.bVersionEchue = False
+            If VersionEssaiXJrs = "1" Then End
+        End If
+        MnuDemoActivationToolStripMenuItem.Visible = (VersionEssaiXJrs = "1")
+
+        If bSecuriteActive Then
+            ' Annuler quitte le programme; LoginForm1 remet TimerVerouillage en marche.
+            bProvMainLogin = True
+            LoginForm1.ShowDialog()
+            bProvMainLogin = False
+            TimerVerifActivite.Enabled = True
+        End If
+        CheckUserAccess()
+
+        DisposePicBox()
+        For Each pb As PictureBox In PicBoxes
+            AddHandler pb.MouseClick, AddressOf PicBoxClick
+            AddHandler pb.MouseHover, AddressOf PicBoxMouseHover
+        Next
+        bFormLoadFini = True
+    End Sub
+
+    ''' <summary>Vrai quand la base de ConnStr s'ouvre.</summary>
+    Private Function ConnexionEtablie() As Boolean
+        Try
+            Dim cn As New System.Data.OleDb.OleDbConnection(ConnStr)
+            cn.Open()
+            cn.Close()
+            Return True
+        Catch ex As Exception
+            Return False
+        End Try
+    End Function
+
+    ''' <summary>Vrai quand la base a été créée il y a plus de NB_JoursEssai jours.</summary>
+    Private Function EssaiEchu() As Boolean
+        LectureFBReader(FBReader, "SELECT MON$CREATION_DATE FROM MON$DATABASE")
+        FBReader.Read()
+        EssaiEchu = (Date.Now > FBReader.GetDateTime(0).AddDays(NB_JoursEssai))
+        FBReader.Close()
+    End Function
 End Class

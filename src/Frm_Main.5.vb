@@ -44,7 +44,7 @@ Partial Public Class Frm_Main
     Public Sub HelpFiles()
         Try
             ' Text 807 lets each language open its own help page in the default browser.
-            Process.Start(ml_string(807, "http://www.help-portal.example/help/fr/application.htm"))
+            OuvrirPageWeb(ml_string(807, "http://www.help-portal.example/help/fr/application.htm"))
         Catch ex As Exception
             ' Used when no browser can be started. This address is fixed and is not translated.
             Frm_WebBrowser.WebBrowser1.Navigate("http://www.help-portal.example/help/application.htm")
@@ -389,7 +389,7 @@ Partial Public Class Frm_Main
         sMessage = ml_string(1319, "Message d'erreur reçu :") & "%0A%0a"
         sMessage = sMessage & ml_string(1321, "Étapes pour reproduire le problème : ") & "%0A%0a"
         ' Opens the default mail program with the subject and body already filled in.
-        Process.Start("mailto:support@helpdesk.example?subject=" & sSujet & "&body=" & sMessage)
+        OuvrirPageWeb("mailto:support@helpdesk.example?subject=" & sSujet & "&body=" & sMessage)
 
     End Sub
 

@@ -51,11 +51,11 @@ Namespace My
 
                     Frm_MessageErreur.ShowDialog()
 
-                    ' Process.Start throws when no program handles mailto, and the empty Catch
+                    ' OuvrirPageWeb throws when no program handles mailto, and the empty Catch
                     ' lets this handler finish anyway.
                     Try
 
-                        Process.Start("mailto:" & sEmail & "?subject=" & sSubject & "&body=" & sGlobalMessage)
+                        OuvrirPageWeb("mailto:" & sEmail & "?subject=" & sSubject & "&body=" & sGlobalMessage)
 
                     Catch ex As Exception
 

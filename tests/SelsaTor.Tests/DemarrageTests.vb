@@ -241,4 +241,119 @@ Public Class DemarrageTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub LaTailleDesPhotosFixeLeNombreDePagesQueLOnFeuillette()
+        Using p As New Poste
+            For i = 1 To 3
+                ExecuteQuery("INSERT INTO Employes (emNoEmpl, emPrenom, emNom) VALUES ('E" & i & "', 'P" & i & "', 'N')")
+            Next
+            Dim f = p.Demarrer()
+            Using r = New Repondeur().Sur("Dialog1", Sub(d)
+                                                         Dim d1 = CType(d, Dialog1)
+                                                         d1.TextBox1.Text = "400"
+                                                         d1.TextBox2.Text = "4"
+                                                         d1.OK_Button.PerformClick()
+                                                     End Sub)
+                f.ToolStripMenuItem5.PerformClick()
+            End Using
+            ' Two 400 x 300 photos fit in the 1000 x 651 window: two pages, forward to the second.
+            Assert.Equal(New Size(400, 300), f.PicBoxes(0).Size)
+            Assert.Equal("Page 1 de 2", f.ToolStripLabel1.Text)
+            Assert.False(f.ToolStripButtonRwd.Enabled)
+            f.ToolStripButtonFwd.PerformClick()
+            Assert.Equal("Page 2 de 2", f.ToolStripLabel1.Text)
+            Assert.Equal("E3 - P3 N", f.LabelsEmpl(0).Text)
+            Assert.True(f.ToolStripButtonRwd.Enabled)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub LaSauvegardeCopieLaBaseEtLaLaisseDeverrouillee()
+        Using p As New Poste
+            Process.Start("ln", "-s /usr/bin/nbackup " & Path.Combine(p.DossierApp, "nbackup.exe")).WaitForExit()
+            Dim copie = Path.Combine(p.Db.Dossier, "copie.gbk")
+            Dim f = p.Demarrer()
+            ' The file dialog (a form without a name): the copy's path, then Save.
+            Using r = New Repondeur().Sur("", Sub(d)
+                                                  d.Controls.OfType(Of ComboBox).First(Function(c) c.Text.StartsWith("SelriroTimeSheet_")).Text = copie
+                                                  d.Controls.OfType(Of Button).First(Function(b) b.Text = "Save").PerformClick()
+                                              End Sub)
+                f.SauvegardeBaseDeDonnéesToolStripMenuItem.PerformClick()
+                Assert.Empty(r.Messages)
+            End Using
+            Assert.Equal(New FileInfo(p.Db.Chemin).Length, New FileInfo(copie).Length)
+            Assert.Equal(0, CInt(Poste.Lire("SELECT MON$BACKUP_STATE FROM MON$DATABASE")(0)(0)))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub LeMotDePasseAdministrateurChangeSurLAncienSeulement()
+        Using p As New Poste
+            ExecuteQuery("UPDATE ReglesCompil SET rcMotPasseAdmin = 'admin'")
+            Dim f = p.Demarrer()
+            f.ToolStripMenuItem2.PerformClick()
+            Using r = New Repondeur().Sur("Frm_ModifierMotPasseAdmin", Sub(d)
+                                                                           Dim m = CType(d, Frm_ModifierMotPasseAdmin)
+                                                                           m.Txt_AncMotPasse.Text = "autre"
+                                                                           m.Txt_NouvMotPasse.Text = "neuf"
+                                                                           m.Txt_Confirmation.Text = "neuf"
+                                                                           m.BeginInvoke(Sub()
+                                                                                             m.btnEnregistrer.PerformClick()
+                                                                                             Assert.Equal("admin", Poste.Lire("SELECT rcMotPasseAdmin FROM ReglesCompil")(0)(0))
+                                                                                             m.Txt_AncMotPasse.Text = "admin"
+                                                                                             m.btnEnregistrer.PerformClick()
+                                                                                         End Sub)
+                                                                       End Sub)
+                Global.SelsaTor.My.MyProject.Forms.Frm_OptionsSecurite.Button1.PerformClick()
+                Assert.Equal({ml_string(664, ""), ml_string(668, "")}, r.Messages)
+            End Using
+            Assert.Equal("neuf", Poste.Lire("SELECT rcMotPasseAdmin FROM ReglesCompil")(0)(0))
+        End Using
+    End Sub
+
+    Private Shared Function Session(usager As String) As Repondeur
+        Return New Repondeur().Sur("LoginForm1", Sub(d)
+                                                     Dim l = CType(d, LoginForm1)
+                                                     l.UsernameTextBox.Text = usager
+                                                     l.PasswordTextBox.Text = "mdp"
+                                                     l.OK.PerformClick()
+                                                 End Sub)
+    End Function
+
+    <Fact>
+    Public Sub LeVerrouillageRedemandeUneSessionApresLeDelaiEtSurDemande()
+        Using p As New Poste
+            ExecuteQuery("UPDATE ReglesCompil SET rcSecuriteActive = '1'")
+            ExecuteQuery("INSERT INTO NiveauxAcces (naDescription, naEmployes) VALUES ('Tout', 3)")
+            ExecuteQuery("INSERT INTO NiveauxAcces (naDescription, naEmployes) VALUES ('Rien', 1)")
+            ExecuteQuery("INSERT INTO Usagers (usUsername, usPassword, usNoNiveauxAcces) SELECT 'chef', 'mdp', MIN(naNoSeq) FROM NiveauxAcces")
+            ExecuteQuery("INSERT INTO Usagers (usUsername, usPassword, usNoNiveauxAcces) SELECT 'invite', 'mdp', MAX(naNoSeq) FROM NiveauxAcces")
+            Dim cfg = p.Config()
+            cfg(3) = "1"
+            File.WriteAllLines(Path.Combine(p.DossierApp, "config.cfg"), cfg)
+            Dim f As Frm_Main
+            Using r = Session("chef")
+                f = p.Demarrer()
+            End Using
+            Assert.True(f.ToolStripButton1.Enabled)
+
+            ' One idle minute (the delay of config.cfg) locks the station.
+            Using r = Session("invite")
+                g_MemPositionSouris = Control.MousePosition
+                g_TempsVerrouil = 60
+                Dim fin = Date.Now.AddSeconds(5)
+                While f.ToolStripButton1.Enabled AndAlso Date.Now < fin
+                    Application.DoEvents()
+                    Threading.Thread.Sleep(20)
+                End While
+            End Using
+            Assert.False(f.ToolStripButton1.Enabled)
+
+            Using r = Session("chef")
+                f.VerouillerMenuItem.PerformClick()
+            End Using
+            Assert.True(f.ToolStripButton1.Enabled)
+        End Using
+    End Sub
+
 End Class

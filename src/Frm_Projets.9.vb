@@ -525,7 +525,7 @@ Partial Public Class Frm_Projets
             End If
 
             ' Lancer google maps
-            Process.Start(sAdresseConcatenee.ToString())
+            OuvrirPageWeb(sAdresseConcatenee.ToString())
 
         Catch ex As System.Exception
             MessageBox.Show(ex.Message.ToString(), MLString.ml_string(1611, "Impossible d'afficher la carte"))
@@ -671,7 +671,7 @@ Partial Public Class Frm_Projets
             ' GESTION DES LIBELLES ET DES FORMULES DE CALCULS
             ' ######################################
 
-            If bMiseEnFormeVisuelle Then
+            If bMiseEnFormeVisuelle Or .Columns(15).Visible Then
 
                 ' Libellés personnalisés
                 .Columns(0).HeaderText = MLString.ml_string(1583, "Qté. prévue")

@@ -59,12 +59,15 @@ Public Class EmployesTests
             Application.DoEvents()
             Assert.Equal("E7 - Ann Leblanc", Global.SelsaTor.My.MyProject.Forms.Frm_Main.LabelsEmpl(0).Text)
 
+            ' The delete takes the employee's warnings with it.
+            ExecuteQuery("INSERT INTO Avertissements (avNoEmpl, avTypeAvert) SELECT emNoSeq, 1 FROM Employes")
             Global.SelsaTor.My.MyProject.Forms.Frm_Main.ToolStripButton1.PerformClick()
             emp = Global.SelsaTor.My.MyProject.Forms.Frm_Employes
             Using r As New Repondeur(DialogResult.Yes)
                 emp.btnSupprimer.PerformClick()
             End Using
             Assert.Equal(0, Poste.Lire("SELECT COUNT(*) FROM Employes")(0)(0))
+            Assert.Equal(0, Poste.Lire("SELECT COUNT(*) FROM Avertissements")(0)(0))
             Assert.Equal(0, emp.DataGridView1.Rows.Count)
         End Using
     End Sub

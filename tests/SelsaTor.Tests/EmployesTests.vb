@@ -25,13 +25,22 @@ Public Class EmployesTests
                                                                             .Txt_Feuille2.Text = "E7"
                                                                             .Txt_Feuille19.Text = "45.5"
                                                                             .ComboBox22.SelectedIndex = 0
-                                                                            .btnEnregistrer.PerformClick()
+                                                                            ' A new department, made from its own dialog, becomes the choice.
+                                                                            Dim a = Dialogue(d)
+                                                                            a.TabControl1.SelectedTab = a.TabPage2
+                                                                            a.BeginInvoke(Sub()
+                                                                                              a.btnAjoutDepartement.PerformClick()
+                                                                                              a.btnEnregistrer.PerformClick()
+                                                                                          End Sub)
                                                                         End With
-                                                                    End Sub)
+                                                                    End Sub).Sur("Frm_DepartementsAjoutModif", Sub(d)
+                                                                                                                   CType(d, Frm_DepartementsAjoutModif).Txt_Feuille0.Text = "Atelier"
+                                                                                                                   CType(d, Frm_DepartementsAjoutModif).btnEnregistrer.PerformClick()
+                                                                                                               End Sub)
                 emp.btnAjouter.PerformClick()
             End Using
-            Dim ligne = Poste.Lire("SELECT emPrenom, emNom, emTauxHoraireFacturation, poDescription, emDateCreation, emDateDepart, emInactif FROM Employes JOIN Postes ON emNoPoste = poNoSeq")(0)
-            Assert.Equal({"Ann", "O'Neil", "Soudeur"}, {ligne(0), ligne(1), ligne(3)})
+            Dim ligne = Poste.Lire("SELECT emPrenom, emNom, emTauxHoraireFacturation, poDescription, emDateCreation, emDateDepart, deDescription FROM Employes JOIN Postes ON emNoPoste = poNoSeq JOIN Departements ON emNoDepartement = deNoSeq")(0)
+            Assert.Equal({"Ann", "O'Neil", "Soudeur", "Atelier"}, {ligne(0), ligne(1), ligne(3), ligne(6)})
             Assert.Equal(45.5D, CDec(ligne(2)))
             Assert.Equal(Date.Today, CDate(ligne(4)))
             Assert.True(IsDBNull(ligne(5)))

@@ -36,34 +36,6 @@ Public Class FeuilleTempsTests
         Return dt.Rows
     End Function
 
-    ''' <summary>
-    ''' What a click on the employee's photo runs (Frm_Main.PicBoxClick, Frm_Main.2.vb:192), step
-    ''' for step and through the same forms, until Frm_Main is in the build.
-    ''' </summary>
-    Private Shared Sub CliquerPhoto(noEmpl As Integer)
-        gNoEmplEnCours = noEmpl
-        Dim nip = UCase(CStr(Lire("SELECT emNIP FROM Employes WHERE emNoSeq = " & noEmpl)(0)(0)))
-        If nip.Length > 0 AndAlso gNA_FeuilleTemps = 2 Then
-            Do While Not (gNIPEnCours = nip)
-                Forms.Frm_InputNIP = Nothing
-                Forms.Frm_InputNIP.ShowDialog()
-                If gbAnnulationEntreeFeuilleTemps Then
-                    gNIPEnCours = "" : gbAnnulationEntreeFeuilleTemps = False
-                    Exit Sub
-                ElseIf gNIPEnCours <> nip Then
-                    MsgBox(ml_string(655, "Le NIP saisi est invalide!"), MsgBoxStyle.OkOnly)
-                End If
-            Loop
-        End If
-        gNIPEnCours = "" : gbAnnulationEntreeFeuilleTemps = False
-        If CInt(Lire("SELECT COUNT(mesMessage) FROM MessagesEmpl JOIN Messages ON mempNoMessage = mesNoSeq WHERE mempNoEmpl = " & noEmpl & " AND mempLu = 0")(0)(0)) > 0 Then
-            Forms.Frm_AffMessage = Nothing
-            Forms.Frm_AffMessage.ShowDialog()
-        End If
-        Forms.Frm_FeuilleTemps = Nothing
-        Forms.Frm_FeuilleTemps.ShowDialog()
-    End Sub
-
     ''' <summary>The time sheet as the photo opens it, but left open for the test to click.</summary>
     Private Shared Function Ouvrir(noEmpl As Integer) As Frm_FeuilleTemps
         gNoEmplEnCours = noEmpl
@@ -132,7 +104,7 @@ Public Class FeuilleTempsTests
 
     <Fact>
     Public Sub LaPhotoDemandeLeNipJusquAuBonMontreLesMessagesPuisLaFeuilleEnregistreUneLigne()
-        Base(nip:="ab12")
+        Dim db = Base(nip:="ab12")
         ExecuteQuery("INSERT INTO Messages (mesDateCreation, mesMessage) VALUES (CURRENT_TIMESTAMP, 'Réunion lundi à 8 h')")
         ExecuteQuery("INSERT INTO MessagesEmpl (mempNoMessage, mempNoEmpl) VALUES (1, 1)")
         Dim essais As New Queue(Of String)({"AB21", "AB12"})
@@ -170,7 +142,10 @@ Public Class FeuilleTempsTests
                                                               Assert.Equal({"2,500", "2,500"}, {f.txtHresJour.Text, f.txtHresSem.Text})
                                                               f.btnQuitter.PerformClick()
                                                           End Sub))
-                CliquerPhoto(1)
+                Using p As New Poste(db.Dossier)
+                    Dim main = p.Demarrer()
+                    GetType(Control).GetMethod("OnMouseClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(main.PicBoxes(0), {New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0)})
+                End Using
                 Verifier()
                 Assert.Equal({"Le NIP saisi est invalide!"}, r.Messages)
             End Using

@@ -250,7 +250,8 @@ AH:
                 If sNoSeqEnreg = "2" Then .Sort(ColTriee, System.ComponentModel.ListSortDirection.Descending)
             End If
 
-            If bMiseEnFormeVisuelle Then
+            ' Mono makes new columns at each new DataSource (the hidden key column shows again).
+            If bMiseEnFormeVisuelle Or .Columns(7).Visible Then
                 Dim i As Integer
                 For i = 0 To NB_ChampsGrid - 1
                     .Columns(i).HeaderText = sTitreChampsGrid(i)

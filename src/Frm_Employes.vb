@@ -587,7 +587,8 @@ Public Class Frm_Employes
             End If
 
             ' Mise en forme visuelle des champs affichés dans le grid
-            If bMiseEnFormeVisuelle Then
+            ' Mono makes new columns at each new DataSource (the hidden key column shows again).
+            If bMiseEnFormeVisuelle Or .Columns(NB_ChampsGrid).Visible Then
                 For i = 0 To NB_ChampsGrid - 1
                     ' Titre des champs à afficher
                     .Columns(i).HeaderText = sTitreChampsGrid(i)

@@ -106,7 +106,8 @@ Public Class Frm_Messagerie
                     .Sort(CrtColDataGrid, System.ComponentModel.ListSortDirection.Descending)
                 End If
             End If
-            If bMiseEnFormeVisuelle Then
+            ' Mono makes new columns at each new DataSource (the hidden key column shows again).
+            If bMiseEnFormeVisuelle Or .Columns(7).Visible Then
                 .Columns(0).HeaderText = ml_string(184, "# Empl.")
                 .Columns(1).HeaderText = ml_string(185, "Prénom et nom")
                 .Columns(2).HeaderText = ml_string(186, "Poste")
@@ -343,7 +344,8 @@ Public Class Frm_Messagerie
                 End If
             End If
 
-            If bMiseEnFormeVisuelle Then
+            ' Mono makes new columns at each new DataSource (the hidden key column shows again).
+            If bMiseEnFormeVisuelle Or .Columns(2).Visible Then
                 For i = 0 To NB_ChampsGrid - 1
                     .Columns(i).HeaderText = sTitreChampsGrid(i)
                     If sTypeChampsGrid(i) Like "argent*" Or sTypeChampsGrid(i) Like "nombre*" Then
@@ -607,8 +609,8 @@ Public Class Frm_Messagerie
             NoMessageEnCours = 0
             Lbl_RecCnt.Text = ml_string(163, "Aucun")
         End If
-        ' bMiseEnFormeVisuelle is passed through, so recipient headers and widths are set only
-        ' when the caller asks for formatting, as on first show.
+        ' bMiseEnFormeVisuelle is passed through, so recipient headers and widths are set when
+        ' the caller asks for formatting, as on first show, or when the columns are new.
         Call RefreshDatagridEmpl(NoSeqEnCours, False, False, False, bMiseEnFormeVisuelle)
         Call RefreshNoSeqMessEmpl()
     End Sub

@@ -287,9 +287,10 @@ Public Class Frm_SelEmployes
                 End If
             End If
 
-            ' Formatting is applied only when asked, as on the first load. Column i is formatted
+            ' Formatting is applied when asked, as on the first load, or on new columns. Column i is formatted
             ' from slot i of the grid arrays, so their order must match the SELECT order.
-            If bMiseEnFormeVisuelle Then
+            ' Mono makes new columns at each new DataSource (the hidden key column shows again).
+            If bMiseEnFormeVisuelle Or .Columns(NB_ChampsGrid).Visible Then
                 For i As Integer = 0 To NB_ChampsGrid - 1
                     .Columns(i).HeaderText = sTitreChampsGrid(i)
                     If sTypeChampsGrid(i) Like "argent*" Or sTypeChampsGrid(i) Like "nombre*" Then

@@ -163,6 +163,7 @@ Public Class AvertissementsMessagerieTests
             ' Ticking "verified" shows all three and is kept in slot 19 when the list closes.
             Declencher(f.ChkBox_Verifies, "OnClick", EventArgs.Empty)
             Assert.Equal(3, grille.Rows.Count)
+            Assert.False(grille.Columns(7).Visible)
             CliquerLigne(grille, ligneDe("Vu"))
             f.btnMarquerNonVerifie.PerformClick()
             Assert.Equal(0, verifie("Vu"))
@@ -306,6 +307,7 @@ Public Class AvertissementsMessagerieTests
             r.Sur("Frm_SelEmployes", Sub(d)
                                          Taper(Trouver(Of TextBox)(d, "Txt_Rech2"), "no")
                                          Assert.Equal(2, Trouver(Of DataGridView)(d, "DataGridView1").Rows.Count)
+                                         Assert.False(Trouver(Of DataGridView)(d, "DataGridView1").Columns(5).Visible)
                                          Trouver(Of DataGridView)(d, "DataGridView1").SelectAll()
                                          Trouver(Of Button)(d, "btnOK").PerformClick()
                                      End Sub)
@@ -382,7 +384,9 @@ Public Class AvertissementsMessagerieTests
             Assert.Equal(CLng(f.DataGridViewEmpl.Rows(1).Cells("MEMPNOSEQ").Value), f.NoSeqEnCoursMessEmpl)
             f.btnSupprimerEmpl.PerformClick()
             Assert.Equal(1, f.DataGridViewEmpl.Rows.Count)
+            Assert.False(f.DataGridViewEmpl.Columns(7).Visible)
             f.btnSupprimer.PerformClick()
+            Assert.False(f.DataGridView1.Columns(2).Visible)
             f.Close()
         End Using
         Assert.Equal("Un", CStr(Valeur("SELECT LIST(mesMessage) FROM Messages")))

@@ -78,6 +78,7 @@ Public Class EmployesTests
             Assert.Equal(0, Poste.Lire("SELECT COUNT(*) FROM Employes")(0)(0))
             Assert.Equal(0, Poste.Lire("SELECT COUNT(*) FROM Avertissements")(0)(0))
             Assert.Equal(0, emp.DataGridView1.Rows.Count)
+            Assert.False(emp.DataGridView1.Columns(5).Visible)
         End Using
     End Sub
 

@@ -63,17 +63,24 @@ Module ConnectionsBDD
     Private Sub Lecture(ByRef FBReader As OleDbDataReader, ByVal sReq As String, ByVal cn As OleDbConnection, ByRef cnDefaut As OleDbConnection)
         If FBReader IsNot Nothing Then FBReader.Close()
         If cn Is Nothing Then
-            If cnDefaut IsNot Nothing AndAlso cnDefaut.ConnectionString <> ConnStr Then
-                cnDefaut.Close()
-                cnDefaut = Nothing
-            End If
-            OuvrirConnexion(cnDefaut)
-            cn = cnDefaut
+            cn = ConnexionParDefaut(cnDefaut)
         Else
             OuvrirConnexion(cn)
         End If
         FBReader = New OleDbCommand(sReq, cn).ExecuteReader()
     End Sub
+
+    ''' <summary>
+    ''' cnDefaut ouverte sur la base de ConnStr: refaite quand le serveur ou le dossier a changé.
+    ''' </summary>
+    Private Function ConnexionParDefaut(ByRef cnDefaut As OleDbConnection) As OleDbConnection
+        If cnDefaut IsNot Nothing AndAlso cnDefaut.ConnectionString <> ConnStr Then
+            cnDefaut.Close()
+            cnDefaut = Nothing
+        End If
+        OuvrirConnexion(cnDefaut)
+        Return cnDefaut
+    End Function
 
     Public Sub LectureFBReader(ByRef FBReader As OleDbDataReader, ByVal sReq As String, Optional ByRef cn As OleDbConnection = Nothing)
         Lecture(FBReader, sReq, cn, FbConn1)
@@ -96,12 +103,7 @@ Module ConnectionsBDD
     ''' connexion par défaut de LectureFBReader.
     ''' </summary>
     Friend Function LectureParam(ByVal sReq As String, ByVal ParamArray valeurs() As Object) As OleDbDataReader
-        If FbConn1 IsNot Nothing AndAlso FbConn1.ConnectionString <> ConnStr Then
-            FbConn1.Close()
-            FbConn1 = Nothing
-        End If
-        OuvrirConnexion(FbConn1)
-        Dim cmd As New OleDbCommand(sReq, FbConn1)
+        Dim cmd As New OleDbCommand(sReq, ConnexionParDefaut(FbConn1))
         For i As Integer = 0 To valeurs.Length - 1
             cmd.Parameters.AddWithValue("p" & i.ToString, valeurs(i))
         Next
@@ -109,14 +111,18 @@ Module ConnectionsBDD
     End Function
 
     ''' <summary>
-    ''' Exécute un INSERT, UPDATE, DELETE ou ALTER sur sa propre connexion, fermée ensuite.
-    ''' Chaque instruction est validée aussitôt: un SELECT MAX(...) qui suit voit la ligne.
+    ''' Exécute un INSERT, UPDATE, DELETE ou ALTER sur sa propre connexion, fermée ensuite, les
+    ''' "?" de sReq remplacés dans l'ordre par valeurs. Chaque instruction est validée aussitôt:
+    ''' un SELECT MAX(...) qui suit voit la ligne.
     ''' </summary>
-    Public Sub ExecuteQuery(ByVal sReq As String)
+    Public Sub ExecuteQuery(ByVal sReq As String, ByVal ParamArray valeurs() As Object)
         Dim cn As New OleDbConnection(ConnStr)
         cn.Open()
         Try
             Dim cmd As New OleDbCommand(sReq, cn)
+            For i As Integer = 0 To valeurs.Length - 1
+                cmd.Parameters.AddWithValue("p" & i.ToString, valeurs(i))
+            Next
             cmd.ExecuteNonQuery()
         Finally
             cn.Close()

@@ -38,15 +38,9 @@ Public Class Frm_AffMessage
     Private Sub Frm_AffMessage_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
 
         'Les messages affichés sont marqués lus
-        Dim cn As New OleDbConnection(ConnStr)
-        cn.Open()
         For Each NoSeq As Integer In ListeNoSeq
-            Dim cmd As New OleDbCommand("UPDATE MessagesEmpl SET mempLu = 1, mempDateLu = ? WHERE mempNoSeq = ?", cn)
-            cmd.Parameters.AddWithValue("DateLu", DateTime.Now)
-            cmd.Parameters.AddWithValue("NoSeq", NoSeq)
-            cmd.ExecuteNonQuery()
+            ExecuteQuery("UPDATE MessagesEmpl SET mempLu = 1, mempDateLu = ? WHERE mempNoSeq = ?", DateTime.Now, NoSeq)
         Next
-        cn.Close()
 
     End Sub
 

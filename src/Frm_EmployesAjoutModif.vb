@@ -182,17 +182,7 @@ Public Class Frm_EmployesAjoutModif
     ''' <summary>Exécute sQuery avec les valeurs des champs, puis valeursSuite, à la place des « ? ».</summary>
     Sub ExecuterAvecValeurs(ByVal sQuery As String, ByVal ParamArray valeursSuite() As Object)
         RemplirTabl_sValEnCoursChampsEditable()
-        Dim cn As New OleDbConnection(ConnStr)
-        cn.Open()
-        Try
-            Dim cmd As New OleDbCommand(sQuery, cn)
-            For Each v As Object In sValEnCoursChampsEditable.Concat(valeursSuite)
-                cmd.Parameters.AddWithValue("p" & cmd.Parameters.Count.ToString, v)
-            Next
-            cmd.ExecuteNonQuery()
-        Finally
-            cn.Close()
-        End Try
+        ExecuteQuery(sQuery, sValEnCoursChampsEditable.Concat(valeursSuite).ToArray())
     End Sub
 
     Function RetQueryINSERTINTO() As String

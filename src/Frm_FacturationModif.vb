@@ -121,27 +121,21 @@ Public Class Frm_FacturationModif
             sSet &= If(i > 0, ", ", "") & sChampsEditable(i) & " = ?"
         Next
 
-        Dim cn As New OleDbConnection(ConnStr)
-        cn.Open()
-        Try
-            Dim cmd As New OleDbCommand("UPDATE " & sTable & " SET " & sSet & " WHERE " & sChampsRef & " = ?", cn)
-            For i As Integer = 0 To NB_ChampsEditable - 1
-                Select Case i
-                    Case 0
-                        cmd.Parameters.AddWithValue("p0", CLng(RetValeurNumerique(Txt_Feuille0.Text)))
-                    Case 1
-                        cmd.Parameters.AddWithValue("p1", DateTimePicker1.Value.Date)
-                    Case 2
-                        cmd.Parameters.AddWithValue("p2", If(ComboBox2.SelectedIndex < 0, 0, CType(ComboBox2.SelectedItem, ValueDescriptionPair).Value))
-                    Case Else
-                        cmd.Parameters.AddWithValue("p" & i.ToString, RetControleChamps(i).Text)
-                End Select
-            Next
-            cmd.Parameters.AddWithValue("pRef", gNoSeqEnCours)
-            cmd.ExecuteNonQuery()
-        Finally
-            cn.Close()
-        End Try
+        Dim valeurs(NB_ChampsEditable) As Object
+        For i As Integer = 0 To NB_ChampsEditable - 1
+            Select Case i
+                Case 0
+                    valeurs(i) = CLng(RetValeurNumerique(Txt_Feuille0.Text))
+                Case 1
+                    valeurs(i) = DateTimePicker1.Value.Date
+                Case 2
+                    valeurs(i) = If(ComboBox2.SelectedIndex < 0, 0, CType(ComboBox2.SelectedItem, ValueDescriptionPair).Value)
+                Case Else
+                    valeurs(i) = RetControleChamps(i).Text
+            End Select
+        Next
+        valeurs(NB_ChampsEditable) = gNoSeqEnCours
+        ExecuteQuery("UPDATE " & sTable & " SET " & sSet & " WHERE " & sChampsRef & " = ?", valeurs)
 
         Frm_Facturation.RefreshGrid(False, True, False, False, 0, 0)
         Me.Close()

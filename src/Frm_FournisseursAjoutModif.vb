@@ -64,22 +64,8 @@ Public Class Frm_FournisseursAjoutModif
     Me.Close()
   End Sub
 
-  ''' <summary>
-  ''' Exécute sReq, ses "?" remplacés dans l'ordre par valeurs.
-  ''' </summary>
-  Private Sub ExecuterAvecValeurs(ByVal sReq As String, ByVal ParamArray valeurs() As Object)
-    Dim cn As New OleDbConnection(ConnStr)
-    cn.Open()
-    Dim cmd As New OleDbCommand(sReq, cn)
-    For i As Integer = 0 To valeurs.Length - 1
-      cmd.Parameters.AddWithValue("p" & i.ToString, valeurs(i))
-    Next
-    cmd.ExecuteNonQuery()
-    cn.Close()
-  End Sub
-
   Sub RetQueryINSERTINTO()
-    ExecuterAvecValeurs("INSERT INTO " & sTable & " (" & sChampsEditable(0) & ") VALUES (?)", Txt_Feuille0.Text)
+    ExecuteQuery("INSERT INTO " & sTable & " (" & sChampsEditable(0) & ") VALUES (?)", Txt_Feuille0.Text)
 
     LectureFBReader(FBReader, "SELECT MAX(" & sChampsRef & ") FROM " & sTable, Nothing)
     FBReader.Read()
@@ -88,7 +74,7 @@ Public Class Frm_FournisseursAjoutModif
   End Sub
 
   Sub RetQueryUPDATE()
-    ExecuterAvecValeurs("UPDATE " & sTable & " SET " & sChampsEditable(0) & " = ? WHERE " & sChampsRef & " = ?", Txt_Feuille0.Text, gNoSeqEnCours)
+    ExecuteQuery("UPDATE " & sTable & " SET " & sChampsEditable(0) & " = ? WHERE " & sChampsRef & " = ?", Txt_Feuille0.Text, gNoSeqEnCours)
   End Sub
 
   Sub btnEnregistrer_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEnregistrer.Click

@@ -201,17 +201,12 @@ Public Class Frm_UniteMesure
       If NB_SelectedRowsEnCours = 0 Then Exit Sub
       If MsgBox(ml_string(242, "Êtes-vous certain de vouloir supprimer l'(les) enregistrement(s) en cours?"), MsgBoxStyle.YesNo) <> MsgBoxResult.Yes Then Exit Sub
 
-      Dim cn As New OleDbConnection(ConnStr)
-      cn.Open()
       For ii As Integer = 0 To NB_SelectedRowsEnCours - 1
          If VerifSiEnregPeutEtreSupprime("SELECT COUNT(piNoSeq) FROM Pieces WHERE piNoUniteMesure = " & sTablSelectedRows(1, ii),
                                          sTablSelectedRows(1, ii), sTableSeule, "umNomUnite", sChampsRef, "pièce") Then
-            Dim cmd As New OleDbCommand("DELETE FROM " & sTableSeule & " WHERE " & sChampsRef & " = ?", cn)
-            cmd.Parameters.AddWithValue(sChampsRef, sTablSelectedRows(1, ii))
-            cmd.ExecuteNonQuery()
+            ExecuteQuery("DELETE FROM " & sTableSeule & " WHERE " & sChampsRef & " = ?", sTablSelectedRows(1, ii))
          End If
       Next
-      cn.Close()
 
       RefreshGrid(, , , , sTablSelectedRows(0, 0))
    End Sub

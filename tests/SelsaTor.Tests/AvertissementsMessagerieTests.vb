@@ -32,14 +32,8 @@ Public Class AvertissementsMessagerieTests
         Return db
     End Function
 
-    Private Shared Function Lire(sql As String) As DataRowCollection
-        Dim dt As New DataTable
-        FillDataGrid(dt, sql)
-        Return dt.Rows
-    End Function
-
     Private Shared Function Valeur(sql As String) As Object
-        Return Lire(sql)(0)(0)
+        Return TestDatabase.Lire(sql)(0)(0)
     End Function
 
     ' An employee with a department, a post and a shift (weekly minimum of minSem hours, cut-off
@@ -94,7 +88,7 @@ Public Class AvertissementsMessagerieTests
         Dim emp = Employe("1", "a@example.com", 40, Weekday(Date.Today))
         Dim sansMinimum = Employe("2", "b@example.com", 0, Weekday(Date.Today))
         Temps(emp, debut.AddDays(1).AddHours(8), 10)
-        Dim avert = Function(n As Integer) Lire("SELECT avMessage, avDateDebutPeriodeProbleme FROM Avertissements WHERE avTypeAvert = 2 AND avNoEmpl = " & n & " ORDER BY avDateDebutPeriodeProbleme DESC")
+        Dim avert = Function(n As Integer) TestDatabase.Lire("SELECT avMessage, avDateDebutPeriodeProbleme FROM Avertissements WHERE avTypeAvert = 2 AND avNoEmpl = " & n & " ORDER BY avDateDebutPeriodeProbleme DESC")
 
         Forms.Frm_Main.VerifAvertSemaine()
         Forms.Frm_Main.VerifAvertSemaine()
@@ -180,7 +174,7 @@ Public Class AvertissementsMessagerieTests
             CliquerLigne(grille, ligneDe("Vu"))
             f.btnEnvoiMessage.PerformClick()
             Assert.Equal("Le message a été envoyé!", r.Messages.Last())
-            Dim envoi = Lire("SELECT mesMessage, mempNoEmpl, mempLu FROM Messages JOIN MessagesEmpl ON mempNoMessage = mesNoSeq")
+            Dim envoi = TestDatabase.Lire("SELECT mesMessage, mempNoEmpl, mempLu FROM Messages JOIN MessagesEmpl ON mempNoMessage = mesNoSeq")
             Assert.Equal(1, envoi.Count)
             Assert.Equal({"Vu", CStr(emp), "0"}, envoi(0).ItemArray.Select(Function(v) CStr(v)).ToArray())
 

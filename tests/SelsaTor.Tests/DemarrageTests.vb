@@ -47,12 +47,6 @@ Friend NotInheritable Class Poste
         Return f
     End Function
 
-    Public Shared Function Lire(sql As String) As DataRowCollection
-        Dim dt As New DataTable
-        FillDataGrid(dt, sql)
-        Return dt.Rows
-    End Function
-
     Public Sub Dispose() Implements IDisposable.Dispose
         RemoveHandler Application.ThreadException, AddressOf Erreur
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
@@ -87,7 +81,7 @@ Public Class DemarrageTests
             ExecuteQuery("INSERT INTO Employes (emNoEmpl, emPrenom, emNom, emPhoto) VALUES ('E1', 'Ann', 'Roy', '" & photo & "')")
             ExecuteQuery("INSERT INTO Employes (emNoEmpl, emPrenom, emNom) VALUES ('E2', 'Luc', 'Noel')")
             ExecuteQuery("INSERT INTO Employes (emNoEmpl, emPrenom, emNom, emInactif) VALUES ('E3', 'Eve', 'Gone', 1)")
-            Dim noAnn = CInt(Poste.Lire("SELECT emNoSeq FROM Employes WHERE emNoEmpl = 'E1'")(0)(0))
+            Dim noAnn = CInt(TestDatabase.Lire("SELECT emNoSeq FROM Employes WHERE emNoEmpl = 'E1'")(0)(0))
 
             Dim f = p.Demarrer()
 
@@ -185,7 +179,7 @@ Public Class DemarrageTests
 
             Assert.Equal({"GST", "5", "15"}, {gLabelTaxe1, gTaxe1, g3DureeTimerAvantVerouillageParDefaut})
             Assert.Equal(1, gModeInsertionTemps)
-            Assert.Equal(12D, CDec(Poste.Lire("SELECT rcGenAvertJour FROM ReglesCompil")(0)(0)))
+            Assert.Equal(12D, CDec(TestDatabase.Lire("SELECT rcGenAvertJour FROM ReglesCompil")(0)(0)))
         End Using
     End Sub
 
@@ -207,7 +201,7 @@ Public Class DemarrageTests
                 about.btnEnregistrer.PerformClick()
                 Assert.Equal({ml_string(559, "") & gEmailSupport & "'."}, r.Messages)
             End Using
-            Assert.Equal({"D", "Marteau"}, Poste.Lire("SELECT rcVISION, rcACTION FROM ReglesCompil")(0).ItemArray)
+            Assert.Equal({"D", "Marteau"}, TestDatabase.Lire("SELECT rcVISION, rcACTION FROM ReglesCompil")(0).ItemArray)
             Assert.Equal("D", Version_Pro_Home)
             Assert.Equal("Trial Edition", about.lblEdition.Text)
             Assert.True(f.MnuDemoActivationToolStripMenuItem.Visible)
@@ -282,7 +276,7 @@ Public Class DemarrageTests
                 Assert.Empty(r.Messages)
             End Using
             Assert.Equal(New FileInfo(p.Db.Chemin).Length, New FileInfo(copie).Length)
-            Assert.Equal(0, CInt(Poste.Lire("SELECT MON$BACKUP_STATE FROM MON$DATABASE")(0)(0)))
+            Assert.Equal(0, CInt(TestDatabase.Lire("SELECT MON$BACKUP_STATE FROM MON$DATABASE")(0)(0)))
         End Using
     End Sub
 
@@ -299,7 +293,7 @@ Public Class DemarrageTests
                                                                            m.Txt_Confirmation.Text = "neuf"
                                                                            m.BeginInvoke(Sub()
                                                                                              m.btnEnregistrer.PerformClick()
-                                                                                             Assert.Equal("admin", Poste.Lire("SELECT rcMotPasseAdmin FROM ReglesCompil")(0)(0))
+                                                                                             Assert.Equal("admin", TestDatabase.Lire("SELECT rcMotPasseAdmin FROM ReglesCompil")(0)(0))
                                                                                              m.Txt_AncMotPasse.Text = "admin"
                                                                                              m.btnEnregistrer.PerformClick()
                                                                                          End Sub)
@@ -307,7 +301,7 @@ Public Class DemarrageTests
                 Global.SelsaTor.My.MyProject.Forms.Frm_OptionsSecurite.Button1.PerformClick()
                 Assert.Equal({ml_string(664, ""), ml_string(668, "")}, r.Messages)
             End Using
-            Assert.Equal("neuf", Poste.Lire("SELECT rcMotPasseAdmin FROM ReglesCompil")(0)(0))
+            Assert.Equal("neuf", TestDatabase.Lire("SELECT rcMotPasseAdmin FROM ReglesCompil")(0)(0))
         End Using
     End Sub
 

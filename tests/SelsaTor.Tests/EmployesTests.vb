@@ -39,7 +39,7 @@ Public Class EmployesTests
                                                                                                                End Sub)
                 emp.btnAjouter.PerformClick()
             End Using
-            Dim ligne = Poste.Lire("SELECT emPrenom, emNom, emTauxHoraireFacturation, poDescription, emDateCreation, emDateDepart, deDescription FROM Employes JOIN Postes ON emNoPoste = poNoSeq JOIN Departements ON emNoDepartement = deNoSeq")(0)
+            Dim ligne = TestDatabase.Lire("SELECT emPrenom, emNom, emTauxHoraireFacturation, poDescription, emDateCreation, emDateDepart, deDescription FROM Employes JOIN Postes ON emNoPoste = poNoSeq JOIN Departements ON emNoDepartement = deNoSeq")(0)
             Assert.Equal({"Ann", "O'Neil", "Soudeur", "Atelier"}, {ligne(0), ligne(1), ligne(3), ligne(6)})
             Assert.Equal(45.5D, CDec(ligne(2)))
             Assert.Equal(Date.Today, CDate(ligne(4)))
@@ -56,7 +56,7 @@ Public Class EmployesTests
                                                                     End Sub)
                 GetType(Frm_Employes).GetMethod("Lbl_Feuille1_DoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(emp, {emp.Lbl_Feuille1, EventArgs.Empty})
             End Using
-            ligne = Poste.Lire("SELECT emNom, emTauxHoraireFacturation, emNoPoste, emDateCreation FROM Employes")(0)
+            ligne = TestDatabase.Lire("SELECT emNom, emTauxHoraireFacturation, emNoPoste, emDateCreation FROM Employes")(0)
             Assert.Equal("Leblanc", ligne(0))
             Assert.Equal(45.5D, CDec(ligne(1)))
             Assert.Equal(1, CInt(ligne(2)))
@@ -75,8 +75,8 @@ Public Class EmployesTests
             Using r As New Repondeur(DialogResult.Yes)
                 emp.btnSupprimer.PerformClick()
             End Using
-            Assert.Equal(0, Poste.Lire("SELECT COUNT(*) FROM Employes")(0)(0))
-            Assert.Equal(0, Poste.Lire("SELECT COUNT(*) FROM Avertissements")(0)(0))
+            Assert.Equal(0, TestDatabase.Lire("SELECT COUNT(*) FROM Employes")(0)(0))
+            Assert.Equal(0, TestDatabase.Lire("SELECT COUNT(*) FROM Avertissements")(0)(0))
             Assert.Equal(0, emp.DataGridView1.Rows.Count)
             Assert.False(emp.DataGridView1.Columns(5).Visible)
         End Using
@@ -93,7 +93,7 @@ Public Class EmployesTests
                 Assert.Equal(2, r.Messages.Count)
                 Assert.Contains("E1 - Ann Roy", r.Messages(1))
             End Using
-            Assert.Equal(1, Poste.Lire("SELECT COUNT(*) FROM Employes")(0)(0))
+            Assert.Equal(1, TestDatabase.Lire("SELECT COUNT(*) FROM Employes")(0)(0))
             Assert.Equal(1, emp.DataGridView1.Rows.Count)
         End Using
     End Sub
@@ -115,7 +115,7 @@ Public Class EmployesTests
                 Assert.Equal({ml_string(794, "")}, r.Messages)
             End Using
             Assert.False(ouvert)
-            Assert.Equal(3, Poste.Lire("SELECT COUNT(*) FROM Employes")(0)(0))
+            Assert.Equal(3, TestDatabase.Lire("SELECT COUNT(*) FROM Employes")(0)(0))
         End Using
     End Sub
 

@@ -30,12 +30,6 @@ Public Class FeuilleTempsTests
 
     Private Shared ReadOnly CouleurRouge As Color = Color.IndianRed
 
-    Private Shared Function Lire(sql As String) As DataRowCollection
-        Dim dt As New DataTable
-        FillDataGrid(dt, sql)
-        Return dt.Rows
-    End Function
-
     ''' <summary>The time sheet as the photo opens it, but left open for the test to click.</summary>
     Private Shared Function Ouvrir(noEmpl As Integer) As Frm_FeuilleTemps
         gNoEmplEnCours = noEmpl
@@ -154,8 +148,8 @@ Public Class FeuilleTempsTests
             Threading.Thread.CurrentThread.CurrentCulture = culture
         End Try
         Assert.Contains("Réunion lundi à 8 h", message)
-        Assert.Equal({1S, True}, {Lire("SELECT mempLu FROM MessagesEmpl")(0)(0), Not IsDBNull(Lire("SELECT mempDateLu FROM MessagesEmpl")(0)(0))})
-        Dim l = Lire("SELECT etNoProjets, etNoClient, etNoCodeActivite, etDuree, etDureeDix, etFacteurTemps, etCout, etVendant, etVendantSelonTauxEmpl, etDebut, etFin FROM EnregTemps")
+        Assert.Equal({1S, True}, {TestDatabase.Lire("SELECT mempLu FROM MessagesEmpl")(0)(0), Not IsDBNull(TestDatabase.Lire("SELECT mempDateLu FROM MessagesEmpl")(0)(0))})
+        Dim l = TestDatabase.Lire("SELECT etNoProjets, etNoClient, etNoCodeActivite, etDuree, etDureeDix, etFacteurTemps, etCout, etVendant, etVendantSelonTauxEmpl, etDebut, etFin FROM EnregTemps")
         Assert.Equal(1, l.Count)
         Assert.Equal(New Object() {1, 1, 1, "02:30", 2.5D, 1D, 50D, 200D, 125D, Today.AddHours(8), Today.AddHours(10.5)}, l(0).ItemArray)
     End Sub
@@ -167,13 +161,13 @@ Public Class FeuilleTempsTests
         Try
             Using r As New Repondeur
                 Ligne(f, r, "", "08:00", "17:00")
-                Assert.Equal({"Trop de temps a été inscrit pour cette journée (9 hres)"}, Lire("SELECT avMessage FROM Avertissements WHERE avTypeAvert = 1").Cast(Of DataRow).Select(Function(a) a(0)))
+                Assert.Equal({"Trop de temps a été inscrit pour cette journée (9 hres)"}, TestDatabase.Lire("SELECT avMessage FROM Avertissements WHERE avTypeAvert = 1").Cast(Of DataRow).Select(Function(a) a(0)))
                 ' The second line, on the other project typed on the keypad, starts before the first ends.
                 Ligne(f, r, "3", "16:00", "17:30")
                 Verifier()
-                Assert.Equal({2, 2}, {CInt(Lire("SELECT etNoProjets FROM EnregTemps WHERE etNoSeq = 2")(0)(0)), f.DataGridView1.RowCount})
+                Assert.Equal({2, 2}, {CInt(TestDatabase.Lire("SELECT etNoProjets FROM EnregTemps WHERE etNoSeq = 2")(0)(0)), f.DataGridView1.RowCount})
                 Assert.Equal(CouleurRouge, f.DataGridView1.Rows(1).DefaultCellStyle.BackColor)
-                Dim l = Lire("SELECT avTypeAvert, avNoEnregTemps, avDateDebutPeriodeProbleme FROM Avertissements ORDER BY avTypeAvert")
+                Dim l = TestDatabase.Lire("SELECT avTypeAvert, avNoEnregTemps, avDateDebutPeriodeProbleme FROM Avertissements ORDER BY avTypeAvert")
                 Assert.Equal(New Object() {3S, 2, Today}, l(1).ItemArray)
                 ' Its start moved to 17:00 in the time picker opened from the grid is saved at once.
                 r.Sur("Frm_ModifHeureFeuilleTemps", Sub(h) Agir(h, Sub()
@@ -183,15 +177,15 @@ Public Class FeuilleTempsTests
                 Evenement(f.DataGridView1, "OnCellMouseUp", New DataGridViewCellMouseEventArgs(4, 1, 0, 0, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0)))
                 Evenement(f.DataGridView1, "OnCellDoubleClick", New DataGridViewCellEventArgs(4, 1))
                 Verifier()
-                Assert.Equal({Today.AddHours(17), 0.5D}, Lire("SELECT etDebut, etDureeDix FROM EnregTemps WHERE etNoSeq = 2")(0).ItemArray)
-                Assert.Equal({1S}, Lire("SELECT avTypeAvert FROM Avertissements").Cast(Of DataRow).Select(Function(a) a(0)))
+                Assert.Equal({Today.AddHours(17), 0.5D}, TestDatabase.Lire("SELECT etDebut, etDureeDix FROM EnregTemps WHERE etNoSeq = 2")(0).ItemArray)
+                Assert.Equal({1S}, TestDatabase.Lire("SELECT avTypeAvert FROM Avertissements").Cast(Of DataRow).Select(Function(a) a(0)))
                 ' Once the long line is deleted the day is back under its limit.
                 f.btnMonter.PerformClick()
                 Assert.Equal("08:00", f.txtDebut.Text)
                 f.btnSupprimer.PerformClick()
                 Assert.Equal({"Êtes-vous certain de vouloir supprimer la ligne en cours?"}, r.Messages)
-                Assert.Equal(0, Lire("SELECT avNoSeq FROM Avertissements").Count)
-                Assert.Equal({"0.500", 1}, {f.txtHresJour.Text, Lire("SELECT etNoSeq FROM EnregTemps").Count})
+                Assert.Equal(0, TestDatabase.Lire("SELECT avNoSeq FROM Avertissements").Count)
+                Assert.Equal({"0.500", 1}, {f.txtHresJour.Text, TestDatabase.Lire("SELECT etNoSeq FROM EnregTemps").Count})
             End Using
         Finally
             f.Close()
@@ -215,7 +209,7 @@ Public Class FeuilleTempsTests
                 Assert.Equal({"Impossible de modifier cet enregistrement car il est déjà facturé.",
                               "Impossible de supprimer cet enregistrement car il est déjà facturé."}, r.Messages)
             End Using
-            Dim l = Lire("SELECT COUNT(*), MAX(etFacteurTemps) FROM EnregTemps")(0)
+            Dim l = TestDatabase.Lire("SELECT COUNT(*), MAX(etFacteurTemps) FROM EnregTemps")(0)
             Assert.Equal({1D, 1D}, {CDec(l(0)), CDec(l(1))})
         Finally
             f.Close()
@@ -250,7 +244,7 @@ Public Class FeuilleTempsTests
             f.Close()
         End Try
         Dim lundi = Today.AddDays(1 - Weekday(Today) - 6)
-        Assert.Equal(New Object() {lundi, lundi, "01:45", 1.75D, 0, 1S}, Lire("SELECT etDebut, etFin, etDuree, etDureeDix, etNoCodeActivite, etModeInsertionTemps FROM EnregTemps")(0).ItemArray)
+        Assert.Equal(New Object() {lundi, lundi, "01:45", 1.75D, 0, 1S}, TestDatabase.Lire("SELECT etDebut, etFin, etDuree, etDureeDix, etNoCodeActivite, etModeInsertionTemps FROM EnregTemps")(0).ItemArray)
     End Sub
 
     <Fact>
@@ -272,7 +266,7 @@ Public Class FeuilleTempsTests
                                                                    End Sub))
                 Evenement(f.DataGridView1, "OnCellDoubleClick", New DataGridViewCellEventArgs(4, 0))
             End Using
-            Assert.Equal(Today.AddHours(8), Lire("SELECT etDebut FROM EnregTemps")(0)(0))
+            Assert.Equal(Today.AddHours(8), TestDatabase.Lire("SELECT etDebut FROM EnregTemps")(0)(0))
         Finally
             gNA_FeuilleTemps = 4
             f.Close()

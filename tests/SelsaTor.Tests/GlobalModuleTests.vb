@@ -67,12 +67,6 @@ Public Class GlobalModuleTests
         Return db
     End Function
 
-    Private Shared Function Lire(sql As String) As DataRowCollection
-        Dim dt As New DataTable
-        FillDataGrid(dt, sql)
-        Return dt.Rows
-    End Function
-
     <Fact>
     Public Sub LesLitterauxSqlSeRelisentTelsQuels()
         BaseDuProgramme()
@@ -86,8 +80,8 @@ Public Class GlobalModuleTests
         Finally
             Thread.CurrentThread.CurrentCulture = culture
         End Try
-        Assert.Equal({"L'été d'O'Brien", #2024-02-29 08:15:30#, 1234.56D}, Lire("SELECT etNote, etDebut, etVendant FROM EnregTemps")(0).ItemArray)
-        Assert.Equal({#2024-03-31#, 0.125D}, Lire("SELECT piDateMAJPrix, piCout FROM Pieces")(0).ItemArray)
+        Assert.Equal({"L'été d'O'Brien", #2024-02-29 08:15:30#, 1234.56D}, TestDatabase.Lire("SELECT etNote, etDebut, etVendant FROM EnregTemps")(0).ItemArray)
+        Assert.Equal({#2024-03-31#, 0.125D}, TestDatabase.Lire("SELECT piDateMAJPrix, piCout FROM Pieces")(0).ItemArray)
     End Sub
 
     <Fact>

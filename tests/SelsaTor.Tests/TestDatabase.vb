@@ -45,6 +45,13 @@ Public Class TestDatabase
         End Get
     End Property
 
+    ''' <summary>The rows that sql gives, read as the program reads its grids.</summary>
+    Public Shared Function Lire(sql As String) As DataRowCollection
+        Dim dt As New DataTable
+        FillDataGrid(dt, sql)
+        Return dt.Rows
+    End Function
+
     Private Shared Function CreerModele() As String
         ' The folders of earlier runs whose process is gone are removed.
         For Each d In If(Directory.Exists(Path.GetDirectoryName(Racine)), Directory.GetDirectories(Path.GetDirectoryName(Racine)), {})

@@ -299,13 +299,13 @@ Module Services
     ''' </summary>
     Public Function ShellExecute(ByVal hwnd As Integer, ByVal sOperation As String, ByVal sFichier As String, ByVal sParametres As String, ByVal sRepertoire As String, ByVal nShowCmd As Integer) As Integer
         Try
+            ' Mono's shell execution hands a document to no program: xdg-open gets it, as a web page.
+            If Environment.OSVersion.Platform = PlatformID.Unix Then OuvrirPageWeb(sFichier) : Return 33
             Dim psi As New ProcessStartInfo(sFichier, sParametres)
             psi.UseShellExecute = True
             psi.Verb = sOperation
             psi.WorkingDirectory = sRepertoire
             If nShowCmd = 3 Then psi.WindowStyle = ProcessWindowStyle.Maximized
-            ' Mono's shell execution hands a document to no program: xdg-open gets it, as a web page.
-            If Environment.OSVersion.Platform = PlatformID.Unix Then OuvrirPageWeb(sFichier) : Return 33
             Process.Start(psi)
             Return 33
         Catch ex As Exception

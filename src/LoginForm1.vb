@@ -109,7 +109,7 @@ Partial Public Class LoginForm1
 
     Private Sub PasswordTextBox_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles PasswordTextBox.KeyPress
         If e.KeyChar = Microsoft.VisualBasic.ChrW(Keys.Enter) Then
-            Cancel_Click(Nothing, Nothing)
+            OK_Click(Nothing, Nothing)
         End If
     End Sub
 

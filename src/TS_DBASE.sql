@@ -756,4 +756,8 @@ FROM PIECESPROJETS PIP
    unactivated trial edition (rcVISION 'D', rcAction 'Marteau', no activation code). */
 INSERT INTO REGLESCOMPIL (RCVISION, RCACTION, RCCODEACTIVATION, RCSECURITEACTIVE) VALUES ('D', 'Marteau', '', '0');
 
+/* One shift, with the defaults that Frm_QuartsAjoutModif proposes (10 h a day, 40 h a week): the
+   report window and the employees' shift choice start from a selected shift. */
+INSERT INTO QUARTS (QUNOM) VALUES ('Jour');
+
 COMMIT;

@@ -40,7 +40,7 @@ Public Class DatabaseTests
         cmd.Parameters.AddWithValue("@debut", #2024-02-29 08:15:00#)
         cmd.Parameters.AddWithValue("@vendant", 1234.56D)
         Assert.Equal(1, cmd.ExecuteNonQuery())
-        TestDatabase.OleDb("OleDbCommand", "INSERT INTO Quarts (quNom, quHreCoupure) VALUES ('Quart d''été', '06:30')", cn).ExecuteNonQuery()
+        TestDatabase.OleDb("OleDbCommand", "UPDATE Quarts SET quNom = 'Quart d''été', quHreCoupure = '06:30'", cn).ExecuteNonQuery()
         Dim r = TestDatabase.OleDb("OleDbCommand", "SELECT etNote, etDebut, etVendant, etFin, quNom, quHreCoupure FROM EnregTemps, Quarts", cn).ExecuteReader()
         Assert.True(r.Read())
         Assert.Equal("L'été à Montréal", r.GetString(0))

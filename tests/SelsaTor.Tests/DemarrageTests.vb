@@ -105,6 +105,21 @@ Public Class DemarrageTests
     End Sub
 
     <Fact>
+    Public Sub LesRapportsSOuvrentSurUneBaseNeuveAvecSonQuart()
+        Using p As New Poste
+            p.Demarrer().ToolStripButton4.PerformClick()
+            Dim f = Global.SelsaTor.My.MyProject.Forms.Frm_Rapports
+            Assert.True(f.Visible)
+            Assert.Equal("Jour", f.DataGridViewQuart.SelectedRows(0).Cells(0).Value)
+            Assert.Equal({0, 0}, {f.DataGridViewEmpl.RowCount, f.DataGridViewClient.RowCount})
+            Using r As New Repondeur
+                f.btnShowEmpl.PerformClick()
+                Assert.Equal({ml_string(1332, "")}, r.Messages)
+            End Using
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub UneBaseAbsenteFaitDemanderLeServeurEtLeDossierDesDonnees()
         Using p As New Poste(Path.Combine(Path.GetTempPath(), "aucune-base-" & Guid.NewGuid().ToString("N")))
             Dim demande As Boolean
@@ -219,10 +234,12 @@ Public Class DemarrageTests
                                                             Dim l = CType(d, LoginForm1)
                                                             l.UsernameTextBox.Text = "marie"
                                                             l.PasswordTextBox.Text = "faux"
+                                                            ' Enter in the password box logs in.
+                                                            Dim entree = Sub() GetType(Control).GetMethod("OnKeyPress", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(l.PasswordTextBox, {New KeyPressEventArgs(ChrW(Keys.Enter))})
                                                             l.BeginInvoke(Sub()
-                                                                              l.OK.PerformClick()
+                                                                              entree()
                                                                               l.PasswordTextBox.Text = "secret"
-                                                                              l.OK.PerformClick()
+                                                                              entree()
                                                                           End Sub)
                                                         End Sub)
                 f = p.Demarrer()

@@ -16,7 +16,7 @@ Public Class FeuilleTempsTests
         Dim db As New TestDatabase
         gsServeurDBase = TestDatabase.Serveur
         sCheminData = db.Dossier
-        ExecuteQuery("INSERT INTO Quarts (quNom, quHreCoupure, quJrCoupure, quGenAvertJour, quGenAvertSem) VALUES ('Jour', '00:00:00', 1, 8, 40)")
+        ExecuteQuery("UPDATE Quarts SET quJrCoupure = 1, quGenAvertJour = 8 WHERE quNom = 'Jour'")
         ExecuteQuery("INSERT INTO Employes (emNoEmpl, emPrenom, emNom, emNIP, emSalCoutant, emTauxHoraireFacturation, emNoQuart) VALUES ('007', 'Marie', 'Tremblay', '" & nip & "', 20, 50, 1)")
         ExecuteQuery("INSERT INTO Clients (clNom, clAdresse, clVille) VALUES ('Bouchard inc.', '12 rue Principale', 'Québec')")
         ExecuteQuery("INSERT INTO Clients (clNom) VALUES ('Gagnon')")

@@ -29,4 +29,19 @@ Public Class LanguageTests
         Assert.Equal(sql, TexteSous("en", 729))
     End Sub
 
+    <Fact>
+    Public Sub LesFenetresPrennentLeursLibellesDansLaLangueChoisie()
+        Dim saved = Thread.CurrentThread.CurrentUICulture
+        Try
+            For Each attendu In {({"en", "&Security", "Reports", "Exit"}), ({"fr", "&Sécurité", "Rapports", "Quitter"})}
+                SelsaTor.MLString.ml_UseCulture(New CultureInfo(attendu(0)))
+                Using principale As New SelsaTor.Frm_Main, postes As New SelsaTor.Frm_Postes
+                    Assert.Equal(attendu.Skip(1), {principale.SecuriteToolStripMenuItem.Text, principale.ToolStripButton4.Text, postes.btnQuitter.Text})
+                End Using
+            Next
+        Finally
+            Thread.CurrentThread.CurrentUICulture = saved
+        End Try
+    End Sub
+
 End Class

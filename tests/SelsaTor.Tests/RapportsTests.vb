@@ -27,7 +27,7 @@ Public Class RapportsTests
     Public Sub New()
         Thread.CurrentThread.CurrentCulture = New CultureInfo("en-US")
         gsServeurDBase = TestDatabase.Serveur : sCheminData = db.Dossier : sCheminApp = db.Dossier
-        ExecuteQuery("INSERT INTO Quarts (quNom, quJrCoupure) VALUES ('Jour', " & Weekday(jour0) & ")")
+        ExecuteQuery("UPDATE Quarts SET quJrCoupure = " & Weekday(jour0) & " WHERE quNom = 'Jour'")
         ExecuteQuery("INSERT INTO Quarts (quNom) VALUES ('Nuit')")
         For Each e In {"'Jean', 'Roy', 'E1', 1", "'Ana', 'Lee', 'E2', 1", "'Paul', 'Noir', 'E3', 2"}
             ExecuteQuery("INSERT INTO Employes (emPrenom, emNom, emNoEmpl, emNoQuart) VALUES (" & e & ")")

@@ -157,6 +157,10 @@ Public Class ReferenceDataTests
     <Fact>
     Public Sub Quarts()
         Dim frm = SelsaTor.My.MyProject.Forms.Frm_Quarts
+        ' The shift of a new database, used by nothing, can be deleted.
+        frm.Show(principale)
+        Using New Repondeur() : Cliquer(frm, "btnSupprimer") : End Using
+        Assert.Equal(0, Lignes(frm))
         Cycle(frm, "Frm_QuartsAjoutModif", Sub(f)
                                                Ctl(Of RadioButton)(f, "RadioButton2_3").Checked = True
                                                Ctl(Of DateTimePicker)(f, "DateTimePicker1").Value = #2024-01-01 06:30#

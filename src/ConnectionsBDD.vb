@@ -103,11 +103,18 @@ Module ConnectionsBDD
     ''' connexion par défaut de LectureFBReader.
     ''' </summary>
     Friend Function LectureParam(ByVal sReq As String, ByVal ParamArray valeurs() As Object) As OleDbDataReader
-        Dim cmd As New OleDbCommand(sReq, ConnexionParDefaut(FbConn1))
+        Return Commande(sReq, ConnexionParDefaut(FbConn1), valeurs).ExecuteReader()
+    End Function
+
+    ''' <summary>
+    ''' Commande sReq sur cn, ses "?" liés dans l'ordre aux valeurs.
+    ''' </summary>
+    Private Function Commande(ByVal sReq As String, ByVal cn As OleDbConnection, ByVal valeurs() As Object) As OleDbCommand
+        Dim cmd As New OleDbCommand(sReq, cn)
         For i As Integer = 0 To valeurs.Length - 1
             cmd.Parameters.AddWithValue("p" & i.ToString, valeurs(i))
         Next
-        Return cmd.ExecuteReader()
+        Return cmd
     End Function
 
     ''' <summary>
@@ -119,11 +126,7 @@ Module ConnectionsBDD
         Dim cn As New OleDbConnection(ConnStr)
         cn.Open()
         Try
-            Dim cmd As New OleDbCommand(sReq, cn)
-            For i As Integer = 0 To valeurs.Length - 1
-                cmd.Parameters.AddWithValue("p" & i.ToString, valeurs(i))
-            Next
-            cmd.ExecuteNonQuery()
+            Commande(sReq, cn, valeurs).ExecuteNonQuery()
         Finally
             cn.Close()
         End Try

@@ -107,8 +107,9 @@ Partial Public Class Frm_Rapports
                         DateSem1Empl = DateTime.Now
                     ElseIf X = 0 And DateTime.Now.Hour < sHreCoupureActif Then 'Si c'est aujourdhui journée, mais avant l'heure de coupure
                         DateSem1Empl = DateTime.Now.Subtract(TimeSpan.FromDays(1 * 7))
+                    Else
+                        DateSem1Empl = DateTime.Now.Subtract(TimeSpan.FromDays(X))
                     End If
-                    DateSem1Empl = DateTime.Now.Subtract(TimeSpan.FromDays(X))
                     DateSem2Empl = DateSem1Empl.AddDays(6)
 
                     Exit Do
@@ -188,8 +189,9 @@ Partial Public Class Frm_Rapports
                         DateSem1Client = DateTime.Now
                     ElseIf X = 0 And DateTime.Now.Hour < sHreCoupureActif Then 'Si c'est aujourdhui journée, mais avant l'heure de coupure
                         DateSem1Client = DateTime.Now.Subtract(TimeSpan.FromDays(1 * 7))
+                    Else
+                        DateSem1Client = DateTime.Now.Subtract(TimeSpan.FromDays(X))
                     End If
-                    DateSem1Client = DateTime.Now.Subtract(TimeSpan.FromDays(X))
                     DateSem2Client = DateSem1Client.AddDays(6)
 
                     Exit Do

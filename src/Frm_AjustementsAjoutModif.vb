@@ -189,8 +189,8 @@ Public Class Frm_AjustementsAjoutModif
                             'Sélectionner texte si champ à modifier
                             If bChampSearch Then
 
-                                Txt.SelectionLength = Txt.Text.Length
                                 Txt.SelectionStart = 0
+                                Txt.SelectionLength = Txt.Text.Length
                                 Txt.Focus()
 
                             End If
@@ -957,11 +957,11 @@ Public Class Frm_AjustementsAjoutModif
 
     Private Sub ml_UpdateControls()
 
-        Me.Text = ml_string(30, "Ajout/modification de département")
+        Me.Text = ml_string(1078, "Ajout/modification d'ajustement de facture")
         btnAnnuler.Text = ml_string(22, "Annuler")
         btnEnregistrer.Text = ml_string(23, "Enregistrer")
 
-        LblAff_Feuille0.Text = ml_string(31, "Label2")
+        LblAff_Feuille0.Text = ml_string(1079, "Qté :")
 
     End Sub
 
@@ -974,6 +974,13 @@ Public Class Frm_AjustementsAjoutModif
 
         ' Gestion multilingue : abonnement aux changements de langue
         AddHandler MlRuntime.MlRuntime.LanguageChanged, AddressOf ml_UpdateControls
+
+    End Sub
+
+    Private Sub Frm_AjustementsAjoutModif_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
+
+        ' Gestion multilingue : désabonnement aux changements de langue
+        RemoveHandler MlRuntime.MlRuntime.LanguageChanged, AddressOf ml_UpdateControls
 
     End Sub
 

@@ -418,7 +418,7 @@ PPP:
             Try
                 NoSeqEnCours = FBReader.GetValue(0)
             Catch ex As Exception
-
+                NoSeqEnCours = 0
             End Try
 
             Lbl_RecCnt.Text = ml_string(161, "Enreg. ") & (DataGridView1.SelectedRows(0).Index + 1).ToString & ml_string(162, " de ") & DataGridView1.Rows.Count.ToString
@@ -457,7 +457,7 @@ PPP:
         Dim FBReader As OleDbDataReader = Nothing
 
         LectureFBReader(FBReader, "SELECT avNoEmpl, avDateDebutPeriodeProbleme FROM Avertissements WHERE avNoSeq = " & NoSeqEnCours.ToString, Nothing)
-        FBReader.Read()
+        If Not FBReader.Read() Then FBReader.Close() : Exit Sub
         gNoEmplEnCours = FBReader.GetValue(0)
         DateDebutPeriodeProbleme = FBReader.GetDateTime(1)
         FBReader.Close()
@@ -529,10 +529,10 @@ PPP:
     End Sub
 
     Private Sub ml_UpdateControls()
-        Me.Text = ml_string(42, "Ajout/modification de postes de travail")
+        Me.Text = ml_string(834, "Gestion des avertissements")
         Me.GroupBox1.Text = ml_string(29, "Recherche")
-        Me.Lbl_RecCnt.Text = ml_string(28, "Label1")
-        Me.LblAff_Rech0.Text = ml_string(43, "Description")
+        If Visible Then RefreshFeuille()
+        Me.LblAff_Rech0.Text = ml_string(190, "# Empl. :")
     End Sub
 
     Public Sub New()
@@ -545,6 +545,10 @@ PPP:
         ' Ajout des gestionnaires d'événement
         AddHandler MlRuntime.MlRuntime.LanguageChanged, AddressOf ml_UpdateControls
 
+    End Sub
+
+    Private Sub Frm_Avertissements_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
+        RemoveHandler MlRuntime.MlRuntime.LanguageChanged, AddressOf ml_UpdateControls
     End Sub
 
     Private Sub ChkBox_Verifies_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ChkBox_Verifies.CheckedChanged
@@ -604,7 +608,7 @@ PPP:
             ExecuteQuery("UPDATE Avertissements SET avIndVerif = 1 WHERE avNoSeq = " & sTablSelectedRows(1, i))
         Next
 
-        If DataGridView1.RowCount > 1 Then
+        If DataGridView1.RowCount > 1 AndAlso DataGridView1.SelectedRows.Count > 0 Then
             RefreshGrid(False, False, False, False, DataGridView1.SelectedRows(0).Index)
         Else
             RefreshGrid()
@@ -617,7 +621,7 @@ PPP:
             ExecuteQuery("UPDATE Avertissements SET avIndVerif = 0 WHERE avNoSeq = " & sTablSelectedRows(1, i))
         Next
 
-        If DataGridView1.RowCount > 1 Then
+        If DataGridView1.RowCount > 1 AndAlso DataGridView1.SelectedRows.Count > 0 Then
             RefreshGrid(False, False, False, False, DataGridView1.SelectedRows(0).Index)
         Else
             RefreshGrid()
@@ -661,7 +665,7 @@ PPP:
             ExecuteQuery("DELETE FROM Avertissements WHERE avNoSeq = " & sTablSelectedRows(1, i))
         Next
 
-        If DataGridView1.RowCount > 1 Then
+        If DataGridView1.RowCount > 1 AndAlso DataGridView1.SelectedRows.Count > 0 Then
             RefreshGrid(False, False, False, False, DataGridView1.SelectedRows(0).Index)
         Else
             RefreshGrid()

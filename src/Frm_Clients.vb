@@ -747,6 +747,7 @@ Public Class Frm_Clients
        Handles DataGridView1.CellDoubleClick
         ' The double-clicked column's field name goes into gChampsAModifier before ModifierEnreg
         ' opens the edit dialog.
+        If e.ColumnIndex < 0 Then Exit Sub
         gChampsAModifier = sChampsGrid(e.ColumnIndex)
         ModifierEnreg()
     End Sub
@@ -834,7 +835,7 @@ Handles btnModifier.Click
 
             End If
         Next i
-        If DataGridView1.RowCount > 1 Then
+        If DataGridView1.RowCount > 1 AndAlso DataGridView1.SelectedRows.Count > 0 Then
             ' Asks for the same row index, which after the delete holds the next client. An index
             ' past the end falls back to the last row inside RefreshGrid.
             RefreshGrid(False, False, False, False, DataGridView1.SelectedRows(0).Index)  ' Mettre à True pour venir à la fin
@@ -924,10 +925,10 @@ Handles btnModifier.Click
     End Sub
     ''' <summary>
     ''' Runs on each language change. It reloads titles and the designer placeholder texts from the
-    ''' translation table, so the record labels show these texts until the next RefreshFeuille.
+    ''' translation table, then, once the form is loaded, the field titles and the record labels.
     ''' </summary>
     Private Sub ml_UpdateControls()
-        Text = ml_string(1, "SelsaTor")
+        Text = If(bAsFenetreSelection, ml_string(760, "Sélection d'un client"), ml_string(142, "Gestion des clients"))
         btnAjouter.Text = ml_string(25, "Ajouter")
         btnModifier.Text = ml_string(27, "Modifier")
         btnSupprimer.Text = ml_string(26, "Supprimer")
@@ -967,6 +968,10 @@ Handles btnModifier.Click
         LblAff_Rech1.Text = ml_string(31, "Label2")
         LblAff_Rech2.Text = ml_string(28, "Label1")
         LblAff_Rech3.Text = ml_string(28, "Label1")
+        If Visible Then
+            FillLabelsFeuille()
+            RefreshFeuille()
+        End If
     End Sub
     Sub New()
 
@@ -974,6 +979,10 @@ Handles btnModifier.Click
         ' MlRuntime raises LanguageChanged; this form answers through ml_UpdateControls.
         AddHandler MlRuntime.MlRuntime.LanguageChanged, New MlRuntime.MlRuntime.LanguageChangedEventHandler(AddressOf ml_UpdateControls)
 
+    End Sub
+
+    Private Sub Frm_Clients_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
+        RemoveHandler MlRuntime.MlRuntime.LanguageChanged, New MlRuntime.MlRuntime.LanguageChangedEventHandler(AddressOf ml_UpdateControls)
     End Sub
     Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
         If NoSeqEnCours > 0 Then

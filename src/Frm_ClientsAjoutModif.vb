@@ -62,6 +62,10 @@ Public Class Frm_ClientsAjoutModif
     Private Sub Frm_ClientsAjoutModif_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
     End Sub
 
+    Private Sub Frm_ClientsAjoutModif_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
+        RemoveHandler MlRuntime.MlRuntime.LanguageChanged, AddressOf Me.ml_UpdateControls
+    End Sub
+
     Private Sub Frm_GabaritAjoutModif_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
     End Sub
 
@@ -79,8 +83,8 @@ Public Class Frm_ClientsAjoutModif
                     For Each Txt In Me.CasesTexte
                         If Txt.Name = "Txt_Feuille" & I.ToString Then
                             If bChampsAModifier = True Then
-                                Txt.SelectionLength = Txt.Text.Length
                                 Txt.SelectionStart = 0
+                                Txt.SelectionLength = Txt.Text.Length
                                 Txt.Focus()
                             End If
                             Exit For
@@ -670,27 +674,27 @@ Public Class Frm_ClientsAjoutModif
 
     Private Sub ml_UpdateControls()
 
-        Me.Text = ml_string(20, "Frm_GabaritAjoutModif")
+        Me.Text = ml_string(165, "Ajout/modification de client")
         Me.btnAnnuler.Text = ml_string(22, "Annuler")
         Me.btnEnregistrer.Text = ml_string(23, "Enregistrer")
         Me.Button1.Text = ml_string(51, "?")
         Me.Button2.Text = ml_string(51, "?")
-        Me.ChkBox14.Text = ml_string(46, "CheckBox1")
-        Me.ChkBox15.Text = ml_string(46, "CheckBox1")
+        Me.ChkBox14.Text = ml_string(158, "Non solvable")
+        Me.ChkBox15.Text = ml_string(166, "Client inactif")
         Me.Label3.Text = ml_string(47, "Numéro")
         Me.Label4.Text = ml_string(43, "Description")
-        Me.LblAff_Feuille0.Text = ml_string(31, "Label2")
-        Me.LblAff_Feuille1.Text = ml_string(28, "Label1")
-        Me.LblAff_Feuille12.Text = ml_string(49, "Courriel")
-        Me.LblAff_Feuille13.Text = ml_string(50, "Note")
-        Me.LblAff_Feuille2.Text = ml_string(28, "Label1")
-        Me.LblAff_Feuille3.Text = ml_string(31, "Label2")
-        Me.LblAff_Feuille4.Text = ml_string(28, "Label1")
-        Me.LblAff_Feuille5.Text = ml_string(28, "Label1")
-        Me.LblAff_Feuille6.Text = ml_string(28, "Label1")
-        Me.LblAff_Feuille7.Text = ml_string(28, "Label1")
-        Me.LblAff_Feuille8.Text = ml_string(31, "Label2")
-        Me.LblAff_Feuille9.Text = ml_string(48, "Télécopieur")
+        Me.LblAff_Feuille0.Text = ml_string(316, "Nom :")
+        Me.LblAff_Feuille1.Text = ml_string(145, "Adresse :")
+        Me.LblAff_Feuille12.Text = ml_string(156, "Courriel :")
+        Me.LblAff_Feuille13.Text = ml_string(157, "Note :")
+        Me.LblAff_Feuille2.Text = ml_string(146, "Ville :")
+        Me.LblAff_Feuille3.Text = ml_string(147, "Prov/État :")
+        Me.LblAff_Feuille4.Text = ml_string(148, "Pays :")
+        Me.LblAff_Feuille5.Text = ml_string(149, "Code postal :")
+        Me.LblAff_Feuille6.Text = ml_string(150, "Contacter :")
+        Me.LblAff_Feuille7.Text = ml_string(151, "Tél. #1 :")
+        Me.LblAff_Feuille8.Text = ml_string(152, "Tél. #2 :")
+        Me.LblAff_Feuille9.Text = ml_string(153, "Télécopieur :")
         Me.OpenFileDialog1.Filter = ml_string(24, "Images|*.jpg;*.bmp")
 
     End Sub
@@ -868,7 +872,7 @@ Public Class Frm_ClientsAjoutModif
             Me.sNomChampsSpeciaux(1) = "clCreePar"
 
             Me.sValChampsSpeciaux(0) = "" & FormatDateDBase(Now, "d") & ""
-            Me.sValChampsSpeciaux(1) = "'" & ComputerUserName & "'"
+            Me.sValChampsSpeciaux(1) = "'" & CheckApos(ComputerUserName) & "'"
 
             Me.sTypeChampsSpeciaux(0) = "date"
             Me.sTypeChampsSpeciaux(1) = "texte"

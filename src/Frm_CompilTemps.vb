@@ -167,10 +167,11 @@ Public Class Frm_CompilTemps
                         DateSem1 = Date.Now
                     ElseIf X = 0 And Date.Now.Hour < sHreCoupureActif Then
                         DateSem1 = Date.Now.Subtract(System.TimeSpan.FromDays(7))
+                    Else
+                        ' DateSem1 keeps the current time of day, and DateSem2 is six days later,
+                        ' giving a seven-day week.
+                        DateSem1 = (Date.Now.Subtract(System.TimeSpan.FromDays(X)))
                     End If
-                    ' DateSem1 keeps the current time of day, and DateSem2 is six days later,
-                    ' giving a seven-day week.
-                    DateSem1 = (Date.Now.Subtract(System.TimeSpan.FromDays(X)))
                     DateSem2 = DateSem1.AddDays(6)
                     Exit For
                 End If
@@ -214,6 +215,7 @@ Public Class Frm_CompilTemps
             End If
 
         End If
+        FBReader.Close()
     End Sub
     ''Trapper les clic et pressions de touches conjointes au niveau du formulaire
     Private Sub FrmLst_Gabarit_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles MyBase.KeyDown
@@ -483,7 +485,7 @@ Public Class Frm_CompilTemps
             ' A fixed clause takes the place of an empty list so the condition handed to
             ' Frm_Projets is still well-formed SQL.
             sReqEmpl = " etNoEmployes = 999999 "
-            sTexteReqEmpl = ml_string(573, "Aucun employé affiché")
+            sTexteReqEmpl = "," & ml_string(573, "Aucun employé affiché")
         Else
             ' Remplacer les sq par des of pour respecter la ST des périodes  (complément)
             sReqEmpl = Replace(sReqEmpl, ",", " OR etNoEmployes = ")
@@ -531,8 +533,8 @@ Public Class Frm_CompilTemps
         If sReqActivite = "" Then
             ' As with employees, an empty selection still yields a complete condition so the
             ' chained clause keeps its shape.
-            sReqActivite = " etNoCodeActivite = 999999 "
-            sTexteReqActivite = ml_string(574, "Toutes les activités sont affichées")
+            sReqActivite = " 1 = 1 "
+            sTexteReqActivite = "," & ml_string(574, "Toutes les activités sont affichées")
         Else
             sReqActivite = Replace(sReqActivite, ",", " OR etNoCodeActivite = ")
             ' Each leading comma becomes " OR etNoCodeActivite = ". Mid from 4 then drops the
@@ -588,7 +590,7 @@ Public Class Frm_CompilTemps
         Frm_Projets.sReqActivite = sReqActivite & " AND "
 
         ' Mid from 2 drops the leading comma of the ", a, b" list built above.
-        Frm_Projets.sTexteReqActivite = ml_string(581, "Activité(s) : ") & Mid(sTexteReqActivite, 2, sTexteReqActivite.Length - 1)
+        Frm_Projets.sTexteReqActivite = ml_string(581, "Activité(s) : ") & Mid(sTexteReqActivite, 2)
         Frm_Projets.sTexteReqEmpl = ml_string(582, "Employé(s) : ") & Mid(sTexteReqEmpl, 2, sTexteReqEmpl.Length - 1)
         Frm_Projets.sTexteReqPeriode = ml_string(583, "Période : ") & sTexteReqPeriode
 
@@ -818,9 +820,9 @@ Public Class Frm_CompilTemps
                 DTPickJour.Value = Format(Date.Now, "d")
                 CmbMois.Items.Clear()
                 dDatedefault = Date.Now
-                ' CInt rounds the days divided by 30. For example, 95 days gives 3.17, which
-                ' becomes 3 months. Zero is raised to 1 so the combo gets at least one item.
-                nbMois = CInt(dDatedefault.Subtract(dDatePremierPrevu).Days / 30)
+                ' DateDiff counts the month boundaries crossed, and adding 1 includes both the
+                ' earliest and the current month. Zero is raised to 1 so the combo gets at least one item.
+                nbMois = CInt(DateDiff(DateInterval.Month, dDatePremierPrevu, dDatedefault)) + 1
                 If nbMois = 0 Then nbMois = 1
                 For x As Integer = 0 To nbMois - 1
                     ' Items go from newest to oldest. x = 0 gives the earliest month plus nbMois-1

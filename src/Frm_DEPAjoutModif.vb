@@ -236,8 +236,8 @@ If gActionDEPEnCours = 1 Then 'MODIFICATION
             For Each Txt In CasesTexte
                 If Txt.Name = "Txt_Feuille" & i.ToString Then
                     If bEstCeCeChampRecherche Then
-                        Txt.SelectionLength = Txt.Text.Length
                         Txt.SelectionStart = 0
+                        Txt.SelectionLength = Txt.Text.Length
                         Txt.Focus()
                     End If
                     Exit For
@@ -359,8 +359,8 @@ If gActionDEPEnCours = 1 Then 'MODIFICATION
                 If DateTimePick.Name = "DateTimePicker" & i.ToString Then
                     'Si datetimepicker est "NULL", alors ne pas mettre date courante dans DateTimePicker. Laiiser cochée false(i.e que ControlButtonBox est non click) par défault.
                     If FormatChampsDBase(sTypeChampsEditable(i), FBReader, i) = "NULL" Then
-                        DateTimePick.Checked = False
                         DateTimePick.Value = Date.Now.ToString
+                        DateTimePick.Checked = False
                     Else
                         DateTimePick.Value = FormatChampsDBase(sTypeChampsEditable(i), FBReader, i)
                     End If
@@ -437,6 +437,7 @@ If gActionDEPEnCours = 1 Then 'MODIFICATION
         End If
 
     Next i
+    FBReader.Close()
 
 ElseIf gActionDEPEnCours = 2 Then 'AJOUT
     For i = 0 To NB_ChampsEditable - 1
@@ -664,6 +665,7 @@ ExecuteQuery(sQuery)
 LectureFBReader(FBReader, "SELECT MAX(" & sChampsRef & ") FROM " & sTableSeule, Nothing)
 FBReader.Read()
 NouvNoSeq = FBReader.GetValue(0)
+FBReader.Close()
 'IL FAUT METTRE A JOUR LA DÉPENSE ET METTRE LE BON NUMÉRO DE CLIENT
 
 ExecuteQuery("UPDATE Depenses SET depNoClient = (SELECT pjNoClient FROM Projets WHERE pjNoSeq = depNoProjet) WHERE depNoSeq = " & NouvNoSeq.ToString)

@@ -527,6 +527,7 @@ Public Class Frm_Departements
 
         ' e.ColumnIndex indexes sChampsGrid. It stays valid only while the visible grid columns
         ' match the order of sChampsGrid.
+        If e.ColumnIndex < 0 Then Exit Sub
         gChampsAModifier = sChampsGrid(e.ColumnIndex)
         ModifierEnreg()
     End Sub
@@ -641,7 +642,7 @@ Public Class Frm_Departements
 
         ' Refreshes at the index of the row selected before the delete. RefreshGrid clamps that
         ' index to the last row if it is now past the end.
-        If DataGridView1.RowCount > 1 Then
+        If DataGridView1.RowCount > 1 AndAlso DataGridView1.SelectedRows.Count > 0 Then
             RefreshGrid(False, False, False, False, DataGridView1.SelectedRows(0).Index, 0)
         Else
             RefreshGrid()
@@ -656,14 +657,18 @@ Public Class Frm_Departements
     ''' RefreshFeuille set them again.
     ''' </summary>
     Private Sub ml_UpdateControls()
-        Me.Text = ml_string(1, "Form1")
+        Me.Text = ml_string(169, "Départements")
         Me.btnAjouter.Text = ml_string(25, "Ajouter")
         Me.btnModifier.Text = ml_string(27, "Modifier")
         Me.btnSupprimer.Text = ml_string(26, "Supprimer")
         Me.GroupBox1.Text = ml_string(29, "Recherche")
-        Me.Lbl_RecCnt.Text = ml_string(28, "Label1")
+        If DataGridView1.SelectedRows.Count > 0 Then
+            Me.Lbl_RecCnt.Text = ml_string(161, "Enreg. ") & (DataGridView1.SelectedRows(0).Index + 1).ToString & ml_string(162, " de ") & DataGridView1.Rows.Count.ToString
+        Else
+            Me.Lbl_RecCnt.Text = ml_string(163, "Aucun")
+        End If
 
-        Me.LblAff_Rech0.Text = ml_string(28, "Label1")
+        Me.LblAff_Rech0.Text = ml_string(181, "Description :")
     End Sub
 #End Region
 
@@ -681,5 +686,9 @@ Public Class Frm_Departements
 
     Private Sub btnQuitter_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnQuitter.Click
         Me.Close()
+    End Sub
+
+    Private Sub Frm_Departements_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
+        RemoveHandler MlRuntime.MlRuntime.LanguageChanged, AddressOf ml_UpdateControls
     End Sub
 End Class

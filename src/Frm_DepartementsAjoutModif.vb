@@ -114,8 +114,8 @@ Public Class Frm_DepartementsAjoutModif
                     For Each Txt In CasesTexte
                         If Txt.Name = "Txt_Feuille" & n.ToString Then
                             If iStopAutresTxt Then
-                                Txt.SelectionLength = Txt.Text.Length
                                 Txt.SelectionStart = 0
+                                Txt.SelectionLength = Txt.Text.Length
                                 Txt.Focus()
                                 Exit Sub
                             Else
@@ -202,6 +202,7 @@ Public Class Frm_DepartementsAjoutModif
 
         If gActionEnCours = 1 Then
             LectureFBReader(FBReader, RetQuerySelonNoSeq(Frm_Departements.NoSeqEnCours, 1, sChampsEditable, sTable, sChampsRef), Nothing)
+            Try
             FBReader.Read()
             For n = 0 To (NB_ChampsEditable - 1)
                 If sChampsEditable(n) = gChampsAModifier Then
@@ -318,6 +319,9 @@ Public Class Frm_DepartementsAjoutModif
 
 
             Next
+            Finally
+                FBReader.Close()
+            End Try
         ElseIf gActionEnCours = 2 Then
             'Clean de TOUS LES FIELDS
 
@@ -483,6 +487,7 @@ Public Class Frm_DepartementsAjoutModif
 
         FBReader.Read()
         NouvNoSeq = FBReader.GetValue(0)
+        FBReader.Close()
 
         Return Query1
     End Function
@@ -682,7 +687,7 @@ Public Class Frm_DepartementsAjoutModif
         Me.Text = ml_string(30, "Ajout/modification de département")
         btnAnnuler.Text = ml_string(22, "Annuler")
         btnEnregistrer.Text = ml_string(23, "Enregistrer")
-        LblAff_Feuille0.Text = ml_string(31, "Label2")
+        LblAff_Feuille0.Text = ml_string(181, "Description :")
         OpenFileDialog1.Filter = ml_string(24, "Images|*.jpg;*.bmp")
     End Sub
 
@@ -696,5 +701,9 @@ Public Class Frm_DepartementsAjoutModif
 
         ' Update controls when MlRuntime.LanguageChanged event is raised.
         AddHandler MlRuntime.MlRuntime.LanguageChanged, AddressOf ml_UpdateControls
+    End Sub
+
+    Private Sub Frm_DepartementsAjoutModif_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
+        RemoveHandler MlRuntime.MlRuntime.LanguageChanged, AddressOf ml_UpdateControls
     End Sub
 End Class

@@ -173,8 +173,8 @@ Public Class Frm_DocumentsAjoutModif
                     For Each Txt In CasesTexte
                         If Txt.Name = "Txt_Feuille" & i.ToString Then
                             If Tmp = True Then
-                                Txt.SelectionLength = Txt.Text.Length
                                 Txt.SelectionStart = 0
+                                Txt.SelectionLength = Txt.Text.Length
                                 Txt.Focus()
                             End If
                             Exit For
@@ -290,8 +290,8 @@ Public Class Frm_DocumentsAjoutModif
                     For Each DateTimePick In DateTimePicks
                         If DateTimePick.Name = "DateTimePicker" & i.ToString Then
                             If FormatChampsDBase(sTypeChampsEditable(i), FBReader, i) = "NULL" Then
-                                DateTimePick.Checked = False
                                 DateTimePick.Value = Date.Now.ToString
+                                DateTimePick.Checked = False
                             Else
                                 DateTimePick.Value = FormatChampsDBase(sTypeChampsEditable(i), FBReader, i)
                             End If
@@ -720,7 +720,7 @@ Public Class Frm_DocumentsAjoutModif
 
 
         OpenFileDialog1.FileName = ""
-        OpenFileDialog1.ShowDialog()
+        If OpenFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
         chemin = OpenFileDialog1.FileName
         Txt_Feuille2.Text = chemin
     End Sub

@@ -854,6 +854,7 @@ Public Class Frm_Employes
                                 ' A missing or unreadable file, including an empty path, leaves
                                 ' the picture blank instead of failing the refresh. Image.FromFile
                                 ' keeps the file open while the image is in use.
+                                If PictureBox.Image IsNot Nothing Then PictureBox.Image.Dispose()
                                 PictureBox.Image = Image.FromFile(FBReader.GetString(i))
                             Catch
                                 PictureBox.Image = Nothing
@@ -958,6 +959,7 @@ Public Class Frm_Employes
 
     Private Sub DataGridView1_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.CellDoubleClick
         ' Sélection de la colonne à modifier
+        If e.ColumnIndex < 0 Then Exit Sub
         gChampsAModifier = sChampsGrid(e.ColumnIndex)
         ModifierEnreg()
     End Sub
@@ -1096,7 +1098,7 @@ Public Class Frm_Employes
         ' Affichage du grid principal
 
         ' Affiche l'enreg suivant la ligne sélectionnée
-        If DataGridView1.RowCount > 1 Then
+        If DataGridView1.RowCount > 1 AndAlso DataGridView1.SelectedRows.Count > 0 Then
             ' The row index read before the refresh becomes the row to select. RefreshGrid clamps
             ' it to the last row, so the row that followed the deleted one takes its place. Index
             ' 0 counts as no request.
@@ -1290,7 +1292,7 @@ Public Class Frm_Employes
     End Sub
 
     Private Sub ml_UpdateControls()
-        Me.Text = ml_string(1, "Form1")
+        Me.Text = ml_string(183, "Gestion des employés")
         btnAjouter.Text = ml_string(25, "Ajouter")
         btnModifier.Text = ml_string(27, "Modifier")
         btnSupprimer.Text = ml_string(26, "Supprimer")
@@ -1355,16 +1357,24 @@ Public Class Frm_Employes
         LblAff_Rech5.Text = ml_string(28, "Label1")
         TabPage1.Text = ml_string(81, "Info de contact")
         TabPage2.Text = ml_string(83, "General")
+        If Visible Then
+            FillLabelsFeuille()
+            RefreshFeuille()
+        End If
     End Sub
 
     ''' <summary>
-    ''' ml_UpdateControls also resets the data labels to placeholder text. They show record data
-    ''' again only after RefreshFeuille runs.
+    ''' ml_UpdateControls also resets the data labels to placeholder text, then, once the form is
+    ''' loaded, shows the field titles and the record data again.
     ''' </summary>
     Public Sub New()
         InitializeComponent()
         '# Live-Language-Change
         AddHandler MlRuntime.MlRuntime.LanguageChanged, AddressOf ml_UpdateControls
+    End Sub
+
+    Private Sub Frm_Employes_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
+        RemoveHandler MlRuntime.MlRuntime.LanguageChanged, AddressOf ml_UpdateControls
     End Sub
 
     Private Sub btnApplQuart_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)

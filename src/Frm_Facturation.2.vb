@@ -44,7 +44,7 @@ Partial Public Class Frm_Facturation
             .Header.Cells(0, 4).Font = New Font("Tahoma", 8, FontStyle.Bold)
             .Header.Cells(0, 4).TextAlign = TenTec.Windows.iGridLib.iGContentAlignment.MiddleCenter
             .Cols(4).CellStyle.TextAlign = TenTec.Windows.iGridLib.iGContentAlignment.MiddleCenter
-            .Cols(4).Key = "Col2"
+            .Cols(4).Key = "ColNoEmpl"
             .Header.Cells(0, 5).Value = MLString.ml_string(506, "Employé")
             .Header.Cells(0, 5).Font = New Font("Tahoma", 8, FontStyle.Bold)
             .Cols(5).Key = "ColEmpl"

@@ -328,14 +328,18 @@ Partial Public Class Frm_Facturation
             .DataSource = dTabl
 
             If Not (SortedColumn Is Nothing) Then
+                Dim SortedColumnField As String = SortedColumn.DataPropertyName
+                SortedColumn = Nothing
                 For ColumnIndex = 0 To .ColumnCount - 1
-                    If .Columns(ColumnIndex).Name = SortedColumn.Name Then
+                    If .Columns(ColumnIndex).DataPropertyName = SortedColumnField Then
                         SortedColumn = .Columns(ColumnIndex)
                         Exit For
                     End If
                 Next
 
-                If SortedColumnSortOrderText = "1" Then
+                If SortedColumn Is Nothing Then
+                    'Aucune colonne du même champ: pas de tri
+                ElseIf SortedColumnSortOrderText = "1" Then
                     .Sort(SortedColumn, System.ComponentModel.ListSortDirection.Ascending)
                 ElseIf SortedColumnSortOrderText = "2" Then
                     .Sort(SortedColumn, System.ComponentModel.ListSortDirection.Descending)
@@ -378,8 +382,8 @@ Partial Public Class Frm_Facturation
                             .Columns(i).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
                     End Select
 
-                    ' Columns are renamed to their titles, so the sort lookup by name on the next
-                    ' refresh matches these titles.
+                    ' Columns are renamed to their titles; the sort lookup on the next refresh
+                    ' goes by the field (DataPropertyName), which the rename keeps.
                     .Columns(i).Name = sTitreChampsGrid(i)
                     .Columns(i).Width = CInt(LargeurColGrid(i))
                 Next

@@ -46,6 +46,7 @@ Partial Public Class Frm_Facturation
         Dim k As Integer = 0
         If DataGridView1.SelectedRows.Count > 0 Then
             Dim cnFeuille2 As New Data.OleDb.OleDbConnection
+            Try
 
             LectureFBReader(FBReader, RetQuerySelonNoSeq(DataGridView1.SelectedRows(0).Cells(NB_ChampsGrid).Value, NB_ChampsFeuille, sChampsFeuille, sTable, sChampsRef), cnFeuille2)
             FBReader.Read()
@@ -69,7 +70,11 @@ Partial Public Class Frm_Facturation
                                         aLabel.Text = Format(FBReader.GetDateTime(i), "d")
                                     End If
                                 Case "heure"
-                                    aLabel.Text = Format(FBReader.GetDateTime(i), "t")
+                                    If FBReader(i) Is System.DBNull.Value Then
+                                        aLabel.Text = "N/D"
+                                    Else
+                                        aLabel.Text = Format(FBReader.GetDateTime(i), "t")
+                                    End If
                                 Case "heure:ss"
                                     aLabel.Text = Format(FBReader.GetDateTime(i), "T")
                                 Case "chemin_image"
@@ -139,7 +144,9 @@ Partial Public Class Frm_Facturation
             NoSeqEnCours = FBReader.GetValue(NB_ChampsFeuille)
             ' For example, with the third row selected out of 10, this shows "Enreg. 3 de 10".
             Lbl_RecCnt.Text = ml_string(161, "Enreg. ") & (DataGridView1.SelectedRows(0).Index + 1).ToString & ml_string(162, " de ") & DataGridView1.Rows.Count.ToString
-            cnFeuille2.Close()
+            Finally
+                cnFeuille2.Close()
+            End Try
         Else
             ' With no selection, direct form labels are cleared by exact name for indices 0 to 27
             ' only. Labels in GroupBox2 and on tab pages are cleared by pattern below.
@@ -232,6 +239,7 @@ Partial Public Class Frm_Facturation
             End If
             DataReaderFact.Close()
         Catch ex As Exception
+            If DataReaderFact IsNot Nothing Then DataReaderFact.Close()
             i = 0
         End Try
         Return i
@@ -264,6 +272,7 @@ Partial Public Class Frm_Facturation
       
     Private Sub DataGridView1_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.CellDoubleClick
         ' The column that was double-clicked selects the field the edit dialog should target.
+        If e.ColumnIndex < 0 Then Exit Sub
         gChampsAModifier = sChampsGrid(e.ColumnIndex)
         Call ModifierEnreg()
     End Sub
@@ -347,7 +356,7 @@ Partial Public Class Frm_Facturation
         Next
         ' The row count was read before the delete. With more than one row, the refresh keeps the
         ' current selection index; otherwise it starts at row 0.
-        If DataGridView1.RowCount > 1 Then
+        If DataGridView1.RowCount > 1 AndAlso DataGridView1.SelectedRows.Count > 0 Then
             Call RefreshGrid(False, False, False, False, DataGridView1.SelectedRows(0).Index, 0)
         Else
             Call RefreshGrid(False, False, False, False, 0, 0)

@@ -363,9 +363,11 @@ Partial Public Class Frm_Facturation
         If DBReader.GetString(5) = "" And DBReader.GetString(6) = "" Then
             rptFacture.lblMCieVilleProv.Text = DBReader.GetString(4)
         ElseIf DBReader.GetString(5) = "" And DBReader.GetString(6) <> "" Then
-            rptFacture.lblMCieVilleProv.Text = DBReader.GetString(4) & ", " & DBReader.GetString(5)
+            rptFacture.lblMCieVilleProv.Text = DBReader.GetString(4) & ", " & DBReader.GetString(6)
         ElseIf DBReader.GetString(5) <> "" And DBReader.GetString(6) <> "" Then
             rptFacture.lblMCieVilleProv.Text = DBReader.GetString(4) & ", " & DBReader.GetString(5) & ", " & DBReader.GetString(6)
+        Else
+            rptFacture.lblMCieVilleProv.Text = DBReader.GetString(4) & ", " & DBReader.GetString(5)
         End If
         rptFacture.lblMCieCodePostal.Text = DBReader.GetString(7)
         rptFacture.lblMCieWebsite.Text = DBReader.GetString(8)

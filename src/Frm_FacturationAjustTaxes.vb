@@ -4,11 +4,12 @@ Public Class Frm_FacturationAjustTaxes
 
         Dim reader As OleDb.OleDbDataReader = Nothing
         Dim con As New OleDb.OleDbConnection
+        Try
         LectureFBReader(reader, "SELECT faTaxe1, faTaxe2, faModeCalculTaxe FROM Factures WHERE faNoSeq = " & Frm_Facturation.NoSeqEnCours, con)
         reader.Read()
 
-        txtTaxe1.Text = FormatNumber(reader.GetValue(0).ToString(), 1)
-        txtTaxe2.Text = FormatNumber(reader.GetValue(1).ToString(), 1)
+        txtTaxe1.Text = reader.GetValue(0).ToString()
+        txtTaxe2.Text = reader.GetValue(1).ToString()
 
         If reader.GetValue(2) = 0 Then
             Me.RadioButtonTaxe1.Checked = True
@@ -16,8 +17,10 @@ Public Class Frm_FacturationAjustTaxes
             Me.RadioButtonTaxe2.Checked = True
         End If
 
-        reader.Close()
-        con.Close()
+        Finally
+            If reader IsNot Nothing Then reader.Close()
+            con.Close()
+        End Try
 
         LblAff_Taxe1.Text = gLabelTaxe1
         LblAff_Taxe2.Text = gLabelTaxe2

@@ -535,7 +535,8 @@ Public Class Frm_FacturationFinalisation
 
 
         ' Taxes are computed by the database against one Clients row, the one in
-        ' lNoSeqClientEnCours, which UpdateNoFactureEnCours sets from the selected invoice row.
+        ' lNoSeqClientEnCours, which UpdateNoFactureEnCours sets from the selected invoice row
+        ' and btnOK sets from each ticked row.
         ' lNoFacture only affects the line filter.
         LectureFBReader(drTheDataReader, "SELECT " & sTaxe1Expression & " AS Taxe1, " & sTaxe2Expression & " AS Taxe2, " & sTaxe1PCTExpression & " AS Taxe1PCT, " & sTaxe2PCTExpression & " AS Taxe2PCT, " & sModeCalculTaxe & " AS ModeCalculTaxe FROM Clients WHERE clNoSeq = " & Me.lNoSeqClientEnCours.ToString, Nothing)
 
@@ -605,6 +606,7 @@ Public Class Frm_FacturationFinalisation
         Next
 
         RefreshIGridCompilTemps()
+        CalculMontants(Me.lNoSeqFactureEnCours)
 
     End Sub
 
@@ -619,6 +621,7 @@ Public Class Frm_FacturationFinalisation
         Next
 
         RefreshIGridCompilTemps()
+        CalculMontants(Me.lNoSeqFactureEnCours)
 
     End Sub
 
@@ -634,6 +637,7 @@ Public Class Frm_FacturationFinalisation
         Next
 
         RefreshIGridCompilDepenses()
+        CalculMontants(Me.lNoSeqFactureEnCours)
 
     End Sub
 
@@ -645,6 +649,7 @@ Public Class Frm_FacturationFinalisation
         Next
 
         RefreshIGridCompilDepenses()
+        CalculMontants(Me.lNoSeqFactureEnCours)
 
     End Sub
 
@@ -709,12 +714,12 @@ Public Class Frm_FacturationFinalisation
                     drTheDataReader.Read()
                     ' Each value is wrapped in quotes here so it goes straight into the INSERT as
                     ' a text literal.
-                    sCLContact = "'" & CheckApos(drTheDataReader.GetString(0)) & "'"
-                    sCLTel1 = "'" & CheckApos(drTheDataReader.GetString(1)) & "'"
-                    sCLTel2 = "'" & CheckApos(drTheDataReader.GetString(2)) & "'"
-                    sCLFax = "'" & CheckApos(drTheDataReader.GetString(3)) & "'"
-                    sCLCourriel = "'" & CheckApos(drTheDataReader.GetString(4)) & "'"
-                    sCLNom = "'" & CheckApos(drTheDataReader.GetString(5)) & "'"
+                    sCLContact = "'" & CheckApos(If(drTheDataReader.IsDBNull(0), "", drTheDataReader.GetString(0))) & "'"
+                    sCLTel1 = "'" & CheckApos(If(drTheDataReader.IsDBNull(1), "", drTheDataReader.GetString(1))) & "'"
+                    sCLTel2 = "'" & CheckApos(If(drTheDataReader.IsDBNull(2), "", drTheDataReader.GetString(2))) & "'"
+                    sCLFax = "'" & CheckApos(If(drTheDataReader.IsDBNull(3), "", drTheDataReader.GetString(3))) & "'"
+                    sCLCourriel = "'" & CheckApos(If(drTheDataReader.IsDBNull(4), "", drTheDataReader.GetString(4))) & "'"
+                    sCLNom = "'" & CheckApos(If(drTheDataReader.IsDBNull(5), "", drTheDataReader.GetString(5))) & "'"
 
                     drTheDataReader.Close()
                     mConn2.Close()
@@ -748,6 +753,7 @@ Public Class Frm_FacturationFinalisation
                     LectureFBReader(drTheDataReader, "SELECT MAX(faNoSeq) FROM Factures", Nothing)
                     drTheDataReader.Read()
                     lNoSeqFacture = drTheDataReader.GetValue(0)
+                    drTheDataReader.Close()
 
                     ' Only lines flagged in this session, still ticked and not yet on an invoice
                     ' (NoFacture = 0) are linked, so these updates never move a line from one
@@ -832,6 +838,7 @@ Public Class Frm_FacturationFinalisation
         Next
 
         RefreshIGridCompilPieces()
+        CalculMontants(Me.lNoSeqFactureEnCours)
 
     End Sub
 
@@ -843,5 +850,6 @@ Public Class Frm_FacturationFinalisation
         Next
 
         RefreshIGridCompilPieces()
+        CalculMontants(Me.lNoSeqFactureEnCours)
     End Sub
 End Class

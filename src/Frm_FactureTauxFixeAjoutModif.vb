@@ -73,8 +73,8 @@ Public Class Frm_FactureTauxFixeAjoutModif
                     For Each Txt In CasesTexte
                         If Txt.Name = "Txt_Feuille" & i.ToString Then
                             If FocusOK Then
-                                Txt.SelectionLength = Txt.Text.Length
                                 Txt.SelectionStart = 0
+                                Txt.SelectionLength = Txt.Text.Length
                                 Txt.Focus()
                             End If
                             Exit For
@@ -293,12 +293,12 @@ Public Class Frm_FactureTauxFixeAjoutModif
 
         LectureFBReader(FBReader, "SELECT clContact, clTel1, clTel2, clFax, clCourriel, clNom, clNoSeq FROM Projets JOIN Clients ON pjNoClient = clNoSeq WHERE pjNoSeq = " & Frm_Projets.NoSeqEnCours.ToString, mConn)
         FBReader.Read()
-        sCoord = FBReader.GetString(0)
-        sTele = FBReader.GetString(1)
-        sTele2 = FBReader.GetString(2)
-        sFax = FBReader.GetString(3)
-        sCourriel = FBReader.GetString(4)
-        sNomComplet = FBReader.GetString(5)
+        sCoord = If(FBReader.IsDBNull(0), "", FBReader.GetString(0))
+        sTele = If(FBReader.IsDBNull(1), "", FBReader.GetString(1))
+        sTele2 = If(FBReader.IsDBNull(2), "", FBReader.GetString(2))
+        sFax = If(FBReader.IsDBNull(3), "", FBReader.GetString(3))
+        sCourriel = If(FBReader.IsDBNull(4), "", FBReader.GetString(4))
+        sNomComplet = If(FBReader.IsDBNull(5), "", FBReader.GetString(5))
         iFact = FBReader.GetValue(6)
         FBReader.Close()
         mConn.Close()
@@ -314,6 +314,7 @@ Public Class Frm_FactureTauxFixeAjoutModif
         LectureFBReader(FBReader, "SELECT MAX(" & sChampsRef & ") FROM " & sTable, Nothing)
         FBReader.Read()
         NouvNoSeq = CInt(FBReader.GetValue(0))
+        FBReader.Close()
         Return InsertQy
 
     End Function

@@ -142,7 +142,7 @@ Partial Public Class Frm_FeuilleTemps
         "JOIN Clients ON  clNoSeq = pjNoClient " & _
         "JOIN TypeProjets ON tpNoSeq = pjNoTypeProjet " & _
         "WHERE etNoEmployes = " & gNoEmplEnCours & _
-        " AND etDebut BETWEEN " & FormatDateDBase(DateEnCours, "") & " AND " & _
+        " AND etDebut >= " & FormatDateDBase(DateEnCours, "") & " AND etDebut < " & _
          FormatDateDBase(DateEnCours.Add(TimeSpan.FromDays(1)), "") & _
          " ORDER BY etDebut"
 

@@ -183,6 +183,7 @@ Partial Public Class Frm_FeuilleTemps
                 ' If the employee has no shift row, midnight is used as the cutoff.
                 tspTimeCoupureQuart = TimeSerial(0, 0, 0).TimeOfDay
             End If
+            FbReaderLocal.Close()
             ' In duration mode, start and end both take the shift cutoff time on DateEnCours. The
             ' length of the entry lives only in etDuree and etDureeDix.
             tpsDebutReelSauf = _
@@ -263,6 +264,7 @@ Partial Public Class Frm_FeuilleTemps
             FbReaderLocal.Close()
             dblMontantVendant = dblTarifRemboursement * dblNbreHeureSelectionnees * dblFacteurEnCoursModif
         Catch ex As Exception
+            If FbReaderLocal IsNot Nothing Then FbReaderLocal.Close()
             dblMontantVendant = 0
         End Try
 
@@ -540,6 +542,7 @@ Partial Public Class Frm_FeuilleTemps
             strTempsTemp(intK, 2) = FbReaderLocal.GetValue(10)  'No de fil
             intK = intK + 1
         Loop
+        FbReaderLocal.Close()
         intNbreLitRecords = intK
         If intNbreLitRecords = 0 Then
             Exit Function

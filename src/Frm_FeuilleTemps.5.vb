@@ -274,6 +274,7 @@ RecommencerParcours:
             ListeBtnJour(5).Text = ml_string(257, "Vendredi")
             ListeBtnJour(6).Text = ml_string(258, "Samedi")
             For i = 0 To 6
+                RemoveHandler ListeBtnJour(i).Click, AddressOf Me.btnJourClick
                 AddHandler ListeBtnJour(i).Click, AddressOf Me.btnJourClick
                 ListeBtnJour(i).BackColor = Color.Transparent
 
@@ -296,6 +297,7 @@ RecommencerParcours:
             LectureFBReader(FbReaderLOC, "SELECT emNoEmpl || ' - ' || emPrenom || ' ' || emNom FROM Employes WHERE emNoSEq = " & gNoEmplEnCours.ToString, Nothing)
             FbReaderLOC.Read()
             Lbl_Empl.Text = CStr(FbReaderLOC.GetString(0))
+            FbReaderLOC.Close()
             NoEmplEnCours = gNoEmplEnCours
             Lbl_Date.Text = Date.Now().ToString
             If NoJourEnCours = 6 Then
@@ -492,14 +494,16 @@ WaitApresSem:
 
             ' A missing row or a null field makes the read throw, and the Catch shows the message
             ' instead of opening the map.
-            r.Read()
-            adresseClient = r.GetString(0)
-            adresseVille = r.GetString(1)
-            adresseProvince = r.GetString(2)
-            adressePays = r.GetString(3)
-            adresseCodePostal = r.GetString(4)
-
-            r.Close()
+            Try
+                r.Read()
+                adresseClient = r.GetString(0)
+                adresseVille = r.GetString(1)
+                adresseProvince = r.GetString(2)
+                adressePays = r.GetString(3)
+                adresseCodePostal = r.GetString(4)
+            Finally
+                r.Close()
+            End Try
 
             If adresseClient <> String.Empty Then
                 adresseClient = adresseClient.Replace(" ", "+")

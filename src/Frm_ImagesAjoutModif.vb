@@ -254,8 +254,8 @@ Public Class Frm_ImagesAjoutModif
                     For Each Txt In CasesTexte
                         If Txt.Name = "Txt_Feuille" & i.ToString Then
                             If IsChampsAModifier Then
-                                Txt.SelectionLength = Txt.Text.Length
                                 Txt.SelectionStart = 0
+                                Txt.SelectionLength = Txt.Text.Length
                                 Txt.Focus()
                             End If
                             Exit For
@@ -465,6 +465,7 @@ Public Class Frm_ImagesAjoutModif
                 If sTypeControleChampsEditable(i) = "boite_image" Then
                     For Each PicBox In BoitesImage
                         If PicBox.Name = "PictureBox" & i.ToString Then
+                            ViderImage(PicBox)
                             Try
                                 ' A missing, unreadable or non-image path leaves the box empty
                                 ' instead of stopping the load.
@@ -940,17 +941,25 @@ Public Class Frm_ImagesAjoutModif
 
         Dim sCheminImage As String = ""
 
-        ' Resetting FileName means a cancelled dialog returns an empty string. That empties
-        ' Txt_Feuille2 and, through TextChanged, the preview.
+        ' Resetting FileName means a cancelled dialog returns an empty string, so Txt_Feuille2
+        ' is only updated when a file is chosen.
         OpenFileDialog1.FileName = ""
-        OpenFileDialog1.ShowDialog()
-        sCheminImage = OpenFileDialog1.FileName
-        Txt_Feuille2.Text = sCheminImage
+        If OpenFileDialog1.ShowDialog() = DialogResult.OK Then
+            sCheminImage = OpenFileDialog1.FileName
+            Txt_Feuille2.Text = sCheminImage
+        End If
 
+    End Sub
+
+    Private Sub ViderImage(ByVal Boite As PictureBox)
+        Dim AncienneImage As Image = Boite.Image
+        Boite.Image = Nothing
+        If AncienneImage IsNot Nothing Then AncienneImage.Dispose()
     End Sub
 
     Private Sub Txt_Feuille2_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Txt_Feuille2.TextChanged
 
+        ViderImage(PictureBox4)
         Try
             ' This fires on every keystroke and on every text set from code. Partial paths fail
             ' and blank the preview until the full path is typed.

@@ -28,6 +28,7 @@ Partial Public Class Frm_Main
                 ' at 12 per page fills PicBox0-11 from rows 24-35.
                 If c.Name = ("PicBox" & (i - ((NB_PicBoxParPage * PageEnCours) - NB_PicBoxParPage))) Then
                     Try
+                        If c.Image IsNot Nothing Then c.Image.Dispose()
                         c.Image = Image.FromFile(TablEmpl(3, i))
                         c.Cursor = Cursors.Hand
                         c.BorderStyle = BorderStyle.FixedSingle
@@ -284,6 +285,7 @@ Partial Public Class Frm_Main
                     l = l + 1
                 End If
             Catch
+                l = l + 1
             End Try
         Next
 
@@ -324,10 +326,11 @@ Partial Public Class Frm_Main
     Private Sub PostesTravailToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PostesTravailToolStripMenuItem.Click
         Try
             ' Show(Me) makes this form the owner, so the workstations window stays in front of it
-            ' and closes with it. Any exception is swallowed without a message.
+            ' and closes with it. Any exception is shown in a message box.
             Frm_Postes.Show(Me)
             Frm_Postes.Focus()
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
 
     End Sub

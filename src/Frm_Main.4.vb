@@ -11,11 +11,11 @@ Partial Public Class Frm_Main
     Private Sub DepartementsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DepartementsToolStripMenuItem.Click
         Try
             ' Passing Me as owner keeps the child form above this window and minimises it with it.
-            ' Any error while showing is dropped silently.
+            ' Any error while showing is reported in a message box.
             Frm_Departements.Show(Me)
             Frm_Departements.Focus()
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
 
     End Sub
@@ -29,7 +29,7 @@ Partial Public Class Frm_Main
             Frm_Clients.Show(Me)
             Frm_Clients.Focus()
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
     End Sub
 
@@ -42,7 +42,7 @@ Partial Public Class Frm_Main
             Frm_Clients.Show(Me)
             Frm_Clients.Focus()
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
     End Sub
 
@@ -51,7 +51,7 @@ Partial Public Class Frm_Main
             Frm_Quarts.Show(Me)
             Frm_Quarts.Focus()
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
     End Sub
 
@@ -64,7 +64,7 @@ Partial Public Class Frm_Main
             Frm_Employes.Show(Me)
             Frm_Employes.Focus()
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
     End Sub
 
@@ -77,7 +77,7 @@ Partial Public Class Frm_Main
             Frm_Employes.Show(Me)
             Frm_Employes.Focus()
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
     End Sub
 
@@ -86,7 +86,7 @@ Partial Public Class Frm_Main
             Frm_NiveauxAcces.Show(Me)
             Frm_NiveauxAcces.Focus()
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
     End Sub
 
@@ -95,7 +95,7 @@ Partial Public Class Frm_Main
             Frm_Usagers.Show(Me)
             Frm_Usagers.Focus()
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
     End Sub
 
@@ -124,7 +124,7 @@ Partial Public Class Frm_Main
             Frm_TypeProjets.Show(Me)
             Frm_TypeProjets.Focus()
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
     End Sub
     Public Frm_Main As Frm_Main
@@ -319,7 +319,7 @@ Partial Public Class Frm_Main
             Frm_Projets.Show(Me)
             Frm_Projets.Focus()
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
     End Sub
 
@@ -339,7 +339,7 @@ Partial Public Class Frm_Main
             Frm_Projets.Show(Me)
             Frm_Projets.Focus()
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
 
     End Sub
@@ -349,7 +349,7 @@ Partial Public Class Frm_Main
             Frm_About.Show(Me)
             Frm_About.Focus()
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
 
     End Sub
@@ -504,12 +504,13 @@ Partial Public Class Frm_Main
             Frm_OptionsSecurite.Show(Me)
             Frm_OptionsSecurite.Focus()
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
     End Sub
 
     Private Sub TimerVerouillage_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TimerVerouillage.Tick
         If gConnexionOK = False Then Exit Sub
+        If LoginForm1.Visible Then Exit Sub
 
         ' Locking is checked only when a default delay is set and security is active. Otherwise
         ' the counter is left unchanged.
@@ -566,7 +567,7 @@ Partial Public Class Frm_Main
             Frm_Rapports.Show(Me)
             Frm_Rapports.Focus()
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
     End Sub
 
@@ -613,9 +614,11 @@ Partial Public Class Frm_Main
         On Error Resume Next
         FsO.copyfile(Trim(sCheminData) & "/TS_DBASE.FDB", sNomFichierDefaut)
         ' Errors 76 (path not found) and 53 (file not found) mean the data file is not reachable
-        ' from this machine. Any other error number goes on with no message.
+        ' from this machine. Any other error number is shown with its description.
         If Err.Number = 76 Or Err.Number = 53 Then
             MsgBox("Le serveur de données configuré actuellement n'est pas ''(local)''.  Pour effectuer une sauvegarde de la base de données sur le serveur, vous devez le faire à partir de celui-ci.")
+        ElseIf Err.Number <> 0 Then
+            MsgBox(Err.Description)
         End If
         ' -N is the matching unlock for the -L above. It also runs with Wait True, so the sub
         ' returns only once the database is back to normal.

@@ -82,7 +82,7 @@ Partial Public Class Frm_Main
             Frm_Avertissements.Focus()
 
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
     End Sub
 
@@ -187,6 +187,7 @@ Partial Public Class Frm_Main
 
         ' Columns are 0 employee key, 2 cut-off weekday, 3 cut-off time and 4 weekly minimum. The
         ' inner JOIN keeps only active employees that have a shift.
+        Try
         LectureFBReader(Reader, "SELECT emNoSeq, emNoQuart, quJrCoupure, quHreCoupure, QUGENAVERTSEM FROM Employes" & _
                                 " JOIN Quarts ON emNoQuart = quNoSeq" & _
                                 " WHERE emInactif = 0", _
@@ -320,10 +321,16 @@ Partial Public Class Frm_Main
 
         End While
 
-        ' The outer reader closes only after every employee is done, which is why the inner
-        ' queries use other connections.
-        Reader.Close()
-        ConnectionReader.Close()
+        Finally
+            If ReaderCheckSem IsNot Nothing Then ReaderCheckSem.Close()
+            ConnectionReaderCheckSem.Close()
+            If ReaderMontantQuart IsNot Nothing Then ReaderMontantQuart.Close()
+            ConnectionReaderMontantQuart.Close()
+            ' The outer reader closes only after every employee is done, which is why the inner
+            ' queries use other connections.
+            If Reader IsNot Nothing Then Reader.Close()
+            ConnectionReader.Close()
+        End Try
 
     End Sub
 
@@ -337,7 +344,7 @@ Partial Public Class Frm_Main
             Frm_Messagerie.Focus()
 
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
     End Sub
 
@@ -347,7 +354,7 @@ Partial Public Class Frm_Main
             Frm_Messagerie.Focus()
 
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
     End Sub
 
@@ -357,7 +364,7 @@ Partial Public Class Frm_Main
             Frm_Avertissements.Focus()
 
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
     End Sub
 
@@ -370,6 +377,7 @@ Partial Public Class Frm_Main
             Frm_Facturation.Show(Me)
             Frm_Facturation.Focus()
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
 
     End Sub

@@ -683,6 +683,7 @@ Public Class Frm_Messagerie
     Private Sub DataGridView1_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.CellDoubleClick
         ' Tells the edit form which field was double-clicked. Only columns 0 and 1 are visible,
         ' which matches the two entries of sChampsGrid.
+        If e.ColumnIndex < 0 Then Exit Sub
         gChampsAModifier = sChampsGrid(e.ColumnIndex)
         Call ModifierEnreg()
     End Sub
@@ -768,7 +769,7 @@ Public Class Frm_Messagerie
         ' RowCount is read before the refresh. The first selected index is passed on, so the
         ' selection stays at the same position. After deleting row 2 out of 0 to 4, row 2 now
         ' shows what was row 3. RefreshGrid ignores an index of 0.
-        If DataGridView1.RowCount > 1 Then
+        If DataGridView1.RowCount > 1 AndAlso DataGridView1.SelectedRows.Count > 0 Then
             ' S'il y a un ou plusieurs enreg après refresh : pointage sur le premier
             RefreshGrid(False, False, False, False, DataGridView1.SelectedRows(0).Index)
         Else
@@ -925,6 +926,10 @@ Public Class Frm_Messagerie
             FBReader.Read()
             ' The text-message address is the phone number followed directly by the carrier value,
             ' with no separator. The carrier field supplies everything after the number.
+            If FBReader.IsDBNull(0) Or FBReader.IsDBNull(1) Then
+                FBReader.Close()
+                Continue For
+            End If
             EmplEmailAdress = FBReader.GetString(0) & FBReader.GetString(1)
             FBReader.Close()
 
@@ -971,6 +976,10 @@ Public Class Frm_Messagerie
             ' Conditions d'envoi du message
             LectureFBReader(FBReader, "SELECT emCourriel FROM Employes WHERE emNoSeq = " & sTablSelectedRowsMessEmpl(2, i))
             FBReader.Read()
+            If FBReader.IsDBNull(0) Then
+                FBReader.Close()
+                Continue For
+            End If
             EmplEmailAdress = FBReader.GetString(0)
             FBReader.Close()
 

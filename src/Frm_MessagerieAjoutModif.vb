@@ -75,6 +75,10 @@ Public Class Frm_MessagerieAjoutModif
 
     End Sub
 
+    Private Sub Frm_MessagerieAjoutModif_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
+        RemoveHandler MlRuntime.MlRuntime.LanguageChanged, AddressOf ml_UpdateControls
+    End Sub
+
 #Region "CHARGEMENT DE LA FEUILLE"
     ''' <summary>
     ''' Activated fires every time the dialog regains focus, so the target field gets focus again
@@ -453,6 +457,8 @@ Public Class Frm_MessagerieAjoutModif
 
             Next
 
+            FBReader.Close()
+
         ElseIf gActionEnCours = 2 Then 'Ajout
 
             For Each Txt In CasesTexte
@@ -680,6 +686,7 @@ Public Class Frm_MessagerieAjoutModif
         FBReader.Read()
 
         NouvNoSeq = FBReader.GetValue(0)
+        FBReader.Close()
 
     End Function
     Sub RemplirTabl_sValEnCoursChampsEditable()
@@ -912,10 +919,10 @@ Public Class Frm_MessagerieAjoutModif
 
 #Region "MULTILANGUES"
     Private Sub ml_UpdateControls()
-        Me.Text = "Ajout/modification de message"
+        Me.Text = ml_string(810, "Ajout/modification de message")
         Me.btnAnnuler.Text = ml_string(22, "Annuler")
         Me.btnEnregistrer.Text = ml_string(23, "Enregistrer")
-        Me.LblAff_Feuille0.Text = ml_string(31, "Label2")
+        Me.LblAff_Feuille0.Text = ml_string(840, "Message :")
     End Sub
 
 #End Region

@@ -44,19 +44,19 @@ Public Class Frm_ModifierMotPasseAdmin
 
     Private Sub Txt_AncMotPasse_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Txt_AncMotPasse.KeyPress
         If e.KeyChar = ChrW(Keys.Enter) Then
-            Call btnAnnuler_Click(Nothing, Nothing)
+            Txt_NouvMotPasse.Focus()
         End If
     End Sub
 
     Private Sub Txt_Confirmation_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Txt_Confirmation.KeyPress
         If e.KeyChar = ChrW(Keys.Enter) Then
-            Call btnAnnuler_Click(Nothing, Nothing)
+            Call btnEnregistrer_Click(Nothing, Nothing)
         End If
     End Sub
 
     Private Sub Txt_NouvMotPasse_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Txt_NouvMotPasse.KeyPress
         If e.KeyChar = ChrW(Keys.Enter) Then
-            Call btnAnnuler_Click(Nothing, Nothing)
+            Txt_Confirmation.Focus()
         End If
     End Sub
 

@@ -872,6 +872,7 @@ SortirDuFor:
     Private Sub DataGridView1_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.CellDoubleClick
         ' e.ColumnIndex indexes sChampsGrid, which has one entry. Column 1 is hidden, so column 0
         ' is the only column that can be double-clicked.
+        If e.ColumnIndex < 0 Then Exit Sub
         gChampsAModifier = sChampsGrid(e.ColumnIndex)
         ModifierEnreg()
     End Sub
@@ -952,7 +953,7 @@ SortirDuFor:
         ' RowCount and SelectedRows still describe the grid before the delete. The new selection
         ' goes to the old position of the first selected row, moved back to the last row by
         ' RefreshGrid if past the end.
-        If DataGridView1.RowCount > 1 Then
+        If DataGridView1.RowCount > 1 AndAlso DataGridView1.SelectedRows.Count > 0 Then
             RefreshGrid(False, False, False, False, DataGridView1.SelectedRows(0).Index, 0)
         Else
             RefreshGrid()
@@ -1067,7 +1068,7 @@ SortirDuFor:
     End Sub
 
     Private Sub ml_UpdateControls()
-        Me.Text = ml_string(1, "SelsaTor")
+        Me.Text = ml_string(217, "Gestion des niveaux d'accès")
         btnAjouter.Text = ml_string(25, "Ajouter")
         btnModifier.Text = ml_string(27, "Modifier")
         btnSupprimer.Text = ml_string(26, "Supprimer")
@@ -1106,6 +1107,10 @@ SortirDuFor:
         LblAff_Feuille9.Text = ml_string(28, "Label1")
         LblAff_Rech0.Text = ml_string(28, "Label1")
         LblAff_Rech1.Text = ml_string(31, "Label2")
+        If sTitreChampsFeuille IsNot Nothing Then
+            FillLabelsFeuille()
+            RefreshFeuille()
+        End If
     End Sub
 
     ''' <summary>
@@ -1122,6 +1127,10 @@ SortirDuFor:
         '
         ' Add any initialization after the initializeComponent() call.
 
+    End Sub
+
+    Private Sub Frm_NiveauxAcces_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
+        RemoveHandler MlRuntime.MlRuntime.LanguageChanged, AddressOf ml_UpdateControls
     End Sub
 
     Private Sub btnQuitter_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnQuitter.Click

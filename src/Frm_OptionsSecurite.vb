@@ -13,8 +13,9 @@ Public Class Frm_OptionsSecurite
         Next i
 
         'On va chercher le delai d'inactivité par defaut
-        If g3DureeTimerAvantVerouillageParDefaut >= 1 Then
-            Cmb_Verouillage.SelectedIndex = g3DureeTimerAvantVerouillageParDefaut - 1
+        Dim iDelai As Integer
+        If Integer.TryParse(CStr(g3DureeTimerAvantVerouillageParDefaut), iDelai) AndAlso iDelai >= 1 AndAlso iDelai <= Cmb_Verouillage.Items.Count Then
+            Cmb_Verouillage.SelectedIndex = iDelai - 1
         Else
             Cmb_Verouillage.SelectedIndex = 0
         End If

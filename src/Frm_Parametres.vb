@@ -106,6 +106,7 @@ Public Class Frm_Parametres
     Private Sub Frm_Parametres_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim RS_SMS_ACTIVATION As OleDbDataReader = Nothing
         LectureFBReader(RS_SMS_ACTIVATION, "SELECT rcGENAVERTJOUR, rcGENAVERTSEM, rcGENAVERTCHEVAUCHE, rcTypeNoProjet, rcSMS_Sender, rcSMS_MailServer, rcLabelTaxe1, rcLabelTaxe2, rcTaxe1, rcTaxe2, rcModeCalculTaxe, rcProchainNoFacture,rcLabelEtatFacture1, rcLabelEtatFacture2, rcLabelEtatFacture3, rcLabelEtatFacture4, rcLabelEtatFacture5,  rcCIEName, rcCIEPhone, rcCIEFax, rcCIEAddress, rcCIECity, rcCIECountry, rcCIEState, rcCIEZipCode, rcCIEWebsite, rcCIEEmail, rcVersionExploreStudio, rcModeInsertionTemps, rcModeInsertionTauxFacturation,rcNbreDecimalePrixPieces FROM ReglesCompil", Nothing)
+        Try
         RS_SMS_ACTIVATION.Read()
 
         If RS_SMS_ACTIVATION.GetValue(2) = 1 Then
@@ -169,7 +170,9 @@ Public Class Frm_Parametres
 
         txtNbreDecimalePrixPieces.Text = RS_SMS_ACTIVATION.GetValue(30)
 
-        RS_SMS_ACTIVATION.Close()
+        Finally
+            If RS_SMS_ACTIVATION IsNot Nothing Then RS_SMS_ACTIVATION.Close()
+        End Try
 
         If gNA_GeneralSettings = 2 Then
             btnEnregistrer.Enabled = False

@@ -41,7 +41,7 @@ Public Class Frm_Pieces
     Private Sub Frm_KeyPressAjoutModif_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
         Select Case e.KeyChar
             Case ChrW(Keys.Enter)
-                OK()
+                If bAsFenetreSelection Then OK()
         End Select
     End Sub
 
@@ -347,7 +347,7 @@ Public Class Frm_Pieces
         If bAsFenetreSelection Then
             OK()
         Else
-            gChampsAModifier = sChampsGrid(e.ColumnIndex)
+            If e.ColumnIndex >= 0 Then gChampsAModifier = sChampsGrid(e.ColumnIndex)
             ModifierEnreg()
         End If
     End Sub
@@ -404,7 +404,7 @@ Public Class Frm_Pieces
             For i = 0 To NB_SelectedRowsEnCours - 1
                 If VerifSiEnregPeutEtreSupprime("SELECT COUNT(pipNoSeq) FROM PiecesProjets WHERE pipNoPieces = " + sTablSelectedRows(1, i).ToString, sTablSelectedRows(1, i), "Pieces", "(piNumero || ' ' || piDescription)", "piNoSeq", "pièce liée à un projet") Then ExecuteQuery("DELETE FROM " + sTableSeule + " WHERE " + sChampsRef + " = " + sTablSelectedRows(1, i).ToString)
             Next
-            If DataGridView1.RowCount > 1 Then
+            If DataGridView1.RowCount > 1 AndAlso DataGridView1.SelectedRows.Count > 0 Then
                 RefreshGrid(False, False, False, False, DataGridView1.SelectedRows(0).Index)
             Else
                 RefreshGrid(False, False, False, False, 0)
@@ -430,6 +430,10 @@ Public Class Frm_Pieces
         ' Ajoutez une initialisation quelconque après l'appel InitializeComponent().
         AddHandler MlRuntime.MlRuntime.LanguageChanged, New MlRuntime.MlRuntime.LanguageChangedEventHandler(AddressOf ml_UpdateControls)
 
+    End Sub
+
+    Private Sub Frm_Pieces_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
+        RemoveHandler MlRuntime.MlRuntime.LanguageChanged, New MlRuntime.MlRuntime.LanguageChangedEventHandler(AddressOf ml_UpdateControls)
     End Sub
 
     Private Sub btnOK_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnOK.Click

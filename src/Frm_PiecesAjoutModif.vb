@@ -79,8 +79,8 @@ Partial Public Class Frm_PiecesAjoutModif
                         If Txt.Name = "Txt_Feuille" & i.ToString Then
 
                             If bChampAModifier = True Then
-                                Txt.SelectionLength = Txt.Text.Length
                                 Txt.SelectionStart = 0
+                                Txt.SelectionLength = Txt.Text.Length
                                 Txt.Focus()
                             End If
 
@@ -682,6 +682,7 @@ Partial Public Class Frm_PiecesAjoutModif
 
             sQuery = "SELECT " & sChampsComboBox(0, 0) & " FROM " & sTableComboBox(0, 0)
             LectureFBReader(FBReader, sQuery, Nothing)
+            ComboBox7.Items.Add(New ValueDescriptionPair(0, "N/D"))
             While FBReader.Read()
                 ComboBox7.Items.Add(New ValueDescriptionPair(CInt(FBReader.GetValue(1)), FBReader.GetString(0)))
             End While

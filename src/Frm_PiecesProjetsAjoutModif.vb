@@ -159,8 +159,8 @@ Public Class Frm_PiecesProjetsAjoutModif
 
                         If Txt.Name = "Txt_Feuille" & i.ToString Then
                             If bEstChampAModifier = True Then
-                                Txt.SelectionLength = Txt.Text.Length
                                 Txt.SelectionStart = 0
+                                Txt.SelectionLength = Txt.Text.Length
                                 Txt.Focus()
                             End If
                             Exit For
@@ -328,8 +328,8 @@ Public Class Frm_PiecesProjetsAjoutModif
 
                         If DateTimePick.Name = "DateTimePicker" & i.ToString Then
                             If FormatChampsDBase(sTypeChampsEditable(i), FBReader, i) = "NULL" Then
-                                DateTimePick.Checked = False
                                 DateTimePick.Value = Date.Now.ToString
+                                DateTimePick.Checked = False
                             Else
                                 DateTimePick.Value = FormatChampsDBase(sTypeChampsEditable(i), FBReader, i)
                             End If
@@ -525,6 +525,7 @@ Public Class Frm_PiecesProjetsAjoutModif
     Public Sub RefreshCoutVendant()
 
         If Not bFormLoadFini Then Exit Sub
+        If ComboBox0.SelectedIndex < 0 Then Exit Sub
 
         Dim myCoutOriginal, myVendantOriginal As Double
         Dim myReader As OleDbDataReader = Nothing
@@ -987,7 +988,7 @@ Public Class Frm_PiecesProjetsAjoutModif
 
     Private Sub Txt_Feuille7_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Txt_Feuille6.Validated
         'Nbr décimale selon valeur dans provider
-        FormatString(Txt_Feuille6, sTypeChampsEditable(7))
+        FormatString(Txt_Feuille6, sTypeChampsEditable(6))
     End Sub
 
 #End Region

@@ -538,6 +538,7 @@ Public Class Frm_Postes
 
       ' The edit dialog receives the field expression of the double-clicked column. For the count
       ' column, that is the subquery text.
+      If e.ColumnIndex < 0 Or e.ColumnIndex >= NB_ChampsGrid Then Exit Sub
       gChampsAModifier = sChampsGrid(e.ColumnIndex)
       ModifierEnreg()
    End Sub
@@ -610,7 +611,7 @@ Public Class Frm_Postes
 
       ' The grid reloads at the old selected index, which RefreshGrid clamps to the new last row.
       ' With one row or fewer, it does a plain reload.
-      If DataGridView1.RowCount > 1 Then
+      If DataGridView1.RowCount > 1 AndAlso DataGridView1.SelectedRows.Count > 0 Then
          RefreshGrid(, , , , DataGridView1.SelectedRows(0).Index)
       Else
          RefreshGrid()
@@ -622,13 +623,13 @@ Public Class Frm_Postes
    End Sub
 
    Private Sub ml_UpdateControls()
-      Me.Text = ml_string(42, "Ajout/modification de postes de travail")
+      Me.Text = ml_string(241, "Gestion des postes de travail")
       Me.btnAjouter.Text = ml_string(25, "Ajouter")
       Me.btnModifier.Text = ml_string(27, "Modifier")
       Me.btnSupprimer.Text = ml_string(26, "Supprimer")
       Me.GroupBox1.Text = ml_string(29, "Recherche")
       ' This placeholder lasts until the next RefreshFeuille writes the counter.
-      Me.Lbl_RecCnt.Text = ml_string(28, "Label1")
+      If Visible Then RefreshFeuille()
       Me.LblAff_Rech0.Text = ml_string(43, "Description")
 
    End Sub
@@ -646,6 +647,10 @@ Public Class Frm_Postes
       'Bind the Event Handler
       AddHandler MlRuntime.MlRuntime.LanguageChanged, AddressOf ml_UpdateControls
 
+   End Sub
+
+   Private Sub Frm_Postes_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
+      RemoveHandler MlRuntime.MlRuntime.LanguageChanged, AddressOf ml_UpdateControls
    End Sub
 
    Private Sub btnQuitter_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnQuitter.Click

@@ -119,8 +119,8 @@ Public Class Frm_PostesAjoutModif
                         If Txt.Name = "Txt_Feuille" & I.ToString Then
                             If bFocus Then
                                 ' The aim is to select the whole text, so typing replaces it.
-                                Txt.SelectionLength = Txt.Text.Length
                                 Txt.SelectionStart = 0
+                                Txt.SelectionLength = Txt.Text.Length
                                 Txt.Focus()
                             End If
                             Exit For
@@ -603,7 +603,7 @@ Public Class Frm_PostesAjoutModif
 #Region " Interface multilingue "
     Private Sub ml_UpdateControls()
         ' Traduction du formulaire en cours
-        Me.Text = ml_string(20, "Frm_GabaritAjoutModif")
+        Me.Text = ml_string(243, "Ajout/modification de poste")
         btnAnnuler.Text = ml_string(22, "Annuler")
         btnEnregistrer.Text = ml_string(23, "Enregistrer")
         LblAff_Feuille0.Text = ml_string(21, "Postes de travail :")
@@ -616,6 +616,10 @@ Public Class Frm_PostesAjoutModif
 
         ' Ajoutez une initialisation quelconque après l'appel InitializeComponent().
         AddHandler MlRuntime.MlRuntime.LanguageChanged, AddressOf ml_UpdateControls
+    End Sub
+
+    Private Sub Frm_PostesAjoutModif_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
+        RemoveHandler MlRuntime.MlRuntime.LanguageChanged, AddressOf ml_UpdateControls
     End Sub
 #End Region
 

@@ -46,7 +46,13 @@ Partial Public Class Frm_Projets
 
         Catch pException As Exception
             RetProjetEnCoursATauxFixe = 0
+            TauxFixeMDOEnCours = 0
+            TauxFixeDEPEnCours = 0
+            TauxFixePIECESEnCours = 0
+            ProjetATauxFixeFacture = 0
 
+        Finally
+            If DReader IsNot Nothing Then DReader.Close()
         End Try
 
     End Function

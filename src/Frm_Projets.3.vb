@@ -80,7 +80,7 @@ Partial Public Class Frm_Projets
             .Header.Cells(0, 9).Value = MLString.ml_string(914, "Facturable")
             .Cols(9).CellStyle.FormatString = "{0:c}"
             .Cols(9).CellStyle.TextAlign = TenTec.Windows.iGridLib.iGContentAlignment.BottomLeft
-            .Cols(9).Key = "Col8"
+            .Cols(9).Key = "Col9"
 
             .Header.Cells(0, 10).Value = "NoFacture"
             .Cols(10).CellStyle.FormatString = "{0:n}"

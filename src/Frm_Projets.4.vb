@@ -175,11 +175,13 @@ Partial Public Class Frm_Projets
                         ' "PictureBox" is 10 characters, so characters 11 and 12 give the field
                         ' number.
                         If Mid(lpImagesPB.Name, 11, 2) = iChamp.ToString Then
+                            Dim ancienneImage As Image = lpImagesPB.Image
                             Try
                                 lpImagesPB.Image = Image.FromFile(FBReader.GetString(iChamp))
                             Catch
                                 lpImagesPB.Image = Nothing
                             End Try
+                            If ancienneImage IsNot Nothing Then ancienneImage.Dispose()
                         End If
                     Next
                 End If
@@ -203,7 +205,7 @@ Partial Public Class Frm_Projets
             Lbl_RecCnt.Text = MLString.ml_string(161, "Enreg. ") & (DataGridView1.SelectedRows(0).Index + 1).ToString & MLString.ml_string(162, " de ") _
                 & DataGridView1.Rows.Count.ToString
         Else
-            For Each Control In Controls
+            For Each Control In SplitContainer1.Panel2.Controls
                 If Control.Name Like "TabControl*" Then
                     For Each InCntrl In Control.Controls
                         If InCntrl.Name Like "TabPage*" Then

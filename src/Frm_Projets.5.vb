@@ -244,6 +244,7 @@ Partial Public Class Frm_Projets
             LectureFBReader(FBReader, "SELECT ppNoSeq FROM PHOTOSPROJETS WHERE ppNoSeq = " & DataGridViewImages.SelectedRows(0).Cells(3).Value, Nothing)
             FBReader.Read()
             NoSeqEnCoursImage = FBReader.GetValue(0)
+            FBReader.Close()
         Else
             NoSeqEnCoursImage = 0
         End If
@@ -259,6 +260,7 @@ Partial Public Class Frm_Projets
             LectureFBReader(FBReader, "SELECT dpNoSeq FROM DOCUMENTSPROJETS WHERE dpNoSeq = " & DataGridViewDocuments.SelectedRows(0).Cells(3).Value, Nothing)
             FBReader.Read()
             NoSeqEnCoursDocument = FBReader.GetValue(0)
+            FBReader.Close()
         Else
             NoSeqEnCoursDocument = 0
         End If
@@ -287,8 +289,8 @@ Partial Public Class Frm_Projets
         LectureFBReader(FBReader, "SELECT rcTypeNoProjet, rcCIEName FROM ReglesCompil", Nothing)
         FBReader.Read()
         rpt.lblNoProjet.Text = If(FBReader.GetValue(0).ToString = "2", Lbl_Feuille20.Text, Lbl_Feuille18.Text)
-        rpt.lblHeader.Text = FBReader.GetString(1)
-        rpt.lblFooter.Text = FBReader.GetString(1)
+        rpt.lblHeader.Text = If(FBReader.IsDBNull(1), "", FBReader.GetString(1))
+        rpt.lblFooter.Text = If(FBReader.IsDBNull(1), "", FBReader.GetString(1))
         FBReader.Close()
         rpt.lblTitre.Text = GroupBox4.Text & " / " & rpt.lblDEPTitre.Text
         rpt.lblDescription.Text = Lbl_Feuille4.Text
@@ -338,6 +340,7 @@ Partial Public Class Frm_Projets
             LectureFBReader(FBReader, "SELECT revNoSeq FROM Revenus WHERE revNoSeq = " & DataGridViewREV.SelectedRows(0).Cells(4).Value, Nothing)
             FBReader.Read()
             NoSeqEnCoursREV = FBReader.GetValue(0)
+            FBReader.Close()
         Else
             NoSeqEnCoursREV = 0
         End If
@@ -352,6 +355,7 @@ Partial Public Class Frm_Projets
             LectureFBReader(FBReader, "SELECT depNoSeq FROM Depenses WHERE depNoSeq = " & DataGridViewDEP.SelectedRows(0).Cells("NoSeq").Value, Nothing)
             FBReader.Read()
             NoSeqEnCoursDEP = FBReader.GetValue(0)
+            FBReader.Close()
         Else
             NoSeqEnCoursDEP = 0
         End If

@@ -89,6 +89,7 @@ Partial Public Class Frm_Projets
     Private Sub DataGridView1_CellDoubleClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.CellDoubleClick
         ' The double-clicked column picks the field handed to the edit through gChampsAModifier.
         ' It must be set before ModifierEnreg runs.
+        If e.ColumnIndex < 0 Then Exit Sub
         gChampsAModifier = sChampsGrid(e.ColumnIndex)
         ModifierEnreg()
     End Sub
@@ -317,7 +318,7 @@ Partial Public Class Frm_Projets
         Next
         ' With more than one row, the grid is refreshed at the index of the first selected row;
         ' otherwise it is refreshed at row 0.
-        If DataGridView1.RowCount > 1 Then
+        If DataGridView1.RowCount > 1 AndAlso DataGridView1.SelectedRows.Count > 0 Then
             RefreshGrid(False, False, False, False, DataGridView1.SelectedRows(0).Index, 0)
         Else
             RefreshGrid(False, False, False, False, 0, 0)
@@ -550,6 +551,7 @@ Partial Public Class Frm_Projets
             LectureFBReader(OLDRread, "SELECT ppChemin FROM PhotosProjets WHERE ppNoSeq = " & gNoSeqImagesEnCours.ToString, Nothing)
             OLDRread.Read()
             sChemin = OLDRread.GetString(0)
+            OLDRread.Close()
             ' Dir returns an empty string when no file matches the path, so a missing file shows
             ' the error instead of reaching ShellExecute.
             If Dir(sChemin) = "" Then    'Le fichier n'existe pas??

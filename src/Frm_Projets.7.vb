@@ -34,6 +34,7 @@ Partial Public Class Frm_Projets
 
             dtrCheminImage.Read()
             sChemin = dtrCheminImage.GetString(0)
+            dtrCheminImage.Close()
 
             ' Dir$ returns an empty string when the file is not found.
             If Dir$(sChemin) = "" Then

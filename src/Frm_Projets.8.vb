@@ -189,7 +189,7 @@ Partial Public Class Frm_Projets
             'Pas de groupement
             sReqDEPSansDetail = "SELECT 'N/D' AS AffFacture, SUM(depMontant) AS depMontant, " & _
                             "SUM(depVendant) AS depVendant, SUM(MontantFacture) AS MontantFacture " & _
-                            "FROM V_Depenses WHERE PJNOSEQ = " & NoSeqEnCours.ToString & " GROUP BY AffFacture ORDER BY AffFacture"
+                            "FROM V_Depenses WHERE PJNOSEQ = " & NoSeqEnCours.ToString & " GROUP BY PJNOSEQ"
             rpt.lblGroupeFactureSansDetail.Text = MLString.ml_string(1265, "(Pas de groupement)")
         End If
 
@@ -333,7 +333,7 @@ Partial Public Class Frm_Projets
         End If
 
         'Récupère le nom de la compagnie
-        temp = FBReader.GetString(1)
+        temp = If(FBReader.IsDBNull(1), "", FBReader.GetString(1))
         ' The company name in temp has to be read before Close, because the reader's values are
         ' gone after it. The header and footer below both use it.
         FBReader.Close()

@@ -156,7 +156,7 @@ Partial Public Class Frm_Projets
         Next
 
         ' The selected row's index is passed on so the grid reopens at the same position.
-        If DataGridView1.RowCount > 1 Then
+        If DataGridView1.RowCount > 1 AndAlso DataGridView1.SelectedRows.Count > 0 Then
             RefreshGrid(0, 0, 0, 0, DataGridView1.SelectedRows(0).Index, 0)
         Else
             RefreshGrid(0, 0, 0, 0, 0, 0)
@@ -249,7 +249,7 @@ Partial Public Class Frm_Projets
 
         ' With more than one row, the grid reopens at the current selection's index; otherwise it
         ' goes back to row 0.
-        If DataGridView1.RowCount > 1 Then
+        If DataGridView1.RowCount > 1 AndAlso DataGridView1.SelectedRows.Count > 0 Then
             RefreshGrid(0, 0, 0, 0, DataGridView1.SelectedRows(0).Index, 0)
         Else
             RefreshGrid(0, 0, 0, 0, 0, 0)
@@ -573,8 +573,7 @@ Partial Public Class Frm_Projets
         ' Vérifier si l'enregistrement a été facturé
         If gNoSeqPiecesProjetsEnCours > 0 Then
             LectureFBReader(FBReader, "SELECT pipNoFacture FROM PiecesProjets WHERE pipNoSeq = " & NoSeqEnCoursPiecesProjets.ToString(), Nothing)
-            FBReader.Read()
-            If FBReader.GetValue(0) > 0 Then
+            If FBReader.Read() AndAlso Not FBReader.IsDBNull(0) AndAlso FBReader.GetValue(0) > 0 Then
                 MsgBox(MLString.ml_string(1307, "Impossible de modifier cet enregistrement car il est déjà facturé."), MsgBoxStyle.Exclamation, MLString.ml_string(571, "Attention"))
                 FBReader.Close()
                 Exit Sub

@@ -238,7 +238,7 @@ Public Class Frm_ProjetsAjoutModif
         sValChampsSpeciaux(1) = "" & FormatDateDBase(Date.Now, "d") & ""
         ' The user name is wrapped in quotes here because the values list is concatenated as SQL
         ' text.
-        sValChampsSpeciaux(2) = "'" & ComputerUserName & "'"
+        sValChampsSpeciaux(2) = "'" & CheckApos(ComputerUserName) & "'"
         sTypeChampsSpeciaux(0) = "nombre0"
         sTypeChampsSpeciaux(1) = "texte"
         '
@@ -324,8 +324,8 @@ Public Class Frm_ProjetsAjoutModif
                             If bSetFocus Then
                                 ' Setting the length and then the start at 0 selects the whole
                                 ' text, so typing replaces it.
-                                Txt.SelectionLength = Txt.Text.Length
                                 Txt.SelectionStart = 0
+                                Txt.SelectionLength = Txt.Text.Length
                                 Txt.Focus()
                             End If
                             Exit For
@@ -480,8 +480,8 @@ Public Class Frm_ProjetsAjoutModif
                             ' RemplirTabl_sValEnCoursChampsEditable turns an unchecked picker back
                             ' into NULL, so the empty state round-trips.
                             If FormatChampsDBase(sTypeChampsEditable(i), FBReader, i) = "NULL" Then
-                                DateTimePick.Checked = False
                                 DateTimePick.Value = Date.Now.ToString
+                                DateTimePick.Checked = False
                             Else : DateTimePick.Value = FormatChampsDBase(sTypeChampsEditable(i), FBReader, i)
                             End If
 
@@ -1034,7 +1034,7 @@ Public Class Frm_ProjetsAjoutModif
     End Sub
     Private Sub Txt_Feuille_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Txt_Feuille3.KeyPress, Txt_Feuille2.KeyPress, Txt_Feuille1.KeyPress
         'Quand une touche est enfoncee... S'il s'agit de la touche RETURN, enregistrer.
-        If e.KeyChar = Chr(Keys.Enter) Then
+        If e.KeyChar = Chr(Keys.Enter) AndAlso Not Me.KeyPreview Then
             Enregistrer()
         End If
     End Sub

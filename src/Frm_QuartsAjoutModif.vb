@@ -218,8 +218,8 @@ Public Class Frm_QuartsAjoutModif
                         If Txt.Name = "Txt_Feuille" & iOnChamp.ToString Then
                             If bFocusSurChampsAModifier Then
                                 ' The whole text is selected so typing replaces the current value.
-                                Txt.SelectionLength = Txt.Text.Length
                                 Txt.SelectionStart = 0
+                                Txt.SelectionLength = Txt.Text.Length
                                 Txt.Focus()
                             End If
                             Exit For
@@ -363,6 +363,7 @@ Public Class Frm_QuartsAjoutModif
                     Next
                 End If
             Next
+            FBReader.Close()
         ElseIf gActionEnCours = 2 Then 'Si la feuille fonctionne en mode ajout.
             For iOnChamp = 0 To NB_ChampsEditable - 1
                 For Each Txt In CasesTexte
@@ -517,6 +518,7 @@ Public Class Frm_QuartsAjoutModif
         LectureFBReader(FBReader, "SELECT MAX(" & sChampsRef & ") FROM " & sTable, Nothing)
         FBReader.Read()
         NouvNoSeq = FBReader.GetValue(0)
+        FBReader.Close()
 
     End Function
 
@@ -675,12 +677,29 @@ Public Class Frm_QuartsAjoutModif
         Me.RadioButton2_5.Text = ml_string(39, "RadioButton2")
         Me.RadioButton2_6.Text = ml_string(38, "RadioButton3")
         Me.RadioButton2_7.Text = ml_string(38, "RadioButton3")
+        If sListeRadioButtons Is Nothing Then Exit Sub
+        Me.Text = ml_string(250, "Ajout/modification de quart de travail")
+        sTitreChampsEditable(0) = ml_string(144, "Nom :")
+        sTitreChampsEditable(1) = ml_string(251, "Heure de début du quart :")
+        sListeGroupeOptions(0, 0) = ml_string(252, "Jour de début du quart")
+        sListeRadioButtons(0, 2) = ml_string(259, "Dimanche")
+        sListeRadioButtons(1, 2) = ml_string(253, "Lundi")
+        sListeRadioButtons(2, 2) = ml_string(254, "Mardi")
+        sListeRadioButtons(3, 2) = ml_string(255, "Mercredi")
+        sListeRadioButtons(4, 2) = ml_string(256, "Jeudi")
+        sListeRadioButtons(5, 2) = ml_string(257, "Vendredi")
+        sListeRadioButtons(6, 2) = ml_string(258, "Samedi")
+        FillLblAff_Feuille()
     End Sub
 
     Public Sub New()
         InitializeComponent()
         ' ml_UpdateControls runs on every LanguageChanged raised after construction.
         AddHandler MlRuntime.MlRuntime.LanguageChanged, AddressOf ml_UpdateControls
+    End Sub
+
+    Private Sub Frm_QuartsAjoutModif_Disposed(sender As Object, e As EventArgs) Handles Me.Disposed
+        RemoveHandler MlRuntime.MlRuntime.LanguageChanged, AddressOf ml_UpdateControls
     End Sub
 	
 	

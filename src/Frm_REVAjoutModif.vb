@@ -182,8 +182,8 @@ Public Class Frm_REVAjoutModif
                     For Each Txt In CasesTexte
                         If Txt.Name = "Txt_Feuille" & index.ToString Then
                             If bFocus Then
-                                Txt.SelectionLength = Txt.Text.Length
                                 Txt.SelectionStart = 0
+                                Txt.SelectionLength = Txt.Text.Length
                                 Txt.Focus()
                             End If
                             Exit For
@@ -323,8 +323,8 @@ Public Class Frm_REVAjoutModif
                         If DateTimePick.Name = "DateTimePicker" & index.ToString Then
 
                             If FormatChampsDBase(sTypeChampsEditable(index), FBReader, index) = "NULL" Then
-                                DateTimePick.Checked = False
                                 DateTimePick.Value = Date.Now.ToString
+                                DateTimePick.Checked = False
                             Else
                                 DateTimePick.Value = FormatChampsDBase(sTypeChampsEditable(index), FBReader, index)
                             End If
@@ -401,6 +401,7 @@ Public Class Frm_REVAjoutModif
                 End If
 
             Next index
+            FBReader.Close()
 
 
         ElseIf gActionREVEnCours = e_Action.Ajout Then
@@ -627,6 +628,7 @@ Public Class Frm_REVAjoutModif
         FBReader.Read()
 
         NouvNoSeq = FBReader.GetValue(0)
+        FBReader.Close()
 
     End Function
 

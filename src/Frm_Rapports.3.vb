@@ -235,8 +235,9 @@ Partial Public Class Frm_Rapports
             ' Only the first row of ReglesCompil is read for the company name.
             LectureFBReader(MonFBReader, "SELECT rcCIEName FROM ReglesCompil", MonFBconnect)
 
-            MonFBReader.Read()
-            sCompanyName = MonFBReader.GetString(0)
+            If MonFBReader.Read AndAlso Not MonFBReader.IsDBNull(0) Then
+                sCompanyName = MonFBReader.GetString(0)
+            End If
             MonFBReader.Close()
             MonFBconnect.Close()
 
@@ -548,8 +549,8 @@ Partial Public Class Frm_Rapports
                 DTPickJourEmpl.MinDate = CDate(Format(DateTempsEmplJourMin, "d"))
                 DTPickJourEmpl.MaxDate = CDate(Format(DateTempsEmplJourMax, "d"))
             Catch ex As Exception
-                DTPickJourEmpl.MinDate = CDate(Format(Date.Today, "d"))
-                DTPickJourEmpl.MaxDate = CDate(Format(Date.Today.AddDays(-365), "d"))
+                DTPickJourEmpl.MinDate = CDate(Format(Date.Today.AddDays(-365), "d"))
+                DTPickJourEmpl.MaxDate = CDate(Format(Date.Today, "d"))
             End Try
 
             Try
@@ -603,8 +604,8 @@ Partial Public Class Frm_Rapports
                 DTPickJourClient.MinDate = CDate(Format(DateTempsEmplJourMin, "d"))
                 DTPickJourClient.MaxDate = CDate(Format(DateTempsEmplJourMax, "d"))
             Catch ex As Exception
-                DTPickJourClient.MinDate = CDate(Format(Date.Today, "d"))
-                DTPickJourClient.MaxDate = CDate(Format(Date.Today.AddDays(-365), "d"))
+                DTPickJourClient.MinDate = CDate(Format(Date.Today.AddDays(-365), "d"))
+                DTPickJourClient.MaxDate = CDate(Format(Date.Today, "d"))
             End Try
 
             Try

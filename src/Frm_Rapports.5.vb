@@ -153,7 +153,7 @@ Partial Public Class Frm_Rapports
 
             If sReqEmpl = "" Then
                 sReqEmpl = " etNoEmployes = 999999 "
-                sTexteReqEmpl = ml_string(573, "Aucun employé affiché")
+                sTexteReqEmpl = "," & ml_string(573, "Aucun employé affiché")
             Else
                 sReqEmpl = Replace(sReqEmpl, ",", " OR etNoEmployes = ")
                 ' Same trimming as the client list, but with no leading AND, because every
@@ -236,7 +236,7 @@ Partial Public Class Frm_Rapports
             sReqActivite &= " AND "
 
             'Texte code activité
-            sTexteReqActivite = ml_string(581, "Activité(s) : ") & Mid(sTexteReqActivite, 2, sTexteReqActivite.Length - 1)
+            sTexteReqActivite = ml_string(581, "Activité(s) : ") & Mid(sTexteReqActivite, 2)
 
             'Texte employé
             sTexteReqEmpl = ml_string(582, "Employé(s) : ") & Mid(sTexteReqEmpl, 2, sTexteReqEmpl.Length - 1)

@@ -211,17 +211,18 @@ Recommencer:
 
     ''' <summary>
     ''' Enter usually lands here as well, through AcceptButton. If no button is checked,
-    ''' gNoCodeActiviteEnCours keeps its earlier value while the addition is still flagged as not
-    ''' cancelled.
+    ''' gNoCodeActiviteEnCours keeps its earlier value and the addition is flagged as cancelled.
     ''' </summary>
     Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
+        Dim bChoisi As Boolean = False
         For cpt As Integer = 0 To 29
             If ListeBtnActivite.Item(cpt).Checked = True Then
                 gNoCodeActiviteEnCours = cpt 'Le Compteur qui est donc l'indice dans la liste des activites correspond au type d'activite choisi
+                bChoisi = True
                 Exit For
             End If
         Next
-        gbAnnulationAjoutFeuilleTemps = False
+        gbAnnulationAjoutFeuilleTemps = Not bChoisi
         Me.Close()
     End Sub
 End Class

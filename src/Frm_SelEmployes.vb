@@ -551,7 +551,7 @@ Public Class Frm_SelEmployes
     Private Sub DataGridView1_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.CellDoubleClick
         ' The grid field of the double-clicked column is passed on through gChampsAModifier before
         ' the selection is validated.
-        gChampsAModifier = sChampsGrid(e.ColumnIndex)
+        If e.ColumnIndex >= 0 Then gChampsAModifier = sChampsGrid(e.ColumnIndex)
         ValiderSel()
     End Sub
 

@@ -339,7 +339,7 @@ Public Class Frm_SelProjet
     End Sub
 
     Private Sub DataGridViewPJ_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridViewPJ.CellDoubleClick
-        OK()
+        If btnOK.Enabled Then OK()
 
     End Sub
 
@@ -374,6 +374,7 @@ Public Class Frm_SelProjet
         Catch ex As Exception
             gNoCodeActiviteEnCours = 99999
         End Try
+        bReader.Close()
 
         Me.Close()
     End Sub
@@ -445,6 +446,7 @@ Public Class Frm_SelProjet
             Else
                 ' With no previous entry, the first project type and its first project are
                 ' selected instead.
+                bReader.Close()
                 RefreshGridTP(True, True)
             End If
         End If

@@ -1007,8 +1007,9 @@ Public Class Frm_TypeProjets
     '********************************************TRAITEMENT DES DOUBLE CLICK*****************************************
     '***************************************************************************************************************
     Private Sub DataGridView1_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.CellDoubleClick
-        ' The name of the clicked grid field goes to the edit dialog. Only column 0 is visible, so
-        ' the index always exists in sChampsGrid.
+        ' The name of the clicked grid field goes to the edit dialog. Only column 0 is visible, and
+        ' the row header gives -1, which has no entry in sChampsGrid.
+        If e.ColumnIndex < 0 Then Exit Sub
         gChampsAModifier = sChampsGrid(e.ColumnIndex)
         ModifierEnreg()
     End Sub
@@ -1101,7 +1102,7 @@ Public Class Frm_TypeProjets
         Next i
 
         'Après avoir fait les effacements, pointer sur la ligne suivante ou la précédente si la suivante n'existe plus.
-        If DataGridView1.RowCount > 1 Then
+        If DataGridView1.RowCount > 1 AndAlso DataGridView1.SelectedRows.Count > 0 Then
             ' The old selection is still in place because the grid has not reloaded yet. Its
             ' position is reused, and RefreshGrid moves it to the last row when that position no
             ' longer exists.
@@ -1264,9 +1265,9 @@ Public Class Frm_TypeProjets
     '************************************************************************************************************
     '*********************************************TRADUCTION*****************************************************
     Private Sub ml_UpdateControls()
-        ' Runs on every language change. It sets the form title and labels to these strings, not
-        ' to the titles set by FillLabelsFeuille.
-        Me.Text = ml_string(1, "SelsaTor")
+        ' Runs on every language change. It sets the form title and labels to these strings, then
+        ' applies the field titles again through FillLabelsFeuille once the form is loaded.
+        Me.Text = ml_string(260, "Gestion des catégories de projets")
         btnAjouter.Text = ml_string(25, "Ajouter")
         btnModifier.Text = ml_string(27, "Modifier")
         btnSupprimer.Text = ml_string(26, "Supprimer")
@@ -1311,6 +1312,15 @@ Public Class Frm_TypeProjets
         LblAff_Feuille9.Text = ml_string(75, "Label12")
         LblAff_Rech0.Text = ml_string(28, "Label1")
         LblAff_Rech1.Text = ml_string(31, "Label2")
+        If sTitreChampsFeuille IsNot Nothing Then
+            sTitreChampsFeuille(0) = ml_string(261, "Description abrégée (2 charactères max.) :")
+            sTitreChampsFeuille(1) = ml_string(262, "Description (1 ou 2 mots) :")
+            sTitreChampsFeuille(2) = ml_string(157, "Note :")
+            sTitreChampsRecherche(0) = ml_string(761, "Description abr. :")
+            sTitreChampsRecherche(1) = ml_string(181, "Description :")
+            FillLabelsFeuille()
+            RefreshFeuille()
+        End If
     End Sub
 
     ''' <summary>
@@ -1322,6 +1332,10 @@ Public Class Frm_TypeProjets
         ' MlRuntime raises LanguageChanged as a shared event, so this form's handler runs for
         ' every language switch.
         AddHandler MlRuntime.MlRuntime.LanguageChanged, AddressOf ml_UpdateControls
+    End Sub
+
+    Private Sub Frm_TypeProjets_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Disposed
+        RemoveHandler MlRuntime.MlRuntime.LanguageChanged, AddressOf ml_UpdateControls
     End Sub
 #End Region
 

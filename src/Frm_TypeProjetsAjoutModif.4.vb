@@ -23,10 +23,10 @@ Partial Public Class Frm_TypeProjetsAjoutModif
                     For Each Txt In CasesTexte
                         If Txt.Name = "Txt_Feuille" & i.ToString Then
                             If bTrouve Then
-                                ' SelectionStart is set after the length, so the whole text ends
+                                ' SelectionStart is set before the length, so the whole text ends
                                 ' up selected when the field gets focus.
-                                Txt.SelectionLength = Txt.Text.Length
                                 Txt.SelectionStart = 0
+                                Txt.SelectionLength = Txt.Text.Length
                                 Txt.Focus()
                             End If
                             ' Only the first control with the matching name is handled.
@@ -195,10 +195,10 @@ Partial Public Class Frm_TypeProjetsAjoutModif
                             ' FormatChampsDBase returns the text "NULL" for a missing value. The
                             ' date branch relies on that marker.
                             If FormatChampsDBase(sTypeChampsEditable(i), FBReader, i) = "NULL" Then
-                                DateTimePick.Checked = False
                                 ' An empty date still needs a valid Value to display, so the
-                                ' picker is unchecked and set to the current time.
+                                ' picker is set to the current time and unchecked.
                                 DateTimePick.Value = Date.Now.ToString
+                                DateTimePick.Checked = False
                             Else
                                 DateTimePick.Value = FormatChampsDBase(sTypeChampsEditable(i), FBReader, i)
                             End If
@@ -260,8 +260,13 @@ Partial Public Class Frm_TypeProjetsAjoutModif
                         If PicBox.Name = "PictureBox" & i.ToString Then
                             ' Any failure to load the stored path, such as a missing file or an
                             ' unreadable image, leaves the box empty instead of stopping the load.
+                            Dim OldImage As System.Drawing.Image = PicBox.Image
+                            PicBox.Image = Nothing
+                            If OldImage IsNot Nothing Then OldImage.Dispose()
                             Try
-                                PicBox.Image = System.Drawing.Image.FromFile(FBReader.GetString(i))
+                                Using Img As System.Drawing.Image = System.Drawing.Image.FromFile(FBReader.GetString(i))
+                                    PicBox.Image = New System.Drawing.Bitmap(Img)
+                                End Using
                             Catch
                                 PicBox.Image = Nothing
                             End Try

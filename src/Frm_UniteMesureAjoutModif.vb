@@ -94,8 +94,8 @@ Public Class Frm_UniteMesureAjoutModif
           For Each Txt In CasesTexte
             If Txt.Name = "Txt_Feuille" & Index.ToString Then
               If FocusOK = True Then
-                Txt.SelectionLength = Txt.Text.Length
                 Txt.SelectionStart = 0
+                Txt.SelectionLength = Txt.Text.Length
                 Txt.Focus()
               End If
               Exit For
@@ -392,10 +392,12 @@ Public Class Frm_UniteMesureAjoutModif
 
     ExecuteQuery(RetQueryINSERTINTO)
 
-    LectureFBReader(FBReader, "SELECT MAX(" & sChampsRef & ") FROM " & sTable, Nothing)
+    LectureFBReader(FBReader, "SELECT MAX(" & sChampsRef & ") FROM " & sTable & _
+                    " WHERE " & sChampsEditable(0) & " = " & sValEnCoursChampsEditable(0), Nothing)
 
     FBReader.Read()
     NouvNoSeq = FBReader.GetValue(0)
+    FBReader.Close()
 
   End Function
 

@@ -708,6 +708,7 @@ Public Class Frm_Usagers
     'Aller chercher le champ de la colonne où double-click dans la grille et
     'appeler fonction de modif
     Private Sub DataGridView1_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.CellDoubleClick
+        If e.ColumnIndex < 0 Then Exit Sub
         gChampsAModifier = sChampsGrid(e.ColumnIndex)
         ModifierEnreg()
     End Sub
@@ -779,7 +780,7 @@ Public Class Frm_Usagers
         Next
 
         'Rafraîchir grid
-        If DataGridView1.RowCount > 1 Then
+        If DataGridView1.RowCount > 1 AndAlso DataGridView1.SelectedRows.Count > 0 Then
             '...Pointer ligne contenant ancien enreg modifié
             RefreshGrid(False, False, False, False, DataGridView1.SelectedRows(0).Index)
         Else
@@ -793,18 +794,18 @@ Public Class Frm_Usagers
     '+++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++
 
     Private Sub ml_UpdateControls()
-        Text = ml_string(1, "SelsaTor")
+        Text = ml_string(295, "Gestion des usagers")
 
         btnAjouter.Text = ml_string(25, "Ajouter")
         btnModifier.Text = ml_string(27, "Modifier")
         btnSupprimer.Text = ml_string(26, "Supprimer")
         GroupBox1.Text = ml_string(29, "Recherche")
-        Lbl_RecCnt.Text = ml_string(28, "Label1")
+        RefreshFeuille()
 
-        LblAff_Rech0.Text = ml_string(28, "Label1")
-        LblAff_Rech1.Text = ml_string(31, "Label2")
-        LblAff_Rech2.Text = ml_string(28, "Label1")
-        LblAff_Rech3.Text = ml_string(28, "Label1")
+        LblAff_Rech0.Text = ml_string(189, "Prénom :")
+        LblAff_Rech1.Text = ml_string(770, "Nom :")
+        LblAff_Rech2.Text = ml_string(300, "Nom d'usager :")
+        LblAff_Rech3.Text = ml_string(302, "Niveau d'accès :")
     End Sub
 
     ''' <summary>
@@ -820,6 +821,10 @@ Public Class Frm_Usagers
         ' Ajoutez une initialisation quelconque après l'appel InitializeComponent().
         AddHandler MlRuntime.MlRuntime.LanguageChanged, AddressOf ml_UpdateControls
 
+    End Sub
+
+    Private Sub Frm_Usagers_Disposed(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Disposed
+        RemoveHandler MlRuntime.MlRuntime.LanguageChanged, AddressOf ml_UpdateControls
     End Sub
 
     '+++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++

@@ -259,8 +259,8 @@ Public Class Frm_UsagersAjoutModif
                     For Each Txt In CasesTexte
                         If Txt.Name = "Txt_Feuille" & i.ToString Then
                             If bChampAFocuser = True Then
-                                Txt.SelectionLength = Txt.Text.Length   'surligne le mot
                                 Txt.SelectionStart = 0                    'démarre le surlignage au début du mot
+                                Txt.SelectionLength = Txt.Text.Length   'surligne le mot
                                 Txt.Focus()
                             End If
                             Exit For
@@ -418,8 +418,8 @@ Public Class Frm_UsagersAjoutModif
                             Dim DateVal As Date
 
                             If FormatChampsDBase(sTypeChampsEditable(i), FBReader, i) = "NULL" Then
-                                DateTimePick.Checked = False
                                 DateTimePick.Value = DateVal.Now.ToString
+                                DateTimePick.Checked = False
                             Else
                                 'Prendre la valeur du champ lu en DB et le mettre dans la feuille en tenant compte du type
                                 DateTimePick.Value = FormatChampsDBase(sTypeChampsEditable(i), FBReader, i)
@@ -714,7 +714,7 @@ Public Class Frm_UsagersAjoutModif
 
         'Trouver l'index du nouvel enregistrement
         Dim NoSeq As Integer
-        LectureFBReader(FBReader, "SELECT MAX(" & sChampsRef & ") FROM " & sTableSeule, Nothing)
+        LectureFBReader(FBReader, "SELECT " & sChampsRef & " FROM " & sTableSeule & " WHERE usUsername = '" & CheckApos(Txt_Feuille2.Text.ToString) & "'", Nothing)
         FBReader.Read()
         NoSeq = FBReader.GetValue(0)
         NouvNoSeq = NoSeq
@@ -950,17 +950,17 @@ Public Class Frm_UsagersAjoutModif
     ' mlstring framework : update the screen controls when the language has changed
     Private Sub ml_UpdateControls()
         ' Titre de la fiche
-        Me.Text = ml_string(41, "Frm_UsagersAjoutModif")
+        Me.Text = ml_string(299, "Ajout/modification d'usager")
 
         btnAnnuler.Text = ml_string(22, "Annuler")
         btnEnregistrer.Text = ml_string(23, "Enregistrer")
 
         ' BLOC : Libellés globaux
-        LblAff_Feuille0.Text = ml_string(31, "Label2")
-        LblAff_Feuille1.Text = ml_string(28, "Label1")
-        LblAff_Feuille2.Text = ml_string(28, "Label1")
-        LblAff_Feuille3.Text = ml_string(28, "Label1")
-        LblAff_Feuille4.Text = ml_string(28, "Label1")
+        LblAff_Feuille0.Text = ml_string(189, "Prénom :")
+        LblAff_Feuille1.Text = ml_string(770, "Nom :")
+        LblAff_Feuille2.Text = ml_string(300, "Nom d'usager :")
+        LblAff_Feuille3.Text = ml_string(301, "Mot de passe :")
+        LblAff_Feuille4.Text = ml_string(302, "Niveau d'accès :")
 
         ' BLOC : Autres composants
         OpenFileDialog1.Filter = ml_string(24, "Images|*.jpg;*.bmp")
@@ -977,6 +977,10 @@ Public Class Frm_UsagersAjoutModif
         ' de langue de l'interface
         AddHandler MlRuntime.MlRuntime.LanguageChanged, AddressOf ml_UpdateControls
 
+    End Sub
+
+    Private Sub Frm_UsagersAjoutModif_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
+        RemoveHandler MlRuntime.MlRuntime.LanguageChanged, AddressOf ml_UpdateControls
     End Sub
 
 End Class

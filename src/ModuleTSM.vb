@@ -115,6 +115,7 @@ Module ModuleTSM
         ' in the next block, so for Bcle1 = 1, column 1 is TPDESCRCODE0, column 41 is
         ' TPCODE0FACTURABLE and column 81 is TPCODE0TAUXFACTURATION. Changing the SELECT order
         ' breaks this offset arithmetic.
+        Try
         While FBReader.Read()
             For Bcle1 = 1 To 40
                 ' Codes with an empty description get no CodeActivite row. caNoCode is Bcle1 - 1,
@@ -127,7 +128,9 @@ Module ModuleTSM
                 End If
             Next
         End While
-        FBReader.Close()
+        Finally
+            FBReader.Close()
+        End Try
     End Sub
 
 

@@ -2257,7 +2257,7 @@ Partial Class XR_CompilTempsProjets
         Me.lblSumPIECESFacture.Padding = New DevExpress.XtraPrinting.PaddingInfo(2, 2, 0, 0, 100.0!)
         Me.lblSumPIECESFacture.StylePriority.UseTextAlignment = False
         resources.ApplyResources(XrSummary13, "XrSummary13")
-        XrSummary13.Running = DevExpress.XtraReports.UI.SummaryRunning.Page
+        XrSummary13.Running = DevExpress.XtraReports.UI.SummaryRunning.Report
         Me.lblSumPIECESFacture.Summary = XrSummary13
         '
         'lblSumPIECESFacturable
@@ -2268,7 +2268,7 @@ Partial Class XR_CompilTempsProjets
         Me.lblSumPIECESFacturable.Padding = New DevExpress.XtraPrinting.PaddingInfo(2, 2, 0, 0, 100.0!)
         Me.lblSumPIECESFacturable.StylePriority.UseTextAlignment = False
         resources.ApplyResources(XrSummary14, "XrSummary14")
-        XrSummary14.Running = DevExpress.XtraReports.UI.SummaryRunning.Page
+        XrSummary14.Running = DevExpress.XtraReports.UI.SummaryRunning.Report
         Me.lblSumPIECESFacturable.Summary = XrSummary14
         '
         'lblSumPIECESCout
@@ -2279,7 +2279,7 @@ Partial Class XR_CompilTempsProjets
         Me.lblSumPIECESCout.Padding = New DevExpress.XtraPrinting.PaddingInfo(2, 2, 0, 0, 100.0!)
         Me.lblSumPIECESCout.StylePriority.UseTextAlignment = False
         resources.ApplyResources(XrSummary15, "XrSummary15")
-        XrSummary15.Running = DevExpress.XtraReports.UI.SummaryRunning.Page
+        XrSummary15.Running = DevExpress.XtraReports.UI.SummaryRunning.Report
         Me.lblSumPIECESCout.Summary = XrSummary15
         '
         'lblPIECESTotal

@@ -10,9 +10,10 @@ Partial Public Class XR_CompilTempsProjets
     ''' </summary>
     Public Sub RefreshCouleurFacture(ByVal LblFac, ByVal lblFacturable2)
         ' An empty or non-numeric Text makes CDbl throw. The exception is swallowed and ForeColor
-        ' keeps whatever it held before. CDbl parses with the current culture, so the decimal
+        ' stays reset to the inherited default. CDbl parses with the current culture, so the decimal
         ' separator must match the formatted label text.
         Try
+            LblFac.ForeColor = Color.Empty
             ' Green is checked first, so a billed amount of 0 against a billable amount of 0 turns
             ' green, not red. A negative billed amount at or above a negative billable amount is
             ' also green.

@@ -335,7 +335,7 @@ Partial Class XR_SommaireClient
         Me.XrLabel12.StylePriority.UseTextAlignment = False
         resources.ApplyResources(XrSummary1, "XrSummary1")
         XrSummary1.Func = DevExpress.XtraReports.UI.SummaryFunc.RunningSum
-        XrSummary1.Running = DevExpress.XtraReports.UI.SummaryRunning.Page
+        XrSummary1.Running = DevExpress.XtraReports.UI.SummaryRunning.Report
         Me.XrLabel12.Summary = XrSummary1
         '
         'XrLabel11
@@ -349,7 +349,7 @@ Partial Class XR_SommaireClient
         Me.XrLabel11.StylePriority.UseTextAlignment = False
         resources.ApplyResources(XrSummary2, "XrSummary2")
         XrSummary2.Func = DevExpress.XtraReports.UI.SummaryFunc.RunningSum
-        XrSummary2.Running = DevExpress.XtraReports.UI.SummaryRunning.Page
+        XrSummary2.Running = DevExpress.XtraReports.UI.SummaryRunning.Report
         Me.XrLabel11.Summary = XrSummary2
         '
         'XrLabel10
@@ -363,7 +363,7 @@ Partial Class XR_SommaireClient
         Me.XrLabel10.StylePriority.UseTextAlignment = False
         resources.ApplyResources(XrSummary3, "XrSummary3")
         XrSummary3.Func = DevExpress.XtraReports.UI.SummaryFunc.RunningSum
-        XrSummary3.Running = DevExpress.XtraReports.UI.SummaryRunning.Page
+        XrSummary3.Running = DevExpress.XtraReports.UI.SummaryRunning.Report
         Me.XrLabel10.Summary = XrSummary3
         '
         'XrLabel9
@@ -377,7 +377,7 @@ Partial Class XR_SommaireClient
         Me.XrLabel9.StylePriority.UseTextAlignment = False
         resources.ApplyResources(XrSummary4, "XrSummary4")
         XrSummary4.Func = DevExpress.XtraReports.UI.SummaryFunc.RunningSum
-        XrSummary4.Running = DevExpress.XtraReports.UI.SummaryRunning.Page
+        XrSummary4.Running = DevExpress.XtraReports.UI.SummaryRunning.Report
         Me.XrLabel9.Summary = XrSummary4
         '
         'XrLabel4
@@ -391,7 +391,7 @@ Partial Class XR_SommaireClient
         Me.XrLabel4.StylePriority.UseTextAlignment = False
         resources.ApplyResources(XrSummary5, "XrSummary5")
         XrSummary5.Func = DevExpress.XtraReports.UI.SummaryFunc.RunningSum
-        XrSummary5.Running = DevExpress.XtraReports.UI.SummaryRunning.Page
+        XrSummary5.Running = DevExpress.XtraReports.UI.SummaryRunning.Report
         Me.XrLabel4.Summary = XrSummary5
         '
         'XrLabel6
@@ -405,7 +405,7 @@ Partial Class XR_SommaireClient
         Me.XrLabel6.StylePriority.UseTextAlignment = False
         resources.ApplyResources(XrSummary6, "XrSummary6")
         XrSummary6.Func = DevExpress.XtraReports.UI.SummaryFunc.RunningSum
-        XrSummary6.Running = DevExpress.XtraReports.UI.SummaryRunning.Page
+        XrSummary6.Running = DevExpress.XtraReports.UI.SummaryRunning.Report
         Me.XrLabel6.Summary = XrSummary6
         '
         'lblTempsTotalAvecFacteur

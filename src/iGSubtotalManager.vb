@@ -11,6 +11,8 @@ Public Class iGSubtotalManager
     Private Shared fCellStyleSubtotal As New iGCellStyle
     'This flag indicates whether we want to display the subtotals in cells of new rows or just as text in row header's cell
     Private Shared fShowSubtotalsInCells As Boolean
+    'Bold font shared by all subtotal cells
+    Private Shared fSubtotalFont As Font
 
     'This method shows the subtotals for columns with indices in the colIndices array
     Public Shared Sub ShowSubtotals(ByVal grid As iGrid, ByVal ParamArray colIndices As Integer())
@@ -311,8 +313,9 @@ Public Class iGSubtotalManager
                     End If
 
                     rw.Cells(colIndices(KK)).Value = "" & ss
-                    rw.Cells(colIndices(KK)).Font = New Font(frm_Projets.Lbl_Feuille0.Font, FontStyle.Bold)
-                    rw.Cells(colIndices(KK)).BackColor = Color.PeachPuff
+                    If fSubtotalFont Is Nothing Then fSubtotalFont = New Font(frm_Projets.Lbl_Feuille0.Font, FontStyle.Bold)
+                    rw.Cells(colIndices(KK)).Font = fSubtotalFont
+                    rw.Cells(colIndices(KK)).BackColor = If(fCellStyleSubtotal.BackColor.IsEmpty, Color.PeachPuff, fCellStyleSubtotal.BackColor)
 
                     'Reset to zero
                     subtotalValues(KK, oldLevel) = 0

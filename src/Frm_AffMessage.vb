@@ -16,6 +16,10 @@ Public Class Frm_AffMessage
 
     End Sub
 
+    Private Sub Frm_AffMessage_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
+        RemoveHandler MlRuntime.MlRuntime.LanguageChanged, AddressOf ml_UpdateControls
+    End Sub
+
     Private Sub Frm_AffMessage_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         Dim FBReader As OleDbDataReader

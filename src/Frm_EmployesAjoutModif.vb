@@ -298,6 +298,10 @@ Public Class Frm_EmployesAjoutModif
         InitializeComponent()
         AddHandler MlRuntime.MlRuntime.LanguageChanged, AddressOf ml_UpdateControls
     End Sub
+
+    Private Sub Frm_EmployesAjoutModif_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
+        RemoveHandler MlRuntime.MlRuntime.LanguageChanged, AddressOf ml_UpdateControls
+    End Sub
 #End Region
 
 End Class

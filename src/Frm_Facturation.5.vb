@@ -114,6 +114,10 @@ Partial Public Class Frm_Facturation
         AddHandler MlRuntime.MlRuntime.LanguageChanged, AddressOf ml_UpdateControls
     End Sub
 
+    Private Sub Frm_Facturation_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
+        RemoveHandler MlRuntime.MlRuntime.LanguageChanged, AddressOf ml_UpdateControls
+    End Sub
+
     Private Sub Lbl_Feuille18_DoubleClick1(ByVal sender As Object, ByVal e As System.EventArgs) Handles Lbl_Feuille18.DoubleClick
         ' Reads its own label's Name rather than sender, so this handler only ever selects field
         ' 18.

@@ -261,4 +261,8 @@ Public Class Frm_Fournisseurs
 
       AddHandler MlRuntime.MlRuntime.LanguageChanged, AddressOf ml_UpdateControls
    End Sub
+
+   Private Sub Frm_Fournisseurs_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
+      RemoveHandler MlRuntime.MlRuntime.LanguageChanged, AddressOf ml_UpdateControls
+   End Sub
 End Class

@@ -117,4 +117,8 @@ Public Class Frm_FournisseursAjoutModif
     AddHandler MlRuntime.MlRuntime.LanguageChanged, AddressOf ml_UpdateControls
   End Sub
 
+  Private Sub Frm_FournisseursAjoutModif_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
+    RemoveHandler MlRuntime.MlRuntime.LanguageChanged, AddressOf ml_UpdateControls
+  End Sub
+
 End Class

@@ -1231,4 +1231,8 @@ Public Class Frm_NiveauxAccesAjoutModif
 
     End Sub
 
+    Private Sub Frm_NiveauxAccesAjoutModif_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
+        RemoveHandler MlRuntime.MlRuntime.LanguageChanged, AddressOf ml_UpdateControls
+    End Sub
+
 End Class

@@ -461,6 +461,10 @@ Public Class Frm_Quarts
         AddHandler MlRuntime.MlRuntime.LanguageChanged, AddressOf ml_UpdateControls
     End Sub
 
+    Private Sub Frm_Quarts_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
+        RemoveHandler MlRuntime.MlRuntime.LanguageChanged, AddressOf ml_UpdateControls
+    End Sub
+
     Private Sub btnSupprimer_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSupprimer.Click
         RemplirTabl_sTablSelectedRows()
 

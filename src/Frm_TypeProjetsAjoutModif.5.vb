@@ -339,6 +339,10 @@ Partial Public Class Frm_TypeProjetsAjoutModif
 
     End Sub
 
+    Private Sub Frm_TypeProjetsAjoutModif_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
+        RemoveHandler MlRuntime.MlRuntime.LanguageChanged, AddressOf ml_UpdateControls
+    End Sub
+
     Private Sub Txt_Feuille0_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Txt_Feuille0.LostFocus
         Me.Txt_Feuille0.Text = UCase(Me.Txt_Feuille0.Text)
     End Sub

@@ -230,4 +230,8 @@ Public Class Frm_UniteMesure
 
       AddHandler MlRuntime.MlRuntime.LanguageChanged, AddressOf ml_UpdateControls
    End Sub
+
+   Private Sub Frm_UniteMesure_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
+      RemoveHandler MlRuntime.MlRuntime.LanguageChanged, AddressOf ml_UpdateControls
+   End Sub
 End Class

@@ -552,4 +552,8 @@ Public Class Frm_UniteMesureAjoutModif
 
   End Sub
 
+  Private Sub Frm_UniteMesureAjoutModif_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
+    RemoveHandler MlRuntime.MlRuntime.LanguageChanged, AddressOf ml_UpdateControls
+  End Sub
+
 End Class

@@ -50,6 +50,10 @@ Namespace ML.Windows.Forms
             AddHandler MlRuntime.MlRuntime.LanguageChanged, AddressOf ml_UpdateControls
         End Sub
 
+        Private Sub SelectLanguage_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
+            RemoveHandler MlRuntime.MlRuntime.LanguageChanged, AddressOf ml_UpdateControls
+        End Sub
+
     End Class
 
 End Namespace

@@ -455,8 +455,8 @@ Public Class Frm_NiveauxAccesAjoutModif
                     For Each Txt In Me.CasesTexte
                         If Txt.Name = "Txt_Feuille" & i.ToString Then
                             If bObtientLeFocus = True Then
-                                Txt.SelectionLength = Txt.Text.Length
                                 Txt.SelectionStart = 0
+                                Txt.SelectionLength = Txt.Text.Length
                                 Txt.Focus()
                             End If
                             Exit For
@@ -610,8 +610,8 @@ Public Class Frm_NiveauxAccesAjoutModif
                     For Each DateTimePick In Me.DateTimePicks
                         If DateTimePick.Name = "DateTimePicker" & i.ToString Then
                             If FormatChampsDBase(sTypeChampsEditable(i), FBReader, i) = "NULL" Then
-                                DateTimePick.Checked = False
                                 DateTimePick.Value = System.DateTime.Now.ToString
+                                DateTimePick.Checked = False
                             Else
                                 DateTimePick.Value = FormatChampsDBase(sTypeChampsEditable(i), FBReader, i)
                             End If

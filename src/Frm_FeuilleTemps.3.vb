@@ -370,6 +370,7 @@ Partial Public Class Frm_FeuilleTemps
             LectureFBReader(FbReaderLOC, "SELECT etNoProjets FROM EnregTemps WHERE etNoSeq = " + NoSeqEnregTempsEnCours.ToString, Nothing)
             FbReaderLOC.Read()
             gNoProjetEnCours = FbReaderLOC.GetValue(0)
+            FbReaderLOC.Close()
 
             LectureFBReader(FbReaderLOC, "SELECT tpCodeActif FROM Projets JOIN TypeProjets ON tpNoSeq = pjNoTypeProjet WHERE pjNoSeq = " + gNoProjetEnCours.ToString, Nothing)
             FbReaderLOC.Read()
@@ -402,6 +403,7 @@ Partial Public Class Frm_FeuilleTemps
                 End If
 
             End If
+            FbReaderLOC.Close()
 
         End If
 

@@ -38,7 +38,7 @@ Partial Public Class Frm_Facturation
 
         ' Where a control is assigned more than once below, the later assignment is what is
         ' displayed.
-        Me.Text = ml_string(1, "Form1")
+        Me.Text = ml_string(2010, "Facturation")
 
         Me.btnAjouter.Text = ml_string(25, "Ajouter")
         Me.btnModifier.Text = ml_string(27, "Modifier")
@@ -98,6 +98,10 @@ Partial Public Class Frm_Facturation
         Me.LblAff_Rech5.Text = ml_string(28, "Label1")
 
         Me.TabPage2.Text = ml_string(83, "General")
+        If Visible Then
+            FillLabelsFeuille()
+            RefreshFeuille()
+        End If
 
     End Sub
     ''' <summary>

@@ -1157,7 +1157,7 @@ Public Class Frm_NiveauxAccesAjoutModif
     ''' </summary>
     Private Sub ml_UpdateControls()
 
-        Me.Text = ml_string(88, "Frm_NiveauxAccesAjoutModif")
+        Me.Text = ml_string(237, "Ajout/modification de niveau d'accès")
         Me.btnAnnuler.Text = ml_string(22, "Annuler")
         Me.btnEnregistrer.Text = ml_string(23, "Enregistrer")
         Me.GroupBox10.Text = ml_string(98, "GroupBox10")
@@ -1216,6 +1216,7 @@ Public Class Frm_NiveauxAccesAjoutModif
         Me.RadioButton9_1.Text = ml_string(40, "RadioButton1")
         Me.RadioButton9_2.Text = ml_string(105, "RadioButton38")
         Me.RadioButton9_3.Text = ml_string(38, "RadioButton3")
+        If sTitreChampsEditable IsNot Nothing Then FillLblAff_Feuille()
 
     End Sub
 

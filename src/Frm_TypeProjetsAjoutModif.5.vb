@@ -287,7 +287,7 @@ Partial Public Class Frm_TypeProjetsAjoutModif
 #End Region
 
     Private Sub ml_UpdateControls()
-        Me.Text = MLString.ml_string(20, "Frm_GabaritAjoutModif")
+        Me.Text = MLString.ml_string(293, "Ajout/modification catégorie de projet")
         Me.btnAnnuler.Text = MLString.ml_string(22, "Annuler")
         Me.btnEnregistrer.Text = MLString.ml_string(23, "Enregistrer")
         Me.ChkBox33.Text = MLString.ml_string(46, "CheckBox1")
@@ -326,6 +326,7 @@ Partial Public Class Frm_TypeProjetsAjoutModif
         Me.LblAff_Feuille8.Text = MLString.ml_string(76, "Label14")
         Me.LblAff_Feuille9.Text = MLString.ml_string(75, "Label12")
         Me.OpenFileDialog1.Filter = MLString.ml_string(24, "Images|*.jpg;*.bmp")
+        If sTitreChampsEditable IsNot Nothing Then FillLblAff_Feuille()
     End Sub
     Public Sub New()
         MyBase.New()

@@ -190,6 +190,12 @@ Public Class FacturationTests
             Dim ligne = f.DataGridView1.SelectedRows(0)
             Assert.Equal("1400", CStr(ligne.Cells(0).Value))
             Assert.Equal(335 + 23.45 + (335 + 23.45) * 0.095, CDbl(ligne.Cells(11).Value), 6)
+            ' Un taux à trois décimales se relit et se réenregistre tel quel.
+            ExecuteQuery("UPDATE Factures SET faTaxe2 = 9.975 WHERE faNoSeq = 1")
+            Using New Repondeur().Sur("Frm_FacturationAjustTaxes", Sub(d) CType(d, Frm_FacturationAjustTaxes).btnEnregistrer.PerformClick())
+                Invoquer(f.Lbl_Feuille23, "OnDoubleClick", EventArgs.Empty)
+            End Using
+            Assert.Equal({"7|9.975|1"}, Colonne("SELECT CAST(faTaxe1 AS DOUBLE PRECISION), CAST(faTaxe2 AS DOUBLE PRECISION), faModeCalculTaxe FROM Factures WHERE faNoSeq = 1"))
         Finally
             Fermer()
         End Try

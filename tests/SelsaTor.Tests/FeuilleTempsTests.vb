@@ -226,6 +226,12 @@ Public Class FeuilleTempsTests
                 Assert.Equal({False, True}, {f.GroupBox1.Visible, f.GroupBox2.Visible})
                 f.btnSemPrec.PerformClick()
                 f.btnJour1.PerformClick()
+                ' OK with no activity ticked cancels the new line.
+                Forms.Frm_SelActivite = Nothing
+                ChoisirProjet(r, "", 0).Sur("Frm_SelActivite", Sub(a) Agir(a, Sub() CType(a, Frm_SelActivite).btnOK.PerformClick()))
+                f.btnAjouter.PerformClick()
+                Verifier()
+                Assert.Equal({"", "True"}, {f.txtNoProjet.Text, f.btnAjouter.Enabled.ToString})
                 ChoisirProjet(r, "", 0)
                 f.btnAjouter.PerformClick()
                 r.Sur("Frm_ModifHeureFeuilleTemps", Sub(h) Agir(h, Sub()
@@ -237,6 +243,9 @@ Public Class FeuilleTempsTests
                 Verifier()
                 Assert.Empty(r.Messages)
                 Assert.Equal({"N/A", "01:45", "1.750"}, {f.txtDebut.Text, f.txtDuree.Text, f.txtHresJour.Text})
+                ' The line of Monday 00:00 is not Sunday's.
+                f.btnJour0.PerformClick()
+                Assert.Equal({"0", "0.000"}, {f.DataGridView1.RowCount.ToString, f.txtHresJour.Text})
                 f.btnSemSuiv.PerformClick()
                 Assert.Equal("0.000", f.txtHresSem.Text)
             End Using

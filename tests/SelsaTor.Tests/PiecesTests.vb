@@ -117,6 +117,7 @@ Public Class PiecesTests
         Dim p = SelsaTor.My.MyProject.Forms.Frm_Pieces
         p.Show()
         Dim choisi As String = Nothing
+        Dim premier As String = Nothing
         Using r As New Repondeur
             r.Sur("Frm_Fournisseurs", Sub(l)
                                           Choisir(CType(l, Frm_Fournisseurs).DataGridView1, "Beta")
@@ -133,12 +134,15 @@ Public Class PiecesTests
                     pa.btnSelFournisseur.PerformClick()
                     choisi = pa.ComboBox7.Text
                     pa.Button4.PerformClick()
+                    premier = pa.ComboBox7.Items(0).ToString
                     pa.btnEnregistrer.PerformClick()
                 End Sub)))
             p.btnAjouter.PerformClick()
         End Using
         p.Close()
         Assert.Equal("Beta", choisi)
+        ' The reloaded list still offers no supplier (N/D) first.
+        Assert.Equal("N/D", premier)
         Assert.Equal({"P-7|Gamma"}, Lire("SELECT piNumero, foNom FROM Pieces JOIN Fournisseurs ON foNoSeq = piNoFournisseurs"))
     End Sub
 

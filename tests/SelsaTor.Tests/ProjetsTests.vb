@@ -151,6 +151,19 @@ Public Class ProjetsTests
             f.btnRestaurer.PerformClick()
         End Using
         Assert.Equal(1, CInt(Valeur("SELECT pjEtat FROM Projets WHERE pjNoSeq = " & premier)))
+
+        ' Enter in the description saves once: the form sees the key first (KeyPreview), then the box.
+        Using r = New Repondeur().Sur("Frm_ProjetsAjoutModif", Sub(d)
+            With CType(d, Frm_ProjetsAjoutModif)
+                .ComboBox4.SelectedIndex = 1
+                .Txt_Feuille2.Text = "Galerie"
+                Declencher(d, "OnKeyPress", New KeyPressEventArgs(ChrW(13)))
+                Declencher(.Txt_Feuille2, "OnKeyPress", New KeyPressEventArgs(ChrW(13)))
+            End With
+        End Sub)
+            f.btnAjouter.PerformClick()
+        End Using
+        Assert.Equal(1, CInt(Valeur("SELECT COUNT(*) FROM Projets WHERE pjDescription = 'Galerie'")))
     End Sub
 
     ''' <summary>An expense through Frm_DEPAjoutModif: its totals come from the quantity and unit prices.</summary>
@@ -318,6 +331,21 @@ Public Class ProjetsTests
         f.Button1.PerformClick()
         Assert.Equal(3, LignesTemps(f).Count(Function(l) Not l.StartsWith("*") AndAlso l <> "||"))
         Assert.Equal(ml_string(720, ""), f.lblCritEmpl.Text)
+
+        ' With no activity ticked, every activity shows, as the caption says.
+        Using r = New Repondeur().Sur("Frm_CompilTemps", Sub(d)
+            With CType(d, Frm_CompilTemps)
+                .DataGridView1.SelectAll()
+                .btnDeselTout.PerformClick()
+                .DTPickPer1.Value = #1/1/2024#
+                .DTPickPer2.Value = #12/31/2024#
+                .btnOK.PerformClick()
+            End With
+        End Sub)
+            f.btnDetailTemps.PerformClick()
+        End Using
+        Assert.Equal(3, LignesTemps(f).Count(Function(l) Not l.StartsWith("*") AndAlso l <> "||"))
+        Assert.Equal(ml_string(581, "") & ml_string(574, ""), f.lblCritActivite.Text)
     End Sub
 
     ''' <summary>

@@ -110,6 +110,11 @@ Public Class ReferenceDataTests
         Assert.Equal(If(champ0, nom1), lu)
         Assert.Equal(nomModifie, Selection(frm))
 
+        ' Delete with no row selected: nothing goes, the list stays.
+        Ctl(Of DataGridView)(frm, "DataGridView1").ClearSelection()
+        Using New Repondeur() : Cliquer(frm, "btnSupprimer") : End Using
+        Assert.Equal(2, Lignes(frm))
+
         Choisir(frm, nom2)
         Using New Repondeur(DialogResult.No) : Cliquer(frm, "btnSupprimer") : End Using
         Assert.Equal(2, Lignes(frm))

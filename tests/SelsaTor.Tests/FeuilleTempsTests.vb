@@ -3,7 +3,7 @@ Imports System.Reflection
 Imports SelsaTor
 
 ''' <summary>
-''' The time sheet (issue 16): from the employee's photo, through the PIN and the messages, to the
+''' The time sheet: from the employee's photo, through the PIN and the messages, to the
 ''' lines entered, saved, warned about and locked once invoiced.
 ''' </summary>
 Public Class FeuilleTempsTests

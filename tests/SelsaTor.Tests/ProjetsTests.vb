@@ -4,7 +4,7 @@ Imports System.Reflection
 Imports SelsaTor
 
 ''' <summary>
-''' Projects (issue 12): Frm_Projets opened as the main window's menu opens it, its dialogs filled
+''' Projects: Frm_Projets opened as the main window's menu opens it, its dialogs filled
 ''' and answered through Repondeur, on rows the test enters.
 ''' </summary>
 Public Class ProjetsTests

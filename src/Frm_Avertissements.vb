@@ -676,11 +676,11 @@ PPP:
         MarquerNonVerifie()
     End Sub
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSupprimer.Click
+    Private Sub btnSupprimer_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSupprimer.Click
         SupprimerAvertissements()
     End Sub
 
-    Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnMarquerVerifie.Click
+    Private Sub btnMarquerVerifie_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnMarquerVerifie.Click
         MarquerVerifie()
     End Sub
 

@@ -56,7 +56,7 @@ Public Class Frm_DepartementsAjoutModif
         sender.backcolor = Color.LightGoldenrodYellow
     End Sub
 
-    Private Sub Txt_Feuille1_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Txt_Feuille0.Leave
+    Private Sub Txt_Feuille0_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Txt_Feuille0.Leave
         'Ajouté 05/04/2008
         sender.backcolor = Color.White
     End Sub

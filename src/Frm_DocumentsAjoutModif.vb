@@ -715,7 +715,7 @@ Public Class Frm_DocumentsAjoutModif
     End Sub
 
 
-    Private Sub btnSelImage5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSelImage2.Click
+    Private Sub btnSelImage2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSelImage2.Click
         Dim chemin As String = ""
 
 

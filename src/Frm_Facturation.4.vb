@@ -404,7 +404,7 @@ Partial Public Class Frm_Facturation
         Call ModifierEnreg()
     End Sub
 
-    Private Sub Lbl_Feuille8_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Lbl_Feuille20.DoubleClick
+    Private Sub Lbl_Feuille20_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Lbl_Feuille20.DoubleClick
         gChampsAModifier = sChampsFeuille(CInt(Mid(Lbl_Feuille20.Name, 12, 2)))
         Call ModifierEnreg()
     End Sub
@@ -414,7 +414,7 @@ Partial Public Class Frm_Facturation
         Call ModifierEnreg()
     End Sub
 
-    Private Sub Lbl_Feuille10_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Lbl_Feuille19.DoubleClick
+    Private Sub Lbl_Feuille19_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Lbl_Feuille19.DoubleClick
         gChampsAModifier = sChampsFeuille(CInt(Mid(Lbl_Feuille19.Name, 12, 2)))
         Call ModifierEnreg()
     End Sub

@@ -225,7 +225,7 @@ Partial Public Class Frm_FeuilleTemps
     End Sub
 
 
-    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnQuitter.Click
+    Private Sub btnQuitter_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnQuitter.Click
         Me.Close()
     End Sub
 

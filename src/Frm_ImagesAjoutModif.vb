@@ -937,7 +937,7 @@ Public Class Frm_ImagesAjoutModif
         End If
     End Sub
 
-    Private Sub btnSelImage5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSelImage2.Click
+    Private Sub btnSelImage2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSelImage2.Click
 
         Dim sCheminImage As String = ""
 

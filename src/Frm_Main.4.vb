@@ -81,7 +81,7 @@ Partial Public Class Frm_Main
         End Try
     End Sub
 
-    Private Sub ListeDesEmployesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NiveauxAccesToolStripMenuItem.Click
+    Private Sub NiveauxAccesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NiveauxAccesToolStripMenuItem.Click
         Try
             Frm_NiveauxAcces.Show(Me)
             Frm_NiveauxAcces.Focus()
@@ -90,7 +90,7 @@ Partial Public Class Frm_Main
         End Try
     End Sub
 
-    Private Sub PostesDeTravailToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UsagersToolStripMenuItem.Click
+    Private Sub UsagersToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UsagersToolStripMenuItem.Click
         Try
             Frm_Usagers.Show(Me)
             Frm_Usagers.Focus()
@@ -355,7 +355,7 @@ Partial Public Class Frm_Main
     End Sub
 
     '25 nov 2012
-    Private Sub ToolStripMenuItem2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles VerouillerMenuItem.Click
+    Private Sub VerouillerMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles VerouillerMenuItem.Click
         ' Same lock path as the timer, started by hand. The flag is true only while the modal
         ' login is open.
         bProvMainLogin = True

@@ -695,12 +695,12 @@ Public Class Frm_Messagerie
     Private Sub DataGridView1_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DataGridView1.KeyUp
         Call RefreshFeuille()
     End Sub
-    Private Sub DataGridViewMessEmpl_CellMouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellMouseEventArgs) Handles DataGridViewEmpl.CellMouseUp
+    Private Sub DataGridViewEmpl_CellMouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellMouseEventArgs) Handles DataGridViewEmpl.CellMouseUp
         Call RefreshNoSeqMessEmpl()
 
     End Sub
 
-    Private Sub DataGridViewMessEmpl_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DataGridViewEmpl.KeyUp
+    Private Sub DataGridViewEmpl_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DataGridViewEmpl.KeyUp
         Call RefreshNoSeqMessEmpl()
     End Sub
     Public Sub btnModifier_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnModifier.Click
@@ -865,7 +865,7 @@ Public Class Frm_Messagerie
         Call AjouterMessEmpl()
     End Sub
 
-    Private Sub btnSupprimerEmpl_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSupprimerEmpl.Click
+    Private Sub btnSupprimerEmpl_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSupprimerEmpl.Click
         Dim Ctn As String
         Dim i As Integer
         Call RemplirTabl_sTablSelectedRowsMessEmpl()

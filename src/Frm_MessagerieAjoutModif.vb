@@ -91,7 +91,7 @@ Public Class Frm_MessagerieAjoutModif
         ' The field is highlighted while it has focus, and the Leave handler restores white.
         sender.backcolor = System.Drawing.Color.LightGoldenrodYellow
     End Sub
-    Private Sub Txt_Feuille1_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Txt_Feuille0.Leave
+    Private Sub Txt_Feuille0_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Txt_Feuille0.Leave
         sender.backcolor = Color.White
     End Sub
     Private Sub Frm_GabaritAjoutModif_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load

@@ -1148,7 +1148,7 @@ Public Class Frm_NiveauxAccesAjoutModif
 
     End Sub
 
-    Private Sub RadioButton9_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton14_1.CheckedChanged
+    Private Sub RadioButton14_1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton14_1.CheckedChanged
 
     End Sub
     ''' <summary>

@@ -45,7 +45,7 @@ Public Class Frm_Pieces
         End Select
     End Sub
 
-    Private Sub DataGridView_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles DataGridView1.MouseDown
+    Private Sub DataGridView1_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles DataGridView1.MouseDown
         dgvRightClickSel(sender, e, DataGridView1)
     End Sub
 

@@ -953,7 +953,7 @@ Public Class Frm_PiecesProjetsAjoutModif
         End If
     End Sub
 
-    Private Sub Txt_Feuille6_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Txt_Feuille5.KeyPress
+    Private Sub Txt_Feuille5_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Txt_Feuille5.KeyPress
         If e.KeyChar = Microsoft.VisualBasic.ChrW(Keys.Return) Then
             Enregistrer()
         End If
@@ -981,7 +981,7 @@ Public Class Frm_PiecesProjetsAjoutModif
         FormatString(Txt_Feuille2, sTypeChampsEditable(2))
     End Sub
 
-    Private Sub Txt_Feuille6_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Txt_Feuille5.Validated
+    Private Sub Txt_Feuille5_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Txt_Feuille5.Validated
         'Nbr décimale selon valeur dans provider
         FormatString(Txt_Feuille5, sTypeChampsEditable(6))
     End Sub

@@ -68,7 +68,7 @@ Public Class Frm_PostesAjoutModif
         sender.backcolor = Color.LightGoldenrodYellow
     End Sub
 
-    Private Sub Txt_Feuille1_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Txt_Feuille0.Leave
+    Private Sub Txt_Feuille0_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Txt_Feuille0.Leave
         sender.backcolor = Color.White
     End Sub
 

@@ -114,7 +114,7 @@ Partial Public Class Frm_Projets
         ModifierPiecesProjets()
     End Sub
 
-    Private Sub DataGridViewPiecesProjets_CellDoubleClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvPiecesProjets.CellDoubleClick
+    Private Sub dgvPiecesProjets_CellDoubleClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvPiecesProjets.CellDoubleClick
         ModifierPiecesProjets()
     End Sub
 
@@ -122,11 +122,11 @@ Partial Public Class Frm_Projets
     ''' Refreshing on both mouse and key release keeps the current id in step with selection changes
     ''' from either input.
     ''' </summary>
-    Private Sub DataGridViewPiecesProjets_CellMouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellMouseEventArgs) Handles dgvPiecesProjets.CellMouseUp
+    Private Sub dgvPiecesProjets_CellMouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellMouseEventArgs) Handles dgvPiecesProjets.CellMouseUp
         RefreshNoSeqPiecesProjets()
     End Sub
 
-    Private Sub DataGridViewPiecesProjets_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles dgvPiecesProjets.KeyUp
+    Private Sub dgvPiecesProjets_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles dgvPiecesProjets.KeyUp
         RefreshNoSeqPiecesProjets()
     End Sub
 

@@ -143,7 +143,7 @@ Partial Public Class Frm_Projets
     ''' The current project is copied to the global before the dialog opens. Nothing opens when no
     ''' project is selected.
     ''' </summary>
-    Private Sub btnDetailTemps_Click_3(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDetailTemps.Click
+    Private Sub btnDetailTemps_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDetailTemps.Click
         gNoSeqEnCours = NoSeqEnCours
 
         If gNoSeqEnCours > 0 Then

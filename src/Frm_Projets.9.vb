@@ -62,7 +62,7 @@ Partial Public Class Frm_Projets
         End If
     End Sub
 
-    Private Sub chkAffDetail_CheckStateChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkAffDetailDEP.CheckStateChanged
+    Private Sub chkAffDetailDEP_CheckStateChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkAffDetailDEP.CheckStateChanged
         If Me.Visible Then
             If chkAffDetailDEP.Checked Then
                 g25RappProjetImpDetailDEP = 1
@@ -73,7 +73,7 @@ Partial Public Class Frm_Projets
     End Sub
 
 
-    Private Sub chkAffDetail1_CheckStateChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkAffDetailPIECES.CheckStateChanged
+    Private Sub chkAffDetailPIECES_CheckStateChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkAffDetailPIECES.CheckStateChanged
         If Me.Visible Then
             If chkAffDetailPIECES.Checked Then
                 g36RappProjetImpDetailPIECES = 1
@@ -287,7 +287,7 @@ Partial Public Class Frm_Projets
         RefreshColorDatagridDEP()
     End Sub
 
-    Private Sub DataGridViewPiecesProjets_ColumnHeaderMouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellMouseEventArgs) Handles dgvPiecesProjets.ColumnHeaderMouseClick
+    Private Sub dgvPiecesProjets_ColumnHeaderMouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellMouseEventArgs) Handles dgvPiecesProjets.ColumnHeaderMouseClick
 
         Me.dgvPiecesProjets.ClearSelection()
         RefreshColorDatagridPiecesProjets()
@@ -310,7 +310,7 @@ Partial Public Class Frm_Projets
         End If
 
     End Sub
-    Private Sub DataGridViewPiecesProjets_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles dgvPiecesProjets.Paint
+    Private Sub dgvPiecesProjets_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles dgvPiecesProjets.Paint
         ' The parts grid follows the same rule: it is colored once on first paint until the flag
         ' is cleared.
         If Not bPaintPiecesProjetsUneFois Then

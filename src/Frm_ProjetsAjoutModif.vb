@@ -1164,7 +1164,7 @@ Public Class Frm_ProjetsAjoutModif
 
     End Sub
 
-    Private Sub TextBox2_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Txt_Feuille9.TextChanged
+    Private Sub Txt_Feuille9_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Txt_Feuille9.TextChanged
 
     End Sub
 

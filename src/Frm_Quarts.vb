@@ -469,7 +469,7 @@ Public Class Frm_Quarts
         RemoveHandler MlRuntime.MlRuntime.LanguageChanged, AddressOf ml_UpdateControls
     End Sub
 
-    Private Sub btnSupprimer_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSupprimer.Click
+    Private Sub btnSupprimer_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSupprimer.Click
         RemplirTabl_sTablSelectedRows()
 
         If NB_SelectedRowsEnCours > 0 Then

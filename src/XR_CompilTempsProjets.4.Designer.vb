@@ -1,4 +1,0 @@
-Partial Public Class XR_CompilTempsProjets
-    Inherits DevExpress.XtraReports.UI.XtraReport
-
-End Class

@@ -1,4 +1,0 @@
-Partial Class XR_CompilTempsProjets
-    Inherits DevExpress.XtraReports.UI.XtraReport
-
-End Class

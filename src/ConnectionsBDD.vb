@@ -8,7 +8,7 @@ Imports System.Globalization
 Module ConnectionsBDD
 
     ''' <summary>
-    ''' Mot de passe SYSDBA du serveur Firebird. Il sert aussi à nbackup (Frm_Main.4.vb).
+    ''' Mot de passe SYSDBA du serveur Firebird. Il sert aussi à nbackup (Frm_Main.Menus.vb).
     ''' </summary>
     Public gMotPDBase As String = "masterkey"
 

@@ -296,7 +296,7 @@ RecommencerParcours:
             ListeBtnJour(NoJourEnCours).BackColor = CouleurBtnJour
             LectureFBReader(FbReaderLOC, "SELECT emNoEmpl || ' - ' || emPrenom || ' ' || emNom FROM Employes WHERE emNoSEq = " & gNoEmplEnCours.ToString, Nothing)
             FbReaderLOC.Read()
-            Lbl_Empl.Text = CStr(FbReaderLOC.GetString(0))
+            Lbl_Empl.Text = FbReaderLOC.GetString(0)
             FbReaderLOC.Close()
             NoEmplEnCours = gNoEmplEnCours
             Lbl_Date.Text = Date.Now().ToString

@@ -448,12 +448,12 @@ Public Class Frm_Quarts
 
     Private Sub ml_UpdateControls()
         Me.Text = ml_string(244, "Gestion des quarts de travail")
-        Me.btnAjouter.Text = ml_string(25, "Ajouter") 'CheckQT btnAjouter.Text: "Ajouter", Dynamical text
-        Me.btnModifier.Text = ml_string(27, "Modifier") 'CheckQT btnModifier.Text: "Modifier", Dynamical text
-        Me.btnSupprimer.Text = ml_string(26, "Supprimer") 'CheckQT btnSupprimer.Text: "Supprimer", Dynamical text
-        Me.GroupBox1.Text = ml_string(29, "Recherche") 'CheckQT GroupBox1.Text: "Recherche", Dynamical text
-        Me.Lbl_RecCnt.Text = ml_string(28, "Label1") 'CheckQT Lbl_RecCnt.Text: "Label1", Dynamical text
-        Me.LblAff_Rech0.Text = ml_string(28, "Label1") 'CheckQT LblAff_Rech0.Text: "Label1", Dynamical text
+        Me.btnAjouter.Text = ml_string(25, "Ajouter")
+        Me.btnModifier.Text = ml_string(27, "Modifier")
+        Me.btnSupprimer.Text = ml_string(26, "Supprimer")
+        Me.GroupBox1.Text = ml_string(29, "Recherche")
+        Me.Lbl_RecCnt.Text = ml_string(28, "Label1")
+        Me.LblAff_Rech0.Text = ml_string(28, "Label1")
         If Visible Then
             FillLabelsFeuille()
             RefreshFeuille()

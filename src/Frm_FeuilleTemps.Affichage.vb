@@ -40,8 +40,7 @@ Partial Public Class Frm_FeuilleTemps
         'effacer les avertissements pour cette date et cette personne
 
         LectureFBReader(FbReaderLOC, "SELECT quGENAVERTJOUR FROM Quarts JOIN Employes ON emNoQuart = quNoSeq WHERE emNoSeq = " & NoEmplEnCours.ToString, Nothing)
-        FbReaderLOC.Read()
-        cumulNbreHeureJour = CDbl(FbReaderLOC.GetValue(0))
+        If FbReaderLOC.Read() Then cumulNbreHeureJour = CDbl(FbReaderLOC.GetValue(0))
         FbReaderLOC.Close()
 
         ' Reaching exactly the threshold counts as no longer exceeding it, so type 1 warnings for

@@ -351,10 +351,13 @@ Partial Public Class Frm_FeuilleTemps
             " JOIN Employes ON emNoQuart = quNoSeq" & _
             " WHERE emNoSeq = " & NoEmplEnCours.ToString, Nothing)
         ' The warning thresholds come from the employee's shift: quGENAVERTJOUR for a day,
-        ' quGENAVERTSEM for a week.
-        FbReaderLocal.Read()
-        dblSeuilAvertJour = FbReaderLocal.GetValue(0)
-        dblSeuilAvertSem = FbReaderLocal.GetValue(1)
+        ' quGENAVERTSEM for a week. An employee with no shift has no day limit to exceed.
+        If FbReaderLocal.Read() Then
+            dblSeuilAvertJour = FbReaderLocal.GetValue(0)
+            dblSeuilAvertSem = FbReaderLocal.GetValue(1)
+        Else
+            dblSeuilAvertJour = Double.MaxValue
+        End If
         FbReaderLocal.Close()
         '----------- S'il y a des avertissements au total par jour ----
         If bAvertDIssemaine = True Then

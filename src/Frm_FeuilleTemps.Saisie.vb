@@ -241,6 +241,7 @@ Partial Public Class Frm_FeuilleTemps
                 RefreshDataPourEnregistrement(NoProjetEnCoursModif, NoActiviteEnCoursModif, NoEmplEnCours)
             End If
         End If
+        FbReaderLOC3.Close()
 
     End Sub
 
@@ -341,10 +342,10 @@ Partial Public Class Frm_FeuilleTemps
 
         ' (Under Mono, while a new DataSource is bound, the old rows stay a moment without columns.)
         If DataGridView1.RowCount > 0 And DataGridView1.ColumnCount > 10 Then
-            ' Only the first selected row is kept; the loop starts at 1 so that row is skipped.
-            For i = 1 To DataGridView1.SelectedRows.Count - 1
-                DataGridView1.SelectedRows(i).Selected = False
-            Next
+            ' Only the first selected row is kept: the last one is deselected until one is left.
+            While DataGridView1.SelectedRows.Count > 1
+                DataGridView1.SelectedRows(DataGridView1.SelectedRows.Count - 1).Selected = False
+            End While
 
             If DataGridView1.SelectedRows.Count > 0 Then
                 NoSeqEnregTempsEnCours = DataGridView1.Rows(DataGridView1.SelectedRows(0).Index).Cells(10).Value

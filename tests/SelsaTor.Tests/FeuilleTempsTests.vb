@@ -282,4 +282,24 @@ Public Class FeuilleTempsTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub UnEmployeSansQuartEnregistreEtSupprimeSesLignesSansAvertissement()
+        Base()
+        ExecuteQuery("INSERT INTO Employes (emNoEmpl, emPrenom, emNom, emSalCoutant) VALUES ('008', 'Paul', 'Roy', 20)")
+        Dim f = Ouvrir(2)
+        Try
+            Using r As New Repondeur
+                Ligne(f, r, "", "08:00", "17:00")
+                Ligne(f, r, "", "17:00", "18:00")
+                Verifier()
+                Assert.Equal({2, 0}, {TestDatabase.Lire("SELECT etNoSeq FROM EnregTemps").Count, TestDatabase.Lire("SELECT avNoSeq FROM Avertissements").Count})
+                f.btnSupprimer.PerformClick()
+                Assert.Equal({"Êtes-vous certain de vouloir supprimer la ligne en cours?"}, r.Messages)
+                Assert.Equal({"9.000", 1}, {f.txtHresJour.Text, TestDatabase.Lire("SELECT etNoSeq FROM EnregTemps").Count})
+            End Using
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
 End Class
